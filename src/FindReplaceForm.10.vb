@@ -50,7 +50,7 @@ Partial Public Class FindReplaceForm
     End Sub
     Private Sub ApplyCurrentStyleClick(sender As System.Object, e As System.EventArgs)
         TabOptions.SelectedIndex = 2
-        PickFontIntoControls(ReplaceFontNameBox, ReplaceFontSizeBox, ReplaceBoldCheck, ReplaceItalicCheck, ReplaceStrikeoutCheck, StrikeCheckBox)
+        PickFontIntoControls(ReplaceFontNameBox, ReplaceFontSizeBox, ReplaceBoldCheck, ReplaceItalicCheck, UnderlineCheckBox, StrikeCheckBox)
     End Sub
     ''' <summary>
     ''' ColorPicker is shared with the back colour dialog. The solid-only and no-custom settings
@@ -234,7 +234,7 @@ Partial Public Class FindReplaceForm
             ChkStrike.Checked = currentCell.Style.Font.Strikeout
             UnderlineButton.Checked = currentCell.Style.Font.Underline
 
-            ForeColorItem.KryptonColorButtonControl.SelectedColor = currentCell.Style.ForeColor
+            FontColorRc.KryptonColorButtonControl.SelectedColor = currentCell.Style.ForeColor
             BckColorRc.KryptonColorButtonControl.SelectedColor = currentCell.Style.BackColor
 
             CmbEditText.Text = currentCell.Value
@@ -254,7 +254,7 @@ Partial Public Class FindReplaceForm
                 SearchLevelItem.Checked = currentRow.Cells(StringTable.GetString606()).Value
                 AutoWordFormatMenu.Checked = currentRow.Cells(StringTable.GetString607()).Value
 
-                SearchOptionItem.Checked = currentRow.Cells(StringTable.GetString581()).Value
+                HighlightItem.Checked = currentRow.Cells(StringTable.GetString581()).Value
                 MatchCaseItem.Checked = currentRow.Cells(StringTable.GetString582()).Value
                 MatchWholeWordItem.Checked = currentRow.Cells(StringTable.GetString583()).Value
                 WildcardItem.Checked = currentRow.Cells(StringTable.GetString584()).Value
@@ -377,7 +377,7 @@ Partial Public Class FindReplaceForm
             If (ReplaceItalicCheck.Checked) Then
                 Stylee += FontStyle.Italic
             End If
-            If (ReplaceStrikeoutCheck.Checked) Then
+            If (UnderlineCheckBox.Checked) Then
                 Stylee += FontStyle.Strikeout
             End If
             If (StrikeCheckBox.Checked) Then

@@ -7,9 +7,9 @@ Partial Public Class FindReplaceForm
     Private Sub ApplySelectedCellStyles()
         ' Match case or whole word turns these three options off before the menu states are
         ' copied, so no row gets them together.
-        If MatchCaseItem.Checked Or WholeWordItem.Checked Then
+        If MatchCaseItem.Checked Or MatchWholeWordItem.Checked Then
             WildcardItem.Checked = False
-            GetAutoWordFormatMenu.Checked = False
+            AutoWordFormatMenu.Checked = False
             SearchLevelItem.Checked = False
         End If
 
@@ -19,15 +19,15 @@ Partial Public Class FindReplaceForm
 
         ' Each selected cell restyles its whole row, so a row with several selected cells is
         ' written once per cell with the same values.
-        For Each cell As DataGridViewCell In GetFindReplaceGrid.SelectedCells
-            Dim row As DataGridViewRow = GetFindReplaceGrid.Rows(cell.RowIndex)
+        For Each cell As DataGridViewCell In FindReplaceGrid.SelectedCells
+            Dim row As DataGridViewRow = FindReplaceGrid.Rows(cell.RowIndex)
             ' The enabled state of FileOptionsButton picks which of the two text columns gets the
             ' style. The first branch also stores the search options, the second the colour flags
             ' and back colour.
             If FileOptionsButton.Enabled = True Then
-                If FontNameCombo.Text <> StringTable.GetText859() Then fontName = FontNameCombo.Text
+                If CellFontNameBox.Text <> StringTable.GetText859() Then fontName = CellFontNameBox.Text
                 ' IsNumeric guards the implicit conversion of the text to Single.
-                If FontSizeCombo.Text <> StringTable.GetText861() And IsNumeric(FontSizeCombo.Text) Then fontSize = FontSizeCombo.Text
+                If CellFontSizeBox.Text <> StringTable.GetText861() And IsNumeric(CellFontSizeBox.Text) Then fontSize = CellFontSizeBox.Text
                 ' This line must come first because it resets style on each pass, so the += below
                 ' add each flag once. Adding matches a bitwise Or only while no flag is added
                 ' twice: Bold, Italic and Underline give 1 + 2 + 4 = 7.
@@ -47,10 +47,10 @@ Partial Public Class FindReplaceForm
                 If fontSize = 9 Then row.Cells(StringTable.GetString593()).Value = StringTable.GetText861() Else row.Cells(StringTable.GetString593()).Value = fontSize
                 row.Cells(StringTable.GetText966()).Value = HighlightItem.Checked
                 row.Cells(StringTable.GetString582()).Value = MatchCaseItem.Checked
-                row.Cells(StringTable.GetString583()).Value = WholeWordItem.Checked
+                row.Cells(StringTable.GetString583()).Value = MatchWholeWordItem.Checked
                 row.Cells(StringTable.GetString584()).Value = WildcardItem.Checked
                 row.Cells(StringTable.GetString586()).Value = DoubleSpaceItem.Checked
-                row.Cells(StringTable.GetString587()).Value = GetHiddenMenuItem.Checked
+                row.Cells(StringTable.GetString587()).Value = HiddenMenuItem.Checked
                 row.Cells(StringTable.GetString588()).Value = SmallCapsItem.Checked
                 row.Cells(StringTable.GetString589()).Value = AllCapsItem.Checked
                 row.Cells(StringTable.GetString590()).Value = SubscriptItem.Checked
@@ -59,14 +59,14 @@ Partial Public Class FindReplaceForm
                 row.Cells(StringTable.GetString604()).Value = HalfAndFullItem.Checked
                 row.Cells(StringTable.GetString605()).Value = TextFormatItem.Checked
                 row.Cells(StringTable.GetString606()).Value = SearchLevelItem.Checked
-                row.Cells(StringTable.GetString607()).Value = GetAutoWordFormatMenu.Checked
-                row.Cells(StringTable.GetString609()).Value = GetShadowMenuItem.Checked
-                row.Cells(StringTable.GetString610()).Value = GetOutlineMenuItem.Checked
-                row.Cells(StringTable.GetString611()).Value = GetEmbossMenuItem.Checked
-                row.Cells(StringTable.GetString612()).Value = GetEngraveMenuItem.Checked
+                row.Cells(StringTable.GetString607()).Value = AutoWordFormatMenu.Checked
+                row.Cells(StringTable.GetString609()).Value = ShadowMenuItem.Checked
+                row.Cells(StringTable.GetString610()).Value = OutlineMenuItem.Checked
+                row.Cells(StringTable.GetString611()).Value = EmbossMenuItem.Checked
+                row.Cells(StringTable.GetString612()).Value = EngraveMenuItem.Checked
             Else
-                If FontNameCombo.Text <> StringTable.GetText859() Then fontName = FontNameCombo.Text
-                If FontSizeCombo.Text <> StringTable.GetText861() And IsNumeric(FontSizeCombo.Text) Then fontSize = FontSizeCombo.Text
+                If CellFontNameBox.Text <> StringTable.GetText859() Then fontName = CellFontNameBox.Text
+                If CellFontSizeBox.Text <> StringTable.GetText861() And IsNumeric(CellFontSizeBox.Text) Then fontSize = CellFontSizeBox.Text
                 If BoldButton.Checked = True Then style = FontStyle.Bold Else style = FontStyle.Regular
                 If ItalicButton.Checked = True Then style += FontStyle.Italic
                 If UnderlineButton.Checked = True Then style += FontStyle.Underline
@@ -85,11 +85,11 @@ Partial Public Class FindReplaceForm
                 row.Cells(StringTable.GetString597()).Value = SuperscriptItem.Checked
                 row.Cells(StringTable.GetString598()).Value = SmallCapsItem.Checked
                 row.Cells(StringTable.GetString599()).Value = AllCapsItem.Checked
-                row.Cells(StringTable.GetString600()).Value = GetHiddenMenuItem.Checked
-                row.Cells(StringTable.GetString613()).Value = GetShadowMenuItem.Checked
-                row.Cells(StringTable.GetString614()).Value = GetOutlineMenuItem.Checked
-                row.Cells(StringTable.GetString615()).Value = GetEmbossMenuItem.Checked
-                row.Cells(StringTable.GetString616()).Value = GetEngraveMenuItem.Checked
+                row.Cells(StringTable.GetString600()).Value = HiddenMenuItem.Checked
+                row.Cells(StringTable.GetString613()).Value = ShadowMenuItem.Checked
+                row.Cells(StringTable.GetString614()).Value = OutlineMenuItem.Checked
+                row.Cells(StringTable.GetString615()).Value = EmbossMenuItem.Checked
+                row.Cells(StringTable.GetString616()).Value = EngraveMenuItem.Checked
                 ' An empty colour means the cell inherits its colour, and the flag column records
                 ' that.
                 If FontColorRc.KryptonColorButtonControl.SelectedColor.IsEmpty = True Then row.Cells(StringTable.GetString594()).Value = True Else row.Cells(StringTable.GetString594()).Value = False
@@ -102,23 +102,23 @@ Partial Public Class FindReplaceForm
     Public Sub PrepareView()
     End Sub
     Public Sub ApplyCurrentCellText()
-        Dim row As DataGridViewRow = GetFindReplaceGrid.Rows(GetFindReplaceGrid.CurrentCell.RowIndex)
-        GetFindReplaceGrid.CurrentCell.Value = CmbEditText.Text
+        Dim row As DataGridViewRow = FindReplaceGrid.Rows(FindReplaceGrid.CurrentCell.RowIndex)
+        FindReplaceGrid.CurrentCell.Value = CmbEditText.Text
         ' Any value other than GetString31 clears the row's flag in column GetString594. A current
         ' cell must exist.
-        If GetFindReplaceGrid.CurrentCell.Value <> StringTable.GetString31() Then row.Cells(StringTable.GetString594()).Value = False
+        If FindReplaceGrid.CurrentCell.Value <> StringTable.GetString31() Then row.Cells(StringTable.GetString594()).Value = False
         row = Nothing
     End Sub
     Public Sub BrowseForFile()
         AppState.CancelRequested = False
-        If GetFindReplaceGrid.Rows.Count = 0 Then MsgBox(StringTable.GetText968()) : Exit Sub
+        If FindReplaceGrid.Rows.Count = 0 Then MsgBox(StringTable.GetText968()) : Exit Sub
         BufferRichTextBox.Text = StringTable.GetString31()
         SaveGridDialog.Filter = StringTable.GetText969()
         SaveGridDialog.ShowDialog()
         ' SaveGridToFile writes to this path.
         _footerText = SaveGridDialog.FileName
         If _footerText <> StringTable.GetString31() Then
-            SearchPanel.Visible = False
+            InfoPanel.Visible = False
             AppState.PendingAction = StringTable.GetString208()
             Dialogs.DialogProvider.ProgressForm.Update()
             Dialogs.DialogProvider.ProgressForm.ShowDialog()
@@ -129,7 +129,7 @@ Partial Public Class FindReplaceForm
             Dim builder As New StringBuilder
             Dim separator As String = StringTable.GetText970()
 
-            For Each row As DataGridViewRow In GetFindReplaceGrid.Rows
+            For Each row As DataGridViewRow In FindReplaceGrid.Rows
                 row.Cells(StringTable.GetString580()).Value = StringTable.GetText971()
                 _processedRows += 1
                 ' The status cell and counter are updated before the cancel check. Cancelling only
@@ -211,7 +211,7 @@ Partial Public Class FindReplaceForm
             BufferRichTextBox.SaveFile(_footerText, RichTextBoxStreamType.UnicodePlainText)
             Application.DoEvents()
         Catch ex As Exception
-            LogItemError(LogLabel, _currentItem.SubItems(2), ex.Message)
+            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
             _hasError = True
         Finally
             ' Runs on success, failure and cancel, so the progress dialog is closed however the
@@ -226,13 +226,13 @@ Partial Public Class FindReplaceForm
             ' With no cancel button, Escape does not click one on this form while the import runs.
             Me.CancelButton = CType(Nothing, System.Windows.Forms.IButtonControl)
 
-            GetOpenFileDialog.Filter = StringTable.GetText973()
-            GetOpenFileDialog.Multiselect = False
+            OpenFileDialog.Filter = StringTable.GetText973()
+            OpenFileDialog.Multiselect = False
             ' Clearing the name stops a dismissed dialog from reusing the previous file.
-            GetOpenFileDialog.FileName = Nothing
-            GetOpenFileDialog.ShowDialog()
-            GetStatusLabel.Text = StringTable.GetString224()
-            If GetOpenFileDialog.FileName <> StringTable.GetString31() And IO.File.Exists(GetOpenFileDialog.FileName) Then
+            OpenFileDialog.FileName = Nothing
+            OpenFileDialog.ShowDialog()
+            StatusLabel.Text = StringTable.GetString224()
+            If OpenFileDialog.FileName <> StringTable.GetString31() And IO.File.Exists(OpenFileDialog.FileName) Then
                 Dialogs.DialogProvider.ProgressForm.Text = StringTable.GetText758()
                 Dialogs.DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
                 Dialogs.DialogProvider.ProgressForm.ProgressPanel.BringToFront()
@@ -242,17 +242,17 @@ Partial Public Class FindReplaceForm
                 Me.Update()
                 Application.DoEvents()
                 BufferRichTextBox.Text = StringTable.GetString31()
-                BufferRichTextBox.LoadFile(GetOpenFileDialog.FileName, RichTextBoxStreamType.UnicodePlainText)
+                BufferRichTextBox.LoadFile(OpenFileDialog.FileName, RichTextBoxStreamType.UnicodePlainText)
 
                 Dim content As String = BufferRichTextBox.Text
                 Dim separators() As String = {StringTable.GetText972()}
                 Dim lines() As String = content.Split(separators, StringSplitOptions.RemoveEmptyEntries)
                 If Dialogs.DialogProvider.ProgressForm.AppendCheckBox.Checked = True Then
-                    rowIndex = GetFindReplaceGrid.Rows.Count
-                    GetFindReplaceGrid.RowCount = rowIndex + lines.Length
+                    rowIndex = FindReplaceGrid.Rows.Count
+                    FindReplaceGrid.RowCount = rowIndex + lines.Length
                 Else
-                    GetFindReplaceGrid.Rows.Clear()
-                    GetFindReplaceGrid.RowCount = lines.Length
+                    FindReplaceGrid.Rows.Clear()
+                    FindReplaceGrid.RowCount = lines.Length
                     rowIndex = 0
                 End If
 
@@ -261,17 +261,17 @@ Partial Public Class FindReplaceForm
 
                 ' When appending, rowIndex starts at the existing row count, so the maximum is the
                 ' full RowCount rather than lines.Length.
-                Dialogs.DialogProvider.ProgressForm.ImportProgressBar.Maximum = GetFindReplaceGrid.RowCount
+                Dialogs.DialogProvider.ProgressForm.ImportProgressBar.Maximum = FindReplaceGrid.RowCount
                 For Each line In lines
                     ' Rows were allocated for the whole file in advance, so cancelling trims the
                     ' grid to the rows already filled. With 10 existing rows and 5 lines, RowCount
                     ' is 15, and cancelling after two lines leaves 12.
-                    If AppState.CancelRequested = True Then GetFindReplaceGrid.RowCount = rowIndex : Exit For
+                    If AppState.CancelRequested = True Then FindReplaceGrid.RowCount = rowIndex : Exit For
                     rowIndex += 1
                     progressLabel.Text = StringTable.GetText758() & rowIndex & StringTable.GetText768() & total
                     Dialogs.DialogProvider.ProgressForm.ImportProgressBar.Value = rowIndex
                     Dialogs.DialogProvider.ProgressForm.PercentLabel.Text = Math.Round(rowIndex * 100 / total) & StringTable.GetText770()
-                    GetTotalWordsLabel.Text = StringTable.GetText766() & rowIndex
+                    TotalWordsLabel.Text = StringTable.GetText766() & rowIndex
                     Application.DoEvents()
                     ' rowIndex was already incremented, so the row to fill is rowIndex - 1. Trim
                     ' drops surrounding spaces before the split.
@@ -280,12 +280,12 @@ Partial Public Class FindReplaceForm
             End If
         Catch ex As Exception
             ' Drops the allocated rows after the last one reached, as a cancel does.
-            GetFindReplaceGrid.RowCount = rowIndex
+            FindReplaceGrid.RowCount = rowIndex
             MsgBox(ex.Message)
         End Try
-        GetTotalWordsLabel.Text = StringTable.GetText766() & GetFindReplaceGrid.Rows.Count
+        TotalWordsLabel.Text = StringTable.GetText766() & FindReplaceGrid.Rows.Count
         Dialogs.DialogProvider.ProgressForm.Close()
-        GetStatusLabel.Text = StringTable.GetText773()
+        StatusLabel.Text = StringTable.GetText773()
     End Sub
     Private Sub ApplyRowValues(ByVal rowText As String, ByVal rowIndex As Integer, ByVal textOnly As Boolean)
         ' A failing statement (short line, non-numeric size, unknown colour) is skipped and the
@@ -305,7 +305,7 @@ Partial Public Class FindReplaceForm
             Dim fontSize As Single = 9
             Dim style As FontStyle = FontStyle.Regular
 
-            With GetFindReplaceGrid.Rows(rowIndex)
+            With FindReplaceGrid.Rows(rowIndex)
                 .Cells(StringTable.GetString578()).Value = values(0)
                 .Cells(StringTable.GetString578()).Style.Font = New System.Drawing.Font(fontName, fontSize, style)
                 .Cells(StringTable.GetString578()).Style.ForeColor = Color.Black
@@ -321,7 +321,7 @@ Partial Public Class FindReplaceForm
             Dim fontName As String = values(7)
             Dim fontSize As Single = values(8)
             Dim style As FontStyle = FontStyle.Regular
-            With GetFindReplaceGrid.Rows(rowIndex)
+            With FindReplaceGrid.Rows(rowIndex)
                 ' Boolean fields are written as True/False text and converted back here. style
                 ' starts as Regular, so Bold is set only when field 1 is True.
                 If values(1) Then style = FontStyle.Bold
@@ -372,7 +372,7 @@ Partial Public Class FindReplaceForm
             If _activeItemTag Is Nothing Then
                 ' Stopping the timer first means Run starts once per timer start. An exception
                 ' from Run is swallowed and the timer stays stopped.
-                RunTimer.Stop()
+                ProgressTimer.Stop()
                 _automationObject.Run()
             End If
         Catch ex As Exception

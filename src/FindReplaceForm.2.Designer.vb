@@ -4,7 +4,7 @@ Partial Class FindReplaceForm
     Friend WithEvents ChkStrike As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BckColorRc As AC.ExtendedRenderer.Toolkit.KryptonColorButtonToolStripMenuItem
-    Friend WithEvents TextColorRc As AC.ExtendedRenderer.Toolkit.KryptonColorButtonToolStripMenuItem
+    Friend WithEvents FontColorRc As AC.ExtendedRenderer.Toolkit.KryptonColorButtonToolStripMenuItem
     Friend WithEvents BtnApply As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
     Friend WithEvents CmbEditText As System.Windows.Forms.ToolStripComboBox

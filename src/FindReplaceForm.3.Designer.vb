@@ -24,11 +24,11 @@ Partial Class FindReplaceForm
     Friend WithEvents ctxReplace4 As ToolStripMenuItem
     Friend WithEvents btnSpecialF As Button
     Friend WithEvents TableLayoutPanel11 As TableLayoutPanel
-    Friend WithEvents chkTF As CheckBox
+    Friend WithEvents TextFormatCheck As CheckBox
     Friend WithEvents Label16 As Label
-    Friend WithEvents chkHF As CheckBox
+    Friend WithEvents HalfAndFullCheck As CheckBox
     Friend WithEvents Label13 As Label
-    Friend WithEvents chkMD As CheckBox
+    Friend WithEvents MatchDashCheck As CheckBox
     Friend WithEvents chkSLE As CheckBox
     Friend WithEvents chkWildCard As CheckBox
     Friend WithEvents chkOneMW As CheckBox

@@ -3,10 +3,10 @@ Partial Class FindReplaceForm
 
     Friend WithEvents fontLayoutPanel As TableLayoutPanel
     Friend WithEvents findFontGroup As GroupBox
-    Friend WithEvents cmbFontNameFind As ComboBox
+    Friend WithEvents FindFontNameBox As ComboBox
     Friend WithEvents findFontNameLabel As Label
     Friend WithEvents findFontSizeLabel As Label
-    Friend WithEvents cmbFontSizeFind As ComboBox
+    Friend WithEvents FindFontSizeBox As ComboBox
     Friend WithEvents findStyleLabel As Label
     Friend WithEvents findLayoutPanel As TableLayoutPanel
     Friend WithEvents findFormatTab As TabPage
@@ -15,31 +15,31 @@ Partial Class FindReplaceForm
     Friend WithEvents findStylePanel As Panel
     Friend WithEvents findScriptPanel As Panel
     Friend WithEvents findColorPanel As Panel
-    Friend WithEvents chkFSup As CheckBox
-    Friend WithEvents chkFSub As CheckBox
-    Friend WithEvents chkFHidden As CheckBox
-    Friend WithEvents chkFAll As CheckBox
-    Friend WithEvents chkFDblStr As CheckBox
-    Friend WithEvents chkFItalic As CheckBox
-    Friend WithEvents chkFSmall As CheckBox
-    Friend WithEvents chkFStr As CheckBox
-    Friend WithEvents chkFBold As CheckBox
-    Friend WithEvents chkFUnder As CheckBox
-    Friend WithEvents chkFindInHighlight As CheckBox
-    Friend WithEvents chkFEngrave As CheckBox
-    Friend WithEvents chkFShadow As CheckBox
-    Friend WithEvents chkFEmboss As CheckBox
-    Friend WithEvents chkFOutline As CheckBox
+    Friend WithEvents FindSuperscriptCheck As CheckBox
+    Friend WithEvents FindSubscriptCheck As CheckBox
+    Friend WithEvents FindHiddenCheck As CheckBox
+    Friend WithEvents FindAllCheck As CheckBox
+    Friend WithEvents FindDoubleStrikeCheck As CheckBox
+    Friend WithEvents FindItalicCheck As CheckBox
+    Friend WithEvents FindSmallCapsCheck As CheckBox
+    Friend WithEvents FindStrikeCheck As CheckBox
+    Friend WithEvents FindBoldCheck As CheckBox
+    Friend WithEvents FindUnderlineCheck As CheckBox
+    Friend WithEvents FindInHighlightCheck As CheckBox
+    Friend WithEvents FindEngraveCheck As CheckBox
+    Friend WithEvents FindShadowCheck As CheckBox
+    Friend WithEvents FindEmbossCheck As CheckBox
+    Friend WithEvents FindOutlineCheck As CheckBox
     Friend WithEvents replaceLayoutPanel As TableLayoutPanel
-    Friend WithEvents grpReplaceFont As GroupBox
+    Friend WithEvents ReplaceFontGroup As GroupBox
     Friend WithEvents replaceFormatLayoutPanel As TableLayoutPanel
     Friend WithEvents label9 As Label
     Friend WithEvents label10 As Label
-    Friend WithEvents cmbFontSizeReplace As ComboBox
+    Friend WithEvents ReplaceFontSizeBox As ComboBox
     Friend WithEvents label11 As Label
-    Friend WithEvents cmbFontNameReplace As ComboBox
-    Friend WithEvents grpReplaceFormat As GroupBox
+    Friend WithEvents ReplaceFontNameBox As ComboBox
+    Friend WithEvents ReplaceFormatGroup As GroupBox
     Friend WithEvents panel5 As Panel
-    Friend WithEvents chkNormalText As CheckBox
-    Friend WithEvents chkRBold As CheckBox
+    Friend WithEvents NormalTextCheck As CheckBox
+    Friend WithEvents ReplaceBoldCheck As CheckBox
 End Class

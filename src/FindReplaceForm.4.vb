@@ -230,7 +230,7 @@ Partial Public Class FindReplaceForm
         FilesLabel.Text = StringTable.GetText745() & CStr(FilesList.Items.Count)
         u.DialogProvider.ProgressForm.Close()
         If AppState.CancelOP = True And AppState.LicenseDisabled = False Then
-            Cancel.PerformClick()
+            mnuActivate.PerformClick()
         End If
         StatusLabel.Text = StringTable.GetString31()
     End Sub
@@ -260,8 +260,8 @@ Partial Public Class FindReplaceForm
 
     Private Sub Panel2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         AcceptButton = btnAddSet
-        PicHelp.Visible = False
-        GridUp.Visible = True
+        btnSpecialR.Visible = False
+        BtnSpecialF.Visible = True
         FindSpecialDropDown.Visible = True
         tlbReplaceSpecial.Visible = False
         tlbFindFormat.Visible = False
@@ -269,8 +269,8 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub Panel2_MouseMove(ByVal sender As Object, ByVal e As System.EventArgs)
-        GridUp.Visible = False
-        PicHelp.Visible = True
+        BtnSpecialF.Visible = False
+        btnSpecialR.Visible = True
         AcceptButton = btnAddSet
         FindSpecialDropDown.Visible = False
         tlbReplaceSpecial.Visible = True
@@ -279,7 +279,7 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub GridUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        cmsMove.Show(BtnSpecialF, 0, BtnSpecialF.Height + 1)
+        CtxFindSpecial.Show(BtnSpecialF, 0, BtnSpecialF.Height + 1)
     End Sub
 
     Private Sub GridDown_Click(sender As Object, e As EventArgs)

@@ -342,11 +342,11 @@ Partial Public Class FindReplaceForm
         StatusLabel.Text = StringTable.GetString31()
 
         ' In a single-line If, both statements after Then are conditional.
-        If DialogProvider.SettingsForm.CreateFolderCheck.Checked = True Then OpenOutputButton.Enabled = True : OpenOutputMenuItem.Enabled = True
+        If DialogProvider.SettingsForm.CreateFolderCheck.Checked = True Then OpenTargetButton.Enabled = True : mnuOpenTarget.Enabled = True
         ' Office is released once, after the whole batch, not after each file.
         ReleaseComObjectSafely()
 
-        RunButton.Enabled = True
+        StartButton.Enabled = True
         StatusLabel.Text = StringTable.GetString31()
     End Sub
 

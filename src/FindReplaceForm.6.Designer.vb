@@ -5,15 +5,15 @@ Partial Class FindReplaceForm
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents Button7 As System.Windows.Forms.Button
     Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents lstFilesLog As System.Windows.Forms.ListView
+    Friend WithEvents ResultsList As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuActivate As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents rtfWordList As System.Windows.Forms.RichTextBox
-    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents BufferRichTextBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents SaveGridDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents mnuImportWordsF As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuImportWordsR As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
@@ -26,8 +26,8 @@ Partial Class FindReplaceForm
     Friend WithEvents mnuOpenTarget As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ShowLogFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
-    Friend WithEvents cmbFontName As System.Windows.Forms.ToolStripComboBox
-    Friend WithEvents cmbFontSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CellFontNameBox As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CellFontSizeBox As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents btnApplyFontStyle As System.Windows.Forms.ToolStripButton
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Private WithEvents Button1 As System.Windows.Forms.Button
@@ -37,10 +37,10 @@ Partial Class FindReplaceForm
     Friend WithEvents btnFormatR As System.Windows.Forms.Button
     Friend WithEvents btnSpecialR As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents chkNoFC As System.Windows.Forms.CheckBox
+    Friend WithEvents FormToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents DefaultColorCheck As System.Windows.Forms.CheckBox
     Friend WithEvents Panel39 As System.Windows.Forms.Panel
     Private WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label24 As System.Windows.Forms.Label
-    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SecondWorker As System.ComponentModel.BackgroundWorker
 End Class

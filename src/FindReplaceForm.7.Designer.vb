@@ -10,7 +10,7 @@ Partial Class FindReplaceForm
     Friend WithEvents RemoveSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents EmptyCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents DetailLabel As System.Windows.Forms.Label
+    Friend WithEvents CurrentStatusLabel As System.Windows.Forms.Label
     Friend WithEvents WordsToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents LoadWordsButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents LoadSeparator As System.Windows.Forms.ToolStripSeparator

@@ -3,10 +3,10 @@ Partial Class FindReplaceForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents findOptionsTable As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents chkFAWE As System.Windows.Forms.CheckBox
+    Friend WithEvents FindAllWordsCheck As System.Windows.Forms.CheckBox
     Friend WithEvents findOptionsCaption As System.Windows.Forms.Label
     Friend WithEvents findFormatsLabel As System.Windows.Forms.Label
-    Friend WithEvents lblRepFormatCap As System.Windows.Forms.Label
+    Friend WithEvents ReplaceOptionsCaption As System.Windows.Forms.Label
     Friend WithEvents findReplacePanel As System.Windows.Forms.Panel
     Friend WithEvents firstToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents secondToolStrip As System.Windows.Forms.ToolStrip
@@ -19,10 +19,10 @@ Partial Class FindReplaceForm
     Friend WithEvents removeSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents removeSelectedWordsButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents clearWordsButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents statusBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents StatusProgressBar As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents statusSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents filesLabel As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents lblTotalWord As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TotalWordsLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents filterSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents extensionSeparator As System.Windows.Forms.ToolStripSeparator
@@ -31,11 +31,11 @@ Partial Class FindReplaceForm
     Friend WithEvents filterListButton As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents filterFileExtItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents filterFileNamesItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents lstTemp As System.Windows.Forms.ListView
+    Friend WithEvents BackupList As System.Windows.Forms.ListView
     Friend WithEvents columnHeader3 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader5 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader8 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lstOriginalBackup As System.Windows.Forms.ListView
+    Friend WithEvents OriginalWordList As System.Windows.Forms.ListView
     Friend WithEvents columnHeader9 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader10 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader11 As System.Windows.Forms.ColumnHeader

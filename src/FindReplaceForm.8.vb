@@ -126,7 +126,7 @@ Partial Public Class FindReplaceForm
         RunBatchConversion(captionLabel, infoLabel, fileProgressBar, totalProgressBar, stepLabel)
 
 
-        btnFindAndReplace.Enabled = True
+        StartButton.Enabled = True
         DialogProvider.OptionsForm.Close()
         Me.StatusProgressBar.Visible = False
 
@@ -377,11 +377,11 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub RunPrimaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PerformPrimaryTask()
+        AddFiles()
     End Sub
 
     Private Sub RunSecondaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PerformSecondaryTask()
+        AddFolder()
     End Sub
 
     Private Sub SelectOptionAndApply1(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -407,7 +407,7 @@ Partial Public Class FindReplaceForm
 
     Private Sub OpenBackupFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ActionsToolStrip.Visible = False
+        InfoPanel.Visible = False
         ' Process.Start opens the folder through the shell and throws if the path is empty or
         ' missing. The toolstrip is already hidden by then.
         Process.Start(DialogProvider.OptionsForm.BackupFolderTextBox.Text)
@@ -416,7 +416,7 @@ Partial Public Class FindReplaceForm
 
     Private Sub ShowFirstMatchPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ActionsToolStrip.Visible = False
+        InfoPanel.Visible = False
         If ResultsList.Items.Count <> 0 Then
             ResultsList.Items(0).Selected = True
             LogPanel.BringToFront()
@@ -471,7 +471,7 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub RunSecondaryActionExtra(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PerformSecondaryTask()
+        AddFolder()
     End Sub
 
     Private Sub OpenListItemLink(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -557,10 +557,10 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Public Sub EnsureSortOptionChecked()
-        ' After this call at least one sort option is checked, with SortDefaultOption as the
+        ' After this call at least one sort option is checked, with MatchDashCheck as the
         ' fallback.
-        If Not SortFirstOption.Checked And Not SortSecondOption.Checked And Not SortDefaultOption.Checked Then
-            SortDefaultOption.Checked = True
+        If Not HalfAndFullCheck.Checked And Not TextFormatCheck.Checked And Not MatchDashCheck.Checked Then
+            MatchDashCheck.Checked = True
         End If
     End Sub
 
@@ -614,11 +614,11 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub RunPrimaryActionAlt(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PerformPrimaryTask()
+        AddFiles()
     End Sub
 
     Private Sub RunSecondaryActionAlt(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PerformSecondaryTask()
+        AddFolder()
     End Sub
 
     Private Sub ShowEditDialogForItems(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -650,7 +650,7 @@ Partial Public Class FindReplaceForm
             If MsgBox(StringTable.GetText953(), MsgBoxStyle.YesNo, StringTable.GetText954()) = MsgBoxResult.Yes Then
                 FilesList.Items.Clear()
                 OriginalWordList.Items.Clear()
-                TempWordList.Items.Clear()
+                BackupList.Items.Clear()
             End If
         Else
             MsgBox(StringTable.GetText955(), Nothing, Nothing)
@@ -701,7 +701,7 @@ Partial Public Class FindReplaceForm
         ElseIf TabOptions.SelectedIndex = 2 Then
             If MsgBox(StringTable.GetText958(), MsgBoxStyle.OkCancel, StringTable.GetText959()) = MsgBoxResult.Ok Then
                 ReplaceBoldCheck.Checked = False
-                ItalicCheckBox.Checked = False
+                ReplaceItalicCheck.Checked = False
                 UnderlineCheckBox.Checked = False
                 SubCheckBox.Checked = False
                 SuperCheckBox.Checked = False
@@ -717,7 +717,7 @@ Partial Public Class FindReplaceForm
                 EngraveCheckBox.Checked = False
                 ReplaceFontNameBox.Text = StringTable.GetText859()
                 ReplaceFontSizeBox.Text = StringTable.GetText861()
-                TextColorButton.SelectedColor = Color.Black
+                ReplaceForeColorButton.SelectedColor = Color.Black
                 BackColorButton.SelectedColor = Color.White
             End If
         End If

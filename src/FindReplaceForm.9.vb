@@ -609,7 +609,7 @@ Partial Public Class FindReplaceForm
 
     Private Sub TriggerDefaultButton(sender As Object, e As EventArgs)
 
-        DefaultButton.PerformClick()
+        btnAddSet.PerformClick()
     End Sub
 
     Private Sub ApplyDefaultFilters(sender As Object, e As EventArgs)
@@ -643,7 +643,7 @@ Partial Public Class FindReplaceForm
 
     Private Sub SyncCheckState(sender As Object, e As EventArgs)
 
-        FindInHighlightCheck.Checked = HighlightMenuItem.Checked
+        FindInHighlightCheck.Checked = FindHighlightMenu.Checked
     End Sub
 
     Private Sub SyncMenuItemOne(sender As Object, e As EventArgs)

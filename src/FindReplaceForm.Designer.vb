@@ -19,29 +19,29 @@ Partial Class FindReplaceForm
     Friend WithEvents findReplaceTable As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents findWhatLabel As System.Windows.Forms.Label
     Friend WithEvents lblReplaceWith As System.Windows.Forms.Label
-    Friend WithEvents finalPanel As System.Windows.Forms.Panel
-    Friend WithEvents formatPanel As System.Windows.Forms.Panel
+    Friend WithEvents InfoPanel As System.Windows.Forms.Panel
+    Friend WithEvents CellEditorPanel As System.Windows.Forms.Panel
     Friend WithEvents mainToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents fileOptionsButton As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents matchCaseItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents matchWholeWordItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuWC As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents headerFooterItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSLE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WildcardItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HighlightItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchLevelItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents findReplaceOptionsButton As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents extraMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents matchDashItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents halfAndFullItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuTF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextFormatItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents doubleSpaceItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSub As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSup As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SubscriptItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SuperscriptItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SmallCapsItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents allCapsItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuNormalText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NormalTextItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents formatToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents boldButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents chkUnderline As System.Windows.Forms.ToolStripButton
-    Friend WithEvents chkItalic As System.Windows.Forms.ToolStripButton
+    Friend WithEvents UnderlineButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ItalicButton As System.Windows.Forms.ToolStripButton
 
 End Class

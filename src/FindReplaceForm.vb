@@ -61,8 +61,8 @@ Partial Class FindReplaceForm
     Friend WithEvents findMenuSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents findAllCapsMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents replaceAllCapsMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents fontDialog1 As System.Windows.Forms.FontDialog
-    Friend WithEvents colorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents FontPicker As System.Windows.Forms.FontDialog
+    Friend WithEvents ColorPicker As System.Windows.Forms.ColorDialog
     Friend WithEvents findColorMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents replaceColorMenu As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
@@ -70,7 +70,7 @@ Partial Class FindReplaceForm
     ''' reordered in the designer, but a literal column number does not.
     ''' </summary>
     Friend WithEvents findReplaceGrid As System.Windows.Forms.DataGridView
-    Friend WithEvents lstStatusLog As System.Windows.Forms.DataGridView
+    Friend WithEvents StatusLogGrid As System.Windows.Forms.DataGridView
     Friend WithEvents autoWordFormatMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents settingsSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents findText As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -123,13 +123,13 @@ Partial Class FindReplaceForm
     ''' A Windows Forms Timer raises Tick on the UI thread, so long work inside Tick freezes the
     ''' form. It starts disabled, and Interval defaults to 100 milliseconds.
     ''' </summary>
-    Friend WithEvents timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ProgressTimer As System.Windows.Forms.Timer
     Friend WithEvents dataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents lblFindFormatCap As System.Windows.Forms.Label
+    Friend WithEvents FindFormatsCaption As System.Windows.Forms.Label
     Friend WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents panelOtp As System.Windows.Forms.Panel
+    Friend WithEvents HintPanel As System.Windows.Forms.Panel
     Friend WithEvents label12 As System.Windows.Forms.Label
     Friend WithEvents label15 As System.Windows.Forms.Label
     ''' <summary>

@@ -1,0 +1,7 @@
+Partial Public Class FindReplaceForm
+    Inherits System.Windows.Forms.Form
+
+    Private Sub InitializeComponent()
+    End Sub
+
+End Class
