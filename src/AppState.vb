@@ -52,7 +52,7 @@ Friend Module AppState
 
     ' Licence part: server host (aik), API key header (aij), key length source (aip), registry
     ' key names (aiq, aiv), the machine identity read at start (ajq..ajt) and the stored key (aju).
-    Friend aik As String = StringTable.GetString31()
+    Friend aik As String = System.Configuration.ConfigurationManager.AppSettings("LicenseServer")
     Friend aij As String = StringTable.GetString31()
     Friend aip As String = StringTable.GetString31()
     Friend aiq As String = StringTable.GetString31()

@@ -335,10 +335,10 @@ Partial Public Class FindReplaceForm
                 Stylee += FontStyle.Italic
             End If
             If (FindUnderlineCheck.Checked) Then
-                Stylee += FontStyle.Strikeout
+                Stylee += FontStyle.Underline
             End If
             If (FindStrikeCheck.Checked) Then
-                Stylee += FontStyle.Underline
+                Stylee += FontStyle.Strikeout
             End If
 
 
@@ -378,10 +378,10 @@ Partial Public Class FindReplaceForm
                 Stylee += FontStyle.Italic
             End If
             If (UnderlineCheckBox.Checked) Then
-                Stylee += FontStyle.Strikeout
+                Stylee += FontStyle.Underline
             End If
             If (StrikeCheckBox.Checked) Then
-                Stylee += FontStyle.Underline
+                Stylee += FontStyle.Strikeout
             End If
 
 
