@@ -1,0 +1,95 @@
+Imports System.IO
+Imports App.Strings
+
+Public Class WordListTests
+
+    Private Shared Function TempFile(ByVal extension As String, Optional ByVal text As String = Nothing) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "frtest-" & Guid.NewGuid().ToString("N") & extension)
+        If text IsNot Nothing Then IO.File.WriteAllText(file, text)
+        Return file
+    End Function
+
+    Private Shared Sub AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String)
+        form.FindWordTextBox.Text = find
+        form.ReplaceWordTextBox.Text = replace
+        form.btnAddSet.PerformClick()
+    End Sub
+
+    Private Shared Sub Import(ByVal form As FindReplace.FindReplaceForm, ByVal file As String, ByVal textOnly As Boolean)
+        Using answer As New ModalAnswer(DialogResult.OK)
+            answer.PickFile(form.OpenFileDialog, file)
+            form.ImportRowsFromFile(New Label, textOnly)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedListImportsBackWithFormatsOrAsTextOnlyAndCanBeAppended()
+        Ui.Run(Sub()
+                   Dim form = Ui.NewMainForm()
+                   form.Show()
+                   form.FindBoldCheck.Checked = True
+                   form.FindUnderlineCheck.Checked = True
+                   form.ChkOneMW.Checked = True
+                   form.txtFColor.SelectedColor = Color.Red
+                   AddPair(form, "cat", "dog")
+                   form.FindBoldCheck.Checked = False
+                   form.FindUnderlineCheck.Checked = False
+                   form.ChkOneMW.Checked = False
+                   form.ReplaceItalicCheck.Checked = True
+                   form.StrikeCheckBox.Checked = True
+                   form.HalfAndFullCheck.Checked = True
+                   AddPair(form, "sun", "moon")
+                   Dim saved = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(
+                       Function(r) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
+                                               r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value)).ToArray()
+
+                   Dim file = TempFile(".frl")
+                   GetType(FindReplace.FindReplaceForm).GetField("_footerText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, file)
+                   form.SaveGridToFile()
+                   Assert.True(IO.File.Exists(file))
+
+                   form.FindReplaceGrid.Rows.Clear()
+                   u.DialogProvider.ProgressForm.AppendCheckBox.Checked = False
+                   Import(form, file, False)
+                   Dim loaded = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(
+                       Function(r) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
+                                               r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value)).ToArray()
+                   Assert.Equal(saved, loaded)
+
+                   u.DialogProvider.ProgressForm.AppendCheckBox.Checked = True
+                   Import(form, file, True)
+                   Assert.Equal(4, form.FindReplaceGrid.Rows.Count)
+                   Dim plain = form.FindReplaceGrid.Rows(2).Cells(0)
+                   Assert.Equal("cat", plain.Value)
+                   Assert.Equal(FontStyle.Regular, plain.Style.Font.Style)
+                   Assert.Equal(Color.Black.ToArgb(), plain.Style.ForeColor.ToArgb())
+                   Assert.Equal("moon", form.FindReplaceGrid.Rows(3).Cells(1).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WordsFromATextFileFillTheChosenColumnAndASpreadsheetFillsBoth()
+        Ui.Run(Sub()
+                   Dim form = Ui.NewMainForm()
+                   form.Show()
+                   Dim dialog = u.DialogProvider.ProgressForm
+                   dialog.ExcelTemplateRI.Checked = False
+                   dialog.ProcessSubFolders.Checked = True
+                   Using answer As New ModalAnswer(DialogResult.OK)
+                       answer.PickFile(form.OpenFileDialog, TempFile(".txt", "alpha,beta" & vbCrLf & "gamma" & vbCrLf))
+                       form.RLItems(New Label)
+                   End Using
+                   Assert.Equal({"alpha", "beta", "gamma"}, form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+
+                   form.FindReplaceGrid.Rows.Clear()
+                   dialog = u.DialogProvider.ProgressForm
+                   dialog.ExcelTemplateRI.Checked = True
+                   Using answer As New ModalAnswer(DialogResult.OK)
+                       answer.PickFile(form.OpenFileDialog, TempFile(".csv", "colour,color" & vbLf & "grey" & vbTab & "gray" & vbLf))
+                       form.RLItems(New Label)
+                   End Using
+                   Assert.Equal({"colour>color", "grey>gray"}, form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & ">" & r.Cells(1).Value).ToArray())
+               End Sub)
+    End Sub
+
+End Class
