@@ -2549,6 +2549,7 @@ Partial Public Class FindReplaceForm
         Me.menuMain.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        WireHandlers()
     End Sub
 
 End Class

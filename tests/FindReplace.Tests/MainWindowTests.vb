@@ -95,7 +95,8 @@ Public Class MainWindowTests
                    AddPair(form, "two", "2")
                    Dim grid = form.FindReplaceGrid
                    grid.CurrentCell = grid.Rows(1).Cells(0)
-                   Application.DoEvents()
+                   ' As a click on that cell does.
+                   GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, 1)})
                    Assert.True(form.CellEditorPanel.Visible)
                    Assert.Equal("two", form.CmbEditText.Text)
                    form.boldButton.Checked = True
