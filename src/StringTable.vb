@@ -7,403 +7,403 @@ Namespace Global.App.Strings
     Friend Class StringTable
 
         Friend Shared Function GetString3() As String
-            Return ""
+            Return "Version"
         End Function
         Friend Shared Function GetString31() As String
             Return ""
         End Function
         Friend Shared Function GetString114() As String
-            Return ""
+            Return "Processing files"
         End Function
         Friend Shared Function GetString139() As String
-            Return ""
+            Return "*.doc,*.docx,*.rtf,*.txt"
         End Function
         Friend Shared Function GetString182() As String
-            Return ""
+            Return ".docx"
         End Function
         Friend Shared Function GetString204() As String
-            Return ""
+            Return "PresetFilter"
         End Function
         Friend Shared Function GetString205() As String
-            Return ""
+            Return "Options"
         End Function
         Friend Shared Function GetString206() As String
-            Return ""
+            Return "AddFolder"
         End Function
         Friend Shared Function GetString207() As String
-            Return ""
+            Return "AddFiles"
         End Function
         Friend Shared Function GetString208() As String
-            Return ""
+            Return "SaveList"
         End Function
         Friend Shared Function GetString209() As String
-            Return ""
+            Return "Run"
         End Function
         Friend Shared Function GetString210() As String
-            Return ""
+            Return "FilterByType"
         End Function
         Friend Shared Function GetString211() As String
-            Return ""
+            Return "FilterByName"
         End Function
         Friend Shared Function GetString212() As String
-            Return ""
+            Return "ResultsFilter"
         End Function
         Friend Shared Function GetString218() As String
-            Return ""
+            Return "No folder was chosen."
         End Function
         Friend Shared Function GetString222() As String
-            Return ""
+            Return "Adding files"
         End Function
         Friend Shared Function GetString223() As String
-            Return ""
+            Return "Choose the folder whose files you want to add."
         End Function
         Friend Shared Function GetString224() As String
-            Return ""
+            Return "Working..."
         End Function
         Friend Shared Function GetString225() As String
-            Return ""
+            Return ","
         End Function
         Friend Shared Function GetString227() As String
-            Return ""
+            Return "/"
         End Function
         Friend Shared Function GetString576() As String
-            Return ""
+            Return "Arial"
         End Function
         Friend Shared Function GetString578() As String
-            Return ""
+            Return "findText"
         End Function
         Friend Shared Function GetString579() As String
-            Return ""
+            Return "replaceText"
         End Function
         Friend Shared Function GetString580() As String
-            Return ""
+            Return "status"
         End Function
         Friend Shared Function GetString581() As String
-            Return ""
+            Return "findInHighlighted"
         End Function
         Friend Shared Function GetString582() As String
-            Return ""
+            Return "matchCase"
         End Function
         Friend Shared Function GetString583() As String
-            Return ""
+            Return "matchWhole"
         End Function
         Friend Shared Function GetString584() As String
-            Return ""
+            Return "wildcard"
         End Function
         Friend Shared Function GetString585() As String
-            Return ""
+            Return "findStrike"
         End Function
         Friend Shared Function GetString586() As String
-            Return ""
+            Return "findDoubleStrike"
         End Function
         Friend Shared Function GetString587() As String
-            Return ""
+            Return "findHidden"
         End Function
         Friend Shared Function GetString588() As String
-            Return ""
+            Return "findSmallCaps"
         End Function
         Friend Shared Function GetString589() As String
-            Return ""
+            Return "findAllCaps"
         End Function
         Friend Shared Function GetString590() As String
-            Return ""
+            Return "findSubscript"
         End Function
         Friend Shared Function GetString591() As String
-            Return ""
+            Return "findSuperscript"
         End Function
         Friend Shared Function GetString592() As String
-            Return ""
+            Return "findFontName"
         End Function
         Friend Shared Function GetString593() As String
-            Return ""
+            Return "findFontSize"
         End Function
         Friend Shared Function GetString594() As String
-            Return ""
+            Return "extra"
         End Function
         Friend Shared Function GetString595() As String
-            Return ""
+            Return "replaceDoubleStrike"
         End Function
         Friend Shared Function GetString596() As String
-            Return ""
+            Return "replaceSubs"
         End Function
         Friend Shared Function GetString597() As String
-            Return ""
+            Return "replaceSupers"
         End Function
         Friend Shared Function GetString598() As String
-            Return ""
+            Return "replaceSmall"
         End Function
         Friend Shared Function GetString599() As String
-            Return ""
+            Return "replaceAll"
         End Function
         Friend Shared Function GetString600() As String
-            Return ""
+            Return "replaceHidden"
         End Function
         Friend Shared Function GetString601() As String
-            Return ""
+            Return "replaceFontName"
         End Function
         Friend Shared Function GetString602() As String
-            Return ""
+            Return "replaceFontSize"
         End Function
         Friend Shared Function GetString603() As String
-            Return ""
+            Return "mainDocument"
         End Function
         Friend Shared Function GetString604() As String
-            Return ""
+            Return "headerFooter"
         End Function
         Friend Shared Function GetString605() As String
-            Return ""
+            Return "textFrame"
         End Function
         Friend Shared Function GetString606() As String
-            Return ""
+            Return "soundLikeEnglish"
         End Function
         Friend Shared Function GetString607() As String
-            Return ""
+            Return "allForm"
         End Function
         Friend Shared Function GetString608() As String
-            Return ""
+            Return "normalize"
         End Function
         Friend Shared Function GetString609() As String
-            Return ""
+            Return "findShadow"
         End Function
         Friend Shared Function GetString610() As String
-            Return ""
+            Return "findOutline"
         End Function
         Friend Shared Function GetString611() As String
-            Return ""
+            Return "findEmboss"
         End Function
         Friend Shared Function GetString612() As String
-            Return ""
+            Return "findEngrave"
         End Function
         Friend Shared Function GetString613() As String
-            Return ""
+            Return "replaceShadow"
         End Function
         Friend Shared Function GetString614() As String
-            Return ""
+            Return "replaceOutline"
         End Function
         Friend Shared Function GetString615() As String
-            Return ""
+            Return "replaceEmboss"
         End Function
         Friend Shared Function GetString616() As String
-            Return ""
+            Return "replaceEngrave"
         End Function
         Friend Shared Function GetString617() As String
-            Return ""
+            Return "transBG"
         End Function
         Friend Shared Function GetString618() As String
-            Return ""
+            Return "empty"
         End Function
         Friend Shared Function GetText729() As String
-            Return ""
+            Return "Value"
         End Function
         Friend Shared Function GetText730() As String
-            Return ""
+            Return "Visible"
         End Function
         Friend Shared Function GetText731() As String
-            Return ""
+            Return "Maximum"
         End Function
         Friend Shared Function GetText734() As String
-            Return ""
+            Return "Add"
         End Function
         Friend Shared Function GetText736() As String
-            Return ""
+            Return "Count"
         End Function
         Friend Shared Function GetText740() As String
-            Return ""
+            Return "Documents (*.doc;*.docx;*.rtf;*.txt)|*.doc;*.docx;*.rtf;*.txt|All files (*.*)|*.*"
         End Function
         Friend Shared Function GetText741() As String
-            Return ""
+            Return "Cancel"
         End Function
         Friend Shared Function GetText742() As String
-            Return ""
+            Return "Files: "
         End Function
         Friend Shared Function GetText743() As String
-            Return ""
+            Return "Listed "
         End Function
         Friend Shared Function GetText744() As String
-            Return ""
+            Return " files"
         End Function
         Friend Shared Function GetText745() As String
-            Return ""
+            Return "Files: "
         End Function
         Friend Shared Function GetText746() As String
-            Return ""
+            Return "The trial version lists at most five files. Activate the program to list more."
         End Function
         Friend Shared Function GetText747() As String
-            Return ""
+            Return "Adding: "
         End Function
         Friend Shared Function GetText748() As String
-            Return ""
+            Return "~$"
         End Function
         Friend Shared Function GetText749() As String
-            Return ""
+            Return ".do"
         End Function
         Friend Shared Function GetText750() As String
-            Return ""
+            Return ".rt"
         End Function
         Friend Shared Function GetText751() As String
-            Return ""
+            Return ".tx"
         End Function
         Friend Shared Function GetText752() As String
-            Return ""
+            Return "Adding a folder"
         End Function
         Friend Shared Function GetText753() As String
-            Return ""
+            Return ";"
         End Function
         Friend Shared Function GetText754() As String
-            Return ""
+            Return "That folder does not exist."
         End Function
         Friend Shared Function GetText755() As String
-            Return ""
+            Return "Removing: "
         End Function
         Friend Shared Function GetText756() As String
-            Return ""
+            Return "Spreadsheets (*.csv;*.txt;*.xls;*.xlsx)|*.csv;*.txt;*.xls;*.xlsx|All files (*.*)|*.*"
         End Function
         Friend Shared Function GetText757() As String
-            Return ""
+            Return "Text files (*.txt)|*.txt|All files (*.*)|*.*"
         End Function
         Friend Shared Function GetText758() As String
-            Return ""
+            Return "Importing "
         End Function
         Friend Shared Function GetText759() As String
-            Return ""
+            Return "Excel.Application"
         End Function
         Friend Shared Function GetText760() As String
-            Return ""
+            Return "Workbooks"
         End Function
         Friend Shared Function GetText761() As String
-            Return ""
+            Return "Open"
         End Function
         Friend Shared Function GetText762() As String
-            Return ""
+            Return "Filename"
         End Function
         Friend Shared Function GetText763() As String
-            Return ""
+            Return "Application"
         End Function
         Friend Shared Function GetText764() As String
-            Return ""
+            Return "ActiveSheet"
         End Function
         Friend Shared Function GetText765() As String
-            Return ""
+            Return "Rows"
         End Function
         Friend Shared Function GetText766() As String
-            Return ""
+            Return "Words: "
         End Function
         Friend Shared Function GetText767() As String
-            Return ""
+            Return "Cells"
         End Function
         Friend Shared Function GetText768() As String
-            Return ""
+            Return " of "
         End Function
         Friend Shared Function GetText769() As String
-            Return ""
+            Return "Round"
         End Function
         Friend Shared Function GetText770() As String
-            Return ""
+            Return "%"
         End Function
         Friend Shared Function GetText771() As String
-            Return ""
+            Return "Close"
         End Function
         Friend Shared Function GetText772() As String
-            Return ""
+            Return "Quit"
         End Function
         Friend Shared Function GetText773() As String
-            Return ""
+            Return "Done"
         End Function
         Friend Shared Function GetText774() As String
-            Return ""
+            Return "Color [Black]"
         End Function
         Friend Shared Function GetText775() As String
-            Return ""
+            Return "Color [Blue]"
         End Function
         Friend Shared Function GetText776() As String
-            Return ""
+            Return "Color [Lime]"
         End Function
         Friend Shared Function GetText777() As String
-            Return ""
+            Return "Color [Navy]"
         End Function
         Friend Shared Function GetText778() As String
-            Return ""
+            Return "Color [DarkRed]"
         End Function
         Friend Shared Function GetText779() As String
-            Return ""
+            Return "Color [Olive]"
         End Function
         Friend Shared Function GetText780() As String
-            Return ""
+            Return "Color [Silver]"
         End Function
         Friend Shared Function GetText781() As String
-            Return ""
+            Return "Color [Gray]"
         End Function
         Friend Shared Function GetText782() As String
-            Return ""
+            Return "Color [Green]"
         End Function
         Friend Shared Function GetText783() As String
-            Return ""
+            Return "Color [Fuchsia]"
         End Function
         Friend Shared Function GetText784() As String
-            Return ""
+            Return "Color [Red]"
         End Function
         Friend Shared Function GetText785() As String
-            Return ""
+            Return "Color [Teal]"
         End Function
         Friend Shared Function GetText786() As String
-            Return ""
+            Return "Color [Aqua]"
         End Function
         Friend Shared Function GetText787() As String
-            Return ""
+            Return "Color [Purple]"
         End Function
         Friend Shared Function GetText788() As String
-            Return ""
+            Return "Color [White]"
         End Function
         Friend Shared Function GetText789() As String
-            Return ""
+            Return "Color [Yellow]"
         End Function
         Friend Shared Function GetText790() As String
-            Return ""
+            Return "F5"
         End Function
         Friend Shared Function GetText791() As String
-            Return ""
+            Return "Run find and replace"
         End Function
         Friend Shared Function GetText792() As String
-            Return ""
+            Return "Cancel"
         End Function
         Friend Shared Function GetText793() As String
-            Return ""
+            Return "Creating the output folder..."
         End Function
         Friend Shared Function GetText794() As String
-            Return ""
+            Return "secret"
         End Function
         Friend Shared Function GetText795() As String
-            Return ""
+            Return "Opening..."
         End Function
         Friend Shared Function GetText796() As String
-            Return ""
+            Return "Processing: "
         End Function
         Friend Shared Function GetText797() As String
-            Return ""
+            Return "File: "
         End Function
         Friend Shared Function GetText798() As String
-            Return ""
+            Return " min "
         End Function
         Friend Shared Function GetText799() As String
-            Return ""
+            Return " s"
         End Function
         Friend Shared Function GetText800() As String
-            Return ""
+            Return "Done in "
         End Function
         Friend Shared Function GetText801() As String
-            Return ""
+            Return "Waiting"
         End Function
         Friend Shared Function GetText802() As String
-            Return ""
+            Return "Failed"
         End Function
         Friend Shared Function GetText803() As String
-            Return ""
+            Return "Word.Application"
         End Function
         Friend Shared Function GetText804() As String
             Return ""
         End Function
         Friend Shared Function GetText805() As String
-            Return ""
+            Return "Build"
         End Function
         Friend Shared Function GetText806() As String
             Return ""
@@ -412,562 +412,562 @@ Namespace Global.App.Strings
             Return ""
         End Function
         Friend Shared Function GetText808() As String
-            Return ""
+            Return "Word.Application"
         End Function
         Friend Shared Function GetText809() As String
-            Return ""
+            Return "This Word version cannot open .docx files."
         End Function
         Friend Shared Function GetText810() As String
-            Return ""
+            Return "Documents"
         End Function
         Friend Shared Function GetText820() As String
-            Return ""
+            Return "Format"
         End Function
         Friend Shared Function GetText823() As String
-            Return ""
+            Return "OpenNoRepairDialog"
         End Function
         Friend Shared Function GetText824() As String
-            Return ""
+            Return "password"
         End Function
         Friend Shared Function GetText825() As String
-            Return ""
+            Return "Password protected"
         End Function
         Friend Shared Function GetText826() As String
-            Return ""
+            Return "ActiveDocument"
         End Function
         Friend Shared Function GetText827() As String
-            Return ""
+            Return "ShowSpellingErrors"
         End Function
         Friend Shared Function GetText828() As String
-            Return ""
+            Return "ShowGrammaticalErrors"
         End Function
         Friend Shared Function GetText829() As String
-            Return ""
+            Return IO.Path.DirectorySeparatorChar.ToString()
         End Function
         Friend Shared Function GetText830() As String
-            Return ""
+            Return "_"
         End Function
         Friend Shared Function GetText831() As String
-            Return ""
+            Return "Saving..."
         End Function
         Friend Shared Function GetText832() As String
-            Return ""
+            Return "SaveAs"
         End Function
         Friend Shared Function GetText842() As String
-            Return ""
+            Return "ChangeFileOpenDirectory"
         End Function
         Friend Shared Function GetText843() As String
-            Return ""
+            Return "Clearing highlight..."
         End Function
         Friend Shared Function GetText844() As String
-            Return ""
+            Return "Select"
         End Function
         Friend Shared Function GetText845() As String
-            Return ""
+            Return "Selection"
         End Function
         Friend Shared Function GetText846() As String
-            Return ""
+            Return "Range"
         End Function
         Friend Shared Function GetText847() As String
-            Return ""
+            Return "HighlightColorIndex"
         End Function
         Friend Shared Function GetText848() As String
-            Return ""
+            Return "Save"
         End Function
         Friend Shared Function GetText849() As String
-            Return ""
+            Return "Saved"
         End Function
         Friend Shared Function GetText850() As String
-            Return ""
+            Return "Find"
         End Function
         Friend Shared Function GetText851() As String
-            Return ""
+            Return "ClearFormatting"
         End Function
         Friend Shared Function GetText852() As String
-            Return ""
+            Return "Replacement"
         End Function
         Friend Shared Function GetText853() As String
-            Return ""
+            Return "Finding: "
         End Function
         Friend Shared Function GetText854() As String
-            Return ""
+            Return "Font"
         End Function
         Friend Shared Function GetText855() As String
-            Return ""
+            Return "Bold"
         End Function
         Friend Shared Function GetText856() As String
-            Return ""
+            Return "Italic"
         End Function
         Friend Shared Function GetText857() As String
-            Return ""
+            Return "StrikeThrough"
         End Function
         Friend Shared Function GetText858() As String
-            Return ""
+            Return "Underline"
         End Function
         Friend Shared Function GetText859() As String
-            Return ""
+            Return "(font)"
         End Function
         Friend Shared Function GetText860() As String
-            Return ""
+            Return "Name"
         End Function
         Friend Shared Function GetText861() As String
-            Return ""
+            Return "(size)"
         End Function
         Friend Shared Function GetText862() As String
-            Return ""
+            Return "9"
         End Function
         Friend Shared Function GetText863() As String
-            Return ""
+            Return "Size"
         End Function
         Friend Shared Function GetText864() As String
-            Return ""
+            Return "Black"
         End Function
         Friend Shared Function GetText865() As String
-            Return ""
+            Return "0"
         End Function
         Friend Shared Function GetText866() As String
-            Return ""
+            Return "Color"
         End Function
         Friend Shared Function GetText867() As String
-            Return ""
+            Return "DoubleStrikeThrough"
         End Function
         Friend Shared Function GetText868() As String
-            Return ""
+            Return "Hidden"
         End Function
         Friend Shared Function GetText869() As String
-            Return ""
+            Return "SmallCaps"
         End Function
         Friend Shared Function GetText870() As String
-            Return ""
+            Return "AllCaps"
         End Function
         Friend Shared Function GetText871() As String
-            Return ""
+            Return "Subscript"
         End Function
         Friend Shared Function GetText872() As String
-            Return ""
+            Return "Superscript"
         End Function
         Friend Shared Function GetText873() As String
-            Return ""
+            Return "Shadow"
         End Function
         Friend Shared Function GetText874() As String
-            Return ""
+            Return "Outline"
         End Function
         Friend Shared Function GetText875() As String
-            Return ""
+            Return "Emboss"
         End Function
         Friend Shared Function GetText876() As String
-            Return ""
+            Return "Engrave"
         End Function
         Friend Shared Function GetText877() As String
-            Return ""
+            Return "Highlight"
         End Function
         Friend Shared Function GetText878() As String
-            Return ""
+            Return "MatchWholeWord"
         End Function
         Friend Shared Function GetText879() As String
-            Return ""
+            Return "MatchWildcards"
         End Function
         Friend Shared Function GetText880() As String
-            Return ""
+            Return "MatchSoundsLike"
         End Function
         Friend Shared Function GetText881() As String
-            Return ""
+            Return "MatchAllWordForms"
         End Function
         Friend Shared Function GetText882() As String
-            Return ""
+            Return "Text"
         End Function
         Friend Shared Function GetText883() As String
-            Return ""
+            Return "Forward"
         End Function
         Friend Shared Function GetText884() As String
-            Return ""
+            Return "Wrap"
         End Function
         Friend Shared Function GetText885() As String
-            Return ""
+            Return "Execute"
         End Function
         Friend Shared Function GetText886() As String
-            Return ""
+            Return "Found"
         End Function
         Friend Shared Function GetText887() As String
-            Return ""
+            Return "Replacing: "
         End Function
         Friend Shared Function GetText888() As String
-            Return ""
+            Return " with "
         End Function
         Friend Shared Function GetText889() As String
-            Return ""
+            Return "True"
         End Function
         Friend Shared Function GetText890() As String
-            Return ""
+            Return "Options"
         End Function
         Friend Shared Function GetText891() As String
-            Return ""
+            Return "DefaultHighlightColorIndex"
         End Function
         Friend Shared Function GetText892() As String
-            Return ""
+            Return "GoTo"
         End Function
         Friend Shared Function GetText893() As String
-            Return ""
+            Return "1"
         End Function
         Friend Shared Function GetText894() As String
-            Return ""
+            Return "What"
         End Function
         Friend Shared Function GetText895() As String
-            Return ""
+            Return "Which"
         End Function
         Friend Shared Function GetText896() As String
-            Return ""
+            Return "Replace"
         End Function
         Friend Shared Function GetText897() As String
-            Return ""
+            Return "Collapse"
         End Function
         Friend Shared Function GetText898() As String
-            Return ""
+            Return "ActiveWindow"
         End Function
         Friend Shared Function GetText899() As String
-            Return ""
+            Return "ActivePane"
         End Function
         Friend Shared Function GetText900() As String
-            Return ""
+            Return "View"
         End Function
         Friend Shared Function GetText901() As String
-            Return ""
+            Return "Type"
         End Function
         Friend Shared Function GetText902() As String
-            Return ""
+            Return "SeekView"
         End Function
         Friend Shared Function GetText903() As String
-            Return ""
+            Return "Shapes"
         End Function
         Friend Shared Function GetText904() As String
-            Return ""
+            Return "HasText"
         End Function
         Friend Shared Function GetText905() As String
-            Return ""
+            Return "TextRange"
         End Function
         Friend Shared Function GetText906() As String
-            Return ""
+            Return "Not found"
         End Function
         Friend Shared Function GetText907() As String
-            Return ""
+            Return "True"
         End Function
         Friend Shared Function GetText908() As String
-            Return ""
+            Return "Removed"
         End Function
         Friend Shared Function GetText909() As String
-            Return ""
+            Return "Found"
         End Function
         Friend Shared Function GetText910() As String
-            Return ""
+            Return "Found"
         End Function
         Friend Shared Function GetText911() As String
-            Return ""
+            Return "Replaced"
         End Function
         Friend Shared Function GetText912() As String
-            Return ""
+            Return "Error"
         End Function
         Friend Shared Function GetText913() As String
-            Return ""
+            Return "There are no files to process. Add some files first."
         End Function
         Friend Shared Function GetText914() As String
-            Return ""
+            Return "-"
         End Function
         Friend Shared Function GetText915() As String
-            Return ""
+            Return ":"
         End Function
         Friend Shared Function GetText916() As String
-            Return ""
+            Return "No suffix is set, so the original files will be overwritten. Do you want to go on?"
         End Function
         Friend Shared Function GetText917() As String
-            Return ""
+            Return "Overwrite original files"
         End Function
         Friend Shared Function GetText918() As String
-            Return ""
+            Return "^p"
         End Function
         Friend Shared Function GetText919() As String
-            Return ""
+            Return "^t"
         End Function
         Friend Shared Function GetText920() As String
-            Return ""
+            Return "^#"
         End Function
         Friend Shared Function GetText921() As String
-            Return ""
+            Return "^$"
         End Function
         Friend Shared Function GetText922() As String
-            Return ""
+            Return "^?"
         End Function
         Friend Shared Function GetText923() As String
-            Return ""
+            Return "^^"
         End Function
         Friend Shared Function GetText924() As String
-            Return ""
+            Return "^%"
         End Function
         Friend Shared Function GetText925() As String
-            Return ""
+            Return "^v"
         End Function
         Friend Shared Function GetText926() As String
-            Return ""
+            Return "^n"
         End Function
         Friend Shared Function GetText927() As String
-            Return ""
+            Return "^+"
         End Function
         Friend Shared Function GetText928() As String
-            Return ""
+            Return "^="
         End Function
         Friend Shared Function GetText929() As String
-            Return ""
+            Return "^e"
         End Function
         Friend Shared Function GetText930() As String
-            Return ""
+            Return "^d"
         End Function
         Friend Shared Function GetText931() As String
-            Return ""
+            Return "^f"
         End Function
         Friend Shared Function GetText932() As String
-            Return ""
+            Return "^g"
         End Function
         Friend Shared Function GetText933() As String
-            Return ""
+            Return "^l"
         End Function
         Friend Shared Function GetText934() As String
-            Return ""
+            Return "^m"
         End Function
         Friend Shared Function GetText935() As String
-            Return ""
+            Return "^~"
         End Function
         Friend Shared Function GetText936() As String
-            Return ""
+            Return "^s"
         End Function
         Friend Shared Function GetText937() As String
-            Return ""
+            Return "^-"
         End Function
         Friend Shared Function GetText938() As String
-            Return ""
+            Return "^b"
         End Function
         Friend Shared Function GetText939() As String
-            Return ""
+            Return "^w"
         End Function
         Friend Shared Function GetText940() As String
-            Return ""
+            Return "^0169"
         End Function
         Friend Shared Function GetText941() As String
-            Return ""
+            Return "^0174"
         End Function
         Friend Shared Function GetText942() As String
-            Return ""
+            Return "^0153"
         End Function
         Friend Shared Function GetText943() As String
-            Return ""
+            Return "^0167"
         End Function
         Friend Shared Function GetText944() As String
-            Return ""
+            Return "^c"
         End Function
         Friend Shared Function GetText945() As String
-            Return ""
+            Return "^&"
         End Function
         Friend Shared Function GetText946() As String
-            Return ""
+            Return "Do you want to exit the program?"
         End Function
         Friend Shared Function GetText947() As String
-            Return ""
+            Return "Exit"
         End Function
         Friend Shared Function GetText948() As String
-            Return ""
+            Return "There are no results to show yet."
         End Function
         Friend Shared Function GetText949() As String
-            Return ""
+            Return "Do you want to close the program?"
         End Function
         Friend Shared Function GetText950() As String
-            Return ""
+            Return "Found text will be removed, so the replace text is cleared and turned off."
         End Function
         Friend Shared Function GetText951() As String
-            Return ""
+            Return "The file list is empty. Add some files first."
         End Function
         Friend Shared Function GetText952() As String
-            Return ""
+            Return "Select one or more files in the list first."
         End Function
         Friend Shared Function GetText953() As String
-            Return ""
+            Return "Remove all files from the list?"
         End Function
         Friend Shared Function GetText954() As String
-            Return ""
+            Return "Clear the list"
         End Function
         Friend Shared Function GetText955() As String
-            Return ""
+            Return "The file list is already empty."
         End Function
         Friend Shared Function GetText956() As String
-            Return ""
+            Return "Clear all find formatting?"
         End Function
         Friend Shared Function GetText957() As String
-            Return ""
+            Return "Find formatting"
         End Function
         Friend Shared Function GetText958() As String
-            Return ""
+            Return "Clear all replace formatting?"
         End Function
         Friend Shared Function GetText959() As String
-            Return ""
+            Return "Replace formatting"
         End Function
         Friend Shared Function GetText960() As String
-            Return ""
+            Return ", "
         End Function
         Friend Shared Function GetText961() As String
-            Return ""
+            Return "Matched: "
         End Function
         Friend Shared Function GetText962() As String
-            Return ""
+            Return "No files have been listed yet. Add some files first."
         End Function
         Friend Shared Function GetText963() As String
-            Return ""
+            Return "No files match, so the list is left as it was."
         End Function
         Friend Shared Function GetText964() As String
-            Return ""
+            Return "#"
         End Function
         Friend Shared Function GetText965() As String
-            Return ""
+            Return "The replace text is turned off while found text is set to be removed."
         End Function
         Friend Shared Function GetText966() As String
-            Return ""
+            Return "findInHighlighted"
         End Function
         Friend Shared Function GetText967() As String
-            Return ""
+            Return "Type the text to find first."
         End Function
         Friend Shared Function GetText968() As String
-            Return ""
+            Return "There are no rows to save."
         End Function
         Friend Shared Function GetText969() As String
-            Return ""
+            Return "Word lists (*.frl)|*.frl|All files (*.*)|*.*"
         End Function
         Friend Shared Function GetText970() As String
-            Return ""
+            Return "|"
         End Function
         Friend Shared Function GetText971() As String
-            Return ""
+            Return "Saved"
         End Function
         Friend Shared Function GetText972() As String
-            Return ""
+            Return ControlChars.Lf
         End Function
         Friend Shared Function GetText973() As String
-            Return ""
+            Return "Word lists (*.frl)|*.frl|All files (*.*)|*.*"
         End Function
         Friend Shared Function GetText974() As String
-            Return ""
+            Return "0"
         End Function
         Friend Shared Function GetText1012() As String
-            Return ""
+            Return "Software"
         End Function
         Friend Shared Function GetText1173() As String
-            Return ""
+            Return " "
         End Function
         Friend Shared Function GetText1174() As String
-            Return ""
+            Return "A"
         End Function
         Friend Shared Function GetText1175() As String
-            Return ""
+            Return "3"
         End Function
         Friend Shared Function GetText1176() As String
-            Return ""
+            Return "C"
         End Function
         Friend Shared Function GetText1177() As String
-            Return ""
+            Return "7"
         End Function
         Friend Shared Function GetText1178() As String
-            Return ""
+            Return "E"
         End Function
         Friend Shared Function GetText1179() As String
-            Return ""
+            Return "2"
         End Function
         Friend Shared Function GetText1180() As String
-            Return ""
+            Return "B"
         End Function
         Friend Shared Function GetText1181() As String
-            Return ""
+            Return "5"
         End Function
         Friend Shared Function GetText1182() As String
-            Return ""
+            Return "D"
         End Function
         Friend Shared Function GetText1183() As String
-            Return ""
+            Return "F"
         End Function
         Friend Shared Function GetText1184() As String
-            Return ""
+            Return "4"
         End Function
         Friend Shared Function GetText1185() As String
-            Return ""
+            Return "8"
         End Function
         Friend Shared Function GetText1186() As String
-            Return ""
+            Return "6"
         End Function
         Friend Shared Function GetText1187() As String
-            Return ""
+            Return "00"
         End Function
         Friend Shared Function GetText1188() As String
-            Return ""
+            Return "\\.\PhysicalDrive"
         End Function
         Friend Shared Function GetText1189() As String
-            Return ""
+            Return "SELECT MACAddress FROM Win32_NetworkAdapter WHERE MACAddress IS NOT NULL"
         End Function
         Friend Shared Function GetText1190() As String
-            Return ""
+            Return "MACAddress"
         End Function
         Friend Shared Function GetText1191() As String
-            Return ""
+            Return "Win32_Processor"
         End Function
         Friend Shared Function GetText1192() As String
-            Return ""
+            Return "CpuStatus"
         End Function
         Friend Shared Function GetText1193() As String
-            Return ""
+            Return "ProcessorId"
         End Function
         Friend Shared Function GetText1194() As String
-            Return ""
+            Return "http://"
         End Function
         Friend Shared Function GetText1195() As String
-            Return ""
+            Return "/api/"
         End Function
         Friend Shared Function GetText1196() As String
-            Return ""
+            Return "Accept"
         End Function
         Friend Shared Function GetText1197() As String
-            Return ""
+            Return "application/json"
         End Function
         Friend Shared Function GetText1198() As String
-            Return ""
+            Return "X-Api-Key"
         End Function
         Friend Shared Function GetText1199() As String
-            Return ""
+            Return "application/json"
         End Function
         Friend Shared Function GetText1201() As String
-            Return ""
+            Return "{"
         End Function
         Friend Shared Function GetText1202() As String
-            Return ""
+            Return "Status"
         End Function
         Friend Shared Function GetText1203() As String
-            Return ""
+            Return "Error"
         End Function
         Friend Shared Function GetText1204() As String
-            Return ""
+            Return "Data"
         End Function
         Friend Shared Function GetText1205() As String
-            Return ""
+            Return "}"
         End Function
         Friend Shared Function GetText1206() As String
-            Return ""
+            Return "UNKNOWN"
         End Function
         Friend Shared Function GetText1207() As String
-            Return ""
+            Return "LicenseKey"
         End Function
         Friend Shared Function GetText1208() As String
-            Return ""
+            Return "MacId"
         End Function
         Friend Shared Function GetText1209() As String
-            Return ""
+            Return "ProcId"
         End Function
         Friend Shared Function GetText1210() As String
-            Return ""
+            Return "DiskId"
         End Function
         Friend Shared Function GetText1211() As String
-            Return ""
+            Return "Software"
         End Function
 
     End Class
