@@ -206,7 +206,7 @@ Partial Public Class FindReplaceForm
 
             BufferRichTextBox.Text = builder.ToString
             BufferRichTextBox.Update()
-            ' The import loads with the same UnicodePlainText stream type, so both must change
+            ' UnicodePlainText writes UTF-16 text, which the import reads back, so both must change
             ' together.
             BufferRichTextBox.SaveFile(_footerText, RichTextBoxStreamType.UnicodePlainText)
             Application.DoEvents()
@@ -242,7 +242,7 @@ Partial Public Class FindReplaceForm
                 Me.Update()
                 Application.DoEvents()
                 BufferRichTextBox.Text = StringTable.GetString31()
-                BufferRichTextBox.LoadFile(OpenFileDialog.FileName, RichTextBoxStreamType.UnicodePlainText)
+                BufferRichTextBox.Text = IO.File.ReadAllText(OpenFileDialog.FileName, Encoding.Unicode)
 
                 Dim content As String = BufferRichTextBox.Text
                 Dim separators() As String = {StringTable.GetText972()}

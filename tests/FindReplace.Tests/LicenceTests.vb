@@ -47,10 +47,15 @@ Public Class LicenceTests
                    ' Nothing listens at this address, so a request would come back as PostJson's error.
                    FindReplace.AppState.aik = "localhost:1"
                    Using answer As New ModalAnswer(DialogResult.OK), dialog As New FindReplace.VerificationForm
-                       Dim first = dialog.Activate("", "ABCD-1234")
-                       Dim second = dialog.Activate("user@example.org", "")
+                       dialog.Show()
+                       dialog.EmailTextBox.Text = ""
+                       dialog.KeyTextBox.Text = "ABCD-1234"
+                       dialog.ActivateButton.PerformClick()
+                       dialog.EmailTextBox.Text = "user@example.org"
+                       dialog.KeyTextBox.Text = ""
+                       dialog.ActivateButton.PerformClick()
                        Assert.Equal(2, answer.Count)
-                       Assert.DoesNotContain("Exception", first & second)
+                       Assert.DoesNotContain("Exception", dialog.AnswerLabel.Text)
                    End Using
                    Assert.False(FindReplace.AppState.LicenseDisabled)
                End Sub)

@@ -2,12 +2,11 @@ Imports App.Strings
 
 Public Class MainWindowTests
 
-    Private Shared Function AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String) As DataGridViewRow
+    Private Shared Sub AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String)
         form.FindWordTextBox.Text = find
         form.ReplaceWordTextBox.Text = replace
         form.btnAddSet.PerformClick()
-        Return form.FindReplaceGrid.Rows(form.FindReplaceGrid.Rows.Count - 1)
-    End Function
+    End Sub
 
     <Fact>
     Public Sub AddingAPairWritesItsOptionsAndFormatsIntoTheRow()
@@ -21,7 +20,8 @@ Public Class MainWindowTests
                    form.ReplaceItalicCheck.Checked = True
                    form.StrikeCheckBox.Checked = True
                    form.SubCheckBox.Checked = True
-                   Dim row = AddPair(form, "cat", "dog")
+                   AddPair(form, "cat", "dog")
+                   Dim row = form.FindReplaceGrid.Rows(0)
                    Assert.Equal(1, form.FindReplaceGrid.Rows.Count)
                    Assert.Equal("cat", row.Cells(StringTable.GetString578()).Value)
                    Assert.Equal("dog", row.Cells(StringTable.GetString579()).Value)

@@ -47,8 +47,8 @@ Public Class RunTests
                    ' The grid's status cells hold the outcome for the last file; the results log keeps each file's.
                    Assert.Equal(StringTable.GetText906(), form.FindReplaceGrid.Rows(2).Cells(StringTable.GetString580()).Value)
                    Assert.Equal(2, form.ResultsList.Items.Count)
-                   form.ResultsList.Items(0).Selected = True
-                   Application.DoEvents()
+                   form.LogFileButton.PerformClick()
+                   Assert.True(form.LogPanel.Visible)
                    Assert.Equal({StringTable.GetText911(), StringTable.GetText911(), StringTable.GetText906()},
                                 form.StatusLogGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
                    Assert.NotEqual(StringTable.GetString31(), form.FilesList.Items(0).SubItems(2).Text)
