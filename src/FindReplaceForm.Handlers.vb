@@ -41,6 +41,8 @@
 ' - SelectModeAndShow, SelectBoldModeAndShow: they open ProcessingDialog in mode GetString204
 '   with a radio preset. The layout has no control for that mode. The filter drop-down's three
 '   items are taken by RunFirstAction, RunSecondAction and LoadAllFiles.
+' - OpenHomePage, OpenHomePage2: AppState.HomePageUrl holds no address (none is known), and
+'   Process.Start of an empty name throws; the home-page item and button are left out of the window.
 '
 ' Not wired here: the dialogs developer adds Handles clauses for LoadWordsButton.Click,
 ' mnuImportWordsF.Click, mnuImportWordsR.Click, RemoveSelectedButton.Click and mnuActivate.Click.
@@ -79,14 +81,12 @@ Partial Public Class FindReplaceForm
         AddHandler ToolStripMenuItem3.Click, AddressOf ShowOptionsDialog
 
         ' ---- Help menu -----------------------------------------------------------------------
-        AddHandler AboutToolStripMenuItem.Click, AddressOf OpenHomePage
 
         ' ---- MainToolStrip3 ------------------------------------------------------------------
         AddHandler StartButton.Click, AddressOf ShowEditDialogForItems
         AddHandler OptionsButton.Click, AddressOf ShowOptionsDialog
         AddHandler LogFileButton.Click, AddressOf ShowFirstMatchPanel
         AddHandler OpenTargetButton.Click, AddressOf OpenBackupFolder
-        AddHandler HelpButton.Click, AddressOf OpenHomePage2
         AddHandler QuitButton.Click, AddressOf CloseForm
 
         ' ---- MainToolStrip2 and the file list ------------------------------------------------

@@ -1017,7 +1017,7 @@ Partial Public Class FindReplaceForm
         '
         ' helpMenuItem
         '
-        Me.helpMenuItem.DropDownItems.AddRange(New ToolStripItem() {Me.mnuActivate, Me.ToolStripSeparator2, Me.AboutToolStripMenuItem})
+        Me.helpMenuItem.DropDownItems.AddRange(New ToolStripItem() {Me.mnuActivate})
         Me.helpMenuItem.Text = "&Help"
         Me.mnuActivate.Text = "Activate..."
         Me.AboutToolStripMenuItem.Text = "Home page"
@@ -1026,7 +1026,7 @@ Partial Public Class FindReplaceForm
         '
         Me.MainToolStrip3.Dock = DockStyle.Top
         Me.MainToolStrip3.GripStyle = ToolStripGripStyle.Hidden
-        Me.MainToolStrip3.Items.AddRange(New ToolStripItem() {Me.StartButton, Me.OptionsButton, Me.LogFileButton, Me.OpenTargetSeparator, Me.OpenTargetButton, Me.HelpSeparator, Me.HelpButton, Me.QuitButton})
+        Me.MainToolStrip3.Items.AddRange(New ToolStripItem() {Me.StartButton, Me.OptionsButton, Me.LogFileButton, Me.OpenTargetSeparator, Me.OpenTargetButton, Me.HelpSeparator, Me.QuitButton})
         Me.MainToolStrip3.Location = New Point(0, 24)
         Me.MainToolStrip3.Size = New Size(984, 25)
         Me.MainToolStrip3.TabIndex = 1
@@ -2282,7 +2282,7 @@ Partial Public Class FindReplaceForm
         Me.ToolStrip3.GripStyle = ToolStripGripStyle.Hidden
         Me.ToolStrip3.CanOverflow = False
         Me.ToolStrip3.Margin = New Padding(0)
-        Me.ToolStrip3.Items.AddRange(New ToolStripItem() {Me.CmbEditText, Me.BtnUpdateText, Me.ToolStripSeparator6, Me.BtnCancelBar})
+        Me.ToolStrip3.Items.AddRange(New ToolStripItem() {Me.CmbEditText, Me.BtnUpdateText})
         Me.CmbEditText.AutoSize = False
         Me.CmbEditText.Size = New Size(110, 23)
         Me.CmbEditText.ToolTipText = "Cell text"

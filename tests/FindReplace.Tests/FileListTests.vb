@@ -86,6 +86,7 @@ Public Class FileListTests
                    Dim label As New Label
                    form.LoadMatchingFiles(label, ".txt" & StringTable.GetString227() & ".rtf" & StringTable.GetString227())
                    Assert.Equal({"2024.rtf", "notes.txt"}, Listed(form.FilesList))
+                   Assert.Equal("/tmp/notes.txt", form.FilesList.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "notes.txt").SubItems(1).Text)
                    form.ApplySearchFilter(label, True, False, "rep")
                    Assert.Equal({"report1.docx"}, Listed(form.FilesList))
                    form.ApplySearchFilter(label, False, False, "rep")
