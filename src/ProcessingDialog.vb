@@ -212,19 +212,10 @@ Public Class ProcessingDialog
         Select Case _mode
             Case FilterMode.ByExtensions
                 Dim list As String = ChosenExtensions()
-                If list.Length = 0 Then
-                    MsgBox("Choose at least one extension.", MsgBoxStyle.Exclamation)
-                    Return
-                End If
                 RunFilter(Sub() FindReplaceForm.LoadMatchingFiles(ProgressLabel, list))
 
             Case FilterMode.ByName
                 Dim term As String = TermTextBox.Text
-                If (BoldButton.Checked OrElse UnderlineButton.Checked) AndAlso term.Length = 0 Then
-                    MsgBox("Type the text to look for in the names.", MsgBoxStyle.Exclamation)
-                    TermTextBox.Focus()
-                    Return
-                End If
                 If BoldButton.Checked Then
                     RunFilter(Sub() FindReplaceForm.ApplySearchFilter(ProgressLabel, True, False, term))
                 ElseIf UnderlineButton.Checked Then
@@ -237,13 +228,6 @@ Public Class ProcessingDialog
 
             Case FilterMode.ByOneExtension
                 Dim extension As String = ExtensionTextBox.Text.Trim()
-                If extension.Length = 0 Then
-                    MsgBox("Type the extension, as .docx.", MsgBoxStyle.Exclamation)
-                    ExtensionTextBox.Focus()
-                    Return
-                End If
-                ' Path.GetExtension, which the filter compares with, keeps the dot.
-                If Not extension.StartsWith(".") Then extension = "." & extension
                 RunFilter(Sub() FindReplaceForm.FilterItemsByExtension(extension, ProgressLabel))
         End Select
     End Sub
@@ -281,14 +265,6 @@ Public Class ProcessingDialog
             Me.Close()
         End If
     End Sub
-
-    Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
-        If keyData = Keys.Escape Then
-            If CancelFilterButton.Enabled Then CancelFilterButton_Click(CancelFilterButton, EventArgs.Empty)
-            Return True
-        End If
-        Return MyBase.ProcessDialogKey(keyData)
-    End Function
 
 #End Region
 

@@ -530,14 +530,6 @@ Public Class ProgressForm
         End If
     End Sub
 
-    Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
-        If keyData = Keys.Escape Then
-            If CancelLabel.Enabled Then CancelLabel_Click(CancelLabel, EventArgs.Empty)
-            Return True
-        End If
-        Return MyBase.ProcessDialogKey(keyData)
-    End Function
-
     Private Sub OptionsOkButton_Click(sender As Object, e As EventArgs) Handles OptionsOkButton.Click
         Me.Close()
     End Sub
