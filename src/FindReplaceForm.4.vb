@@ -283,7 +283,7 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub GridDown_Click(sender As Object, e As EventArgs)
-        CtxReplaceSpecial.Show(BtnSpecialF, 0, BtnSpecialF.Height + 1)
+        CtxReplaceSpecial.Show(btnSpecialR, 0, btnSpecialR.Height + 1)
     End Sub
 
     Private Sub cmAddF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
