@@ -2,12 +2,6 @@ Imports App.Strings
 
 Public Class MainWindowTests
 
-    Private Shared Sub AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String)
-        form.FindWordTextBox.Text = find
-        form.ReplaceWordTextBox.Text = replace
-        form.btnAddSet.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub AddingAPairWritesItsOptionsAndFormatsIntoTheRow()
         Ui.Run(Sub()
@@ -20,7 +14,7 @@ Public Class MainWindowTests
                    form.ReplaceItalicCheck.Checked = True
                    form.StrikeCheckBox.Checked = True
                    form.SubCheckBox.Checked = True
-                   AddPair(form, "cat", "dog")
+                   Ui.AddPair(form, "cat", "dog")
                    Dim row = form.FindReplaceGrid.Rows(0)
                    Assert.Equal(1, form.FindReplaceGrid.Rows.Count)
                    Assert.Equal("cat", row.Cells(StringTable.GetString578()).Value)
@@ -45,7 +39,7 @@ Public Class MainWindowTests
                    Dim form = Ui.NewMainForm()
                    form.Show()
                    Using answer As New ModalAnswer(DialogResult.OK)
-                       AddPair(form, "   ", "dog")
+                       Ui.AddPair(form, "   ", "dog")
                        Assert.Equal(1, answer.Count)
                    End Using
                    Assert.Equal(0, form.FindReplaceGrid.Rows.Count)
@@ -91,8 +85,8 @@ Public Class MainWindowTests
         Ui.Run(Sub()
                    Dim form = Ui.NewMainForm()
                    form.Show()
-                   AddPair(form, "one", "1")
-                   AddPair(form, "two", "2")
+                   Ui.AddPair(form, "one", "1")
+                   Ui.AddPair(form, "two", "2")
                    Dim grid = form.FindReplaceGrid
                    grid.CurrentCell = grid.Rows(1).Cells(0)
                    ' As a click on that cell does.

@@ -6,9 +6,7 @@ Public Class RunTests
     Private Shared Sub AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String, ByVal matchCase As Boolean, ByVal wholeWord As Boolean)
         form.ChkOneMC.Checked = matchCase
         form.ChkOneMW.Checked = wholeWord
-        form.FindWordTextBox.Text = find
-        form.ReplaceWordTextBox.Text = replace
-        form.btnAddSet.PerformClick()
+        Ui.AddPair(form, find, replace)
     End Sub
 
     Private Shared Function Run(ByVal suffix As String, ByVal outputFolder As String, ParamArray files As String()) As FindReplace.FindReplaceForm

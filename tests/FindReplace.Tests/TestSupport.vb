@@ -52,6 +52,13 @@ Friend Module Ui
         FindReplace.LicenseManager.LoadLicense()
         Return FindReplace.My.MyProject.Forms.FindReplaceForm
     End Function
+
+    ''' <summary>Types a pair into the find and replace boxes and clicks Add, as a user does.</summary>
+    Friend Sub AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String)
+        form.FindWordTextBox.Text = find
+        form.ReplaceWordTextBox.Text = replace
+        form.btnAddSet.PerformClick()
+    End Sub
 End Module
 
 ''' <summary>

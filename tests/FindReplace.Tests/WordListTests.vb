@@ -9,12 +9,6 @@ Public Class WordListTests
         Return file
     End Function
 
-    Private Shared Sub AddPair(ByVal form As FindReplace.FindReplaceForm, ByVal find As String, ByVal replace As String)
-        form.FindWordTextBox.Text = find
-        form.ReplaceWordTextBox.Text = replace
-        form.btnAddSet.PerformClick()
-    End Sub
-
     Private Shared Sub Import(ByVal form As FindReplace.FindReplaceForm, ByVal file As String, ByVal textOnly As Boolean)
         Using answer As New ModalAnswer(DialogResult.OK)
             answer.PickFile(form.OpenFileDialog, file)
@@ -31,14 +25,14 @@ Public Class WordListTests
                    form.FindUnderlineCheck.Checked = True
                    form.ChkOneMW.Checked = True
                    form.txtFColor.SelectedColor = Color.Red
-                   AddPair(form, "cat", "dog")
+                   Ui.AddPair(form, "cat", "dog")
                    form.FindBoldCheck.Checked = False
                    form.FindUnderlineCheck.Checked = False
                    form.ChkOneMW.Checked = False
                    form.ReplaceItalicCheck.Checked = True
                    form.StrikeCheckBox.Checked = True
                    form.HalfAndFullCheck.Checked = True
-                   AddPair(form, "sun", "moon")
+                   Ui.AddPair(form, "sun", "moon")
                    Dim saved = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(
                        Function(r) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
                                                r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value)).ToArray()
