@@ -295,7 +295,7 @@ Partial Public Class FindReplaceForm
 
         ' The split is on "|", so the separator from GetText970 used when saving has to produce
         ' the same character.
-        Dim values() As Object = rowText.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim values() As Object = rowText.Split({"|"c}, StringSplitOptions.None)
         Dim cellIndex As Integer
 
         ' textOnly keeps only the two texts (fields 0 and 9) and gives both cells the default

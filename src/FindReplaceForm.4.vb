@@ -373,7 +373,10 @@ Partial Public Class FindReplaceForm
                     CallByName(objBook, StringTable.GetText771(), CallType.Method, False)
                     objBook = Nothing
                     CallByName(objExcel, StringTable.GetText772(), CallType.Method)
-                    Marshal.ReleaseComObject(objExcel)
+                    Try
+                        Marshal.ReleaseComObject(objExcel)
+                    Catch ex As Exception
+                    End Try
                     objExcel = Nothing
                     GC.Collect()
                     GC.WaitForPendingFinalizers()

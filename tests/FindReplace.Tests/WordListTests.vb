@@ -25,7 +25,11 @@ Public Class WordListTests
                    form.FindUnderlineCheck.Checked = True
                    form.ChkOneMW.Checked = True
                    form.txtFColor.SelectedColor = Color.Red
-                   Ui.AddPair(form, "cat", "dog")
+                   Using answer As New ModalAnswer(DialogResult.OK)
+                       form.EmptyCheckBox.Checked = True
+                   End Using
+                   Ui.AddPair(form, "cat", "")
+                   form.EmptyCheckBox.Checked = False
                    form.FindBoldCheck.Checked = False
                    form.FindUnderlineCheck.Checked = False
                    form.ChkOneMW.Checked = False
@@ -33,9 +37,9 @@ Public Class WordListTests
                    form.StrikeCheckBox.Checked = True
                    form.HalfAndFullCheck.Checked = True
                    Ui.AddPair(form, "sun", "moon")
-                   Dim saved = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(
-                       Function(r) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
-                                               r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value)).ToArray()
+                   Dim describe = Function(r As DataGridViewRow) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
+                                               r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value, r.Cells(StringTable.GetString618()).Value)
+                   Dim saved = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(describe).ToArray()
 
                    Dim file = TempFile(".frl")
                    GetType(FindReplace.FindReplaceForm).GetField("_footerText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, file)
@@ -45,10 +49,9 @@ Public Class WordListTests
                    form.FindReplaceGrid.Rows.Clear()
                    u.DialogProvider.ProgressForm.AppendCheckBox.Checked = False
                    Import(form, file, False)
-                   Dim loaded = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(
-                       Function(r) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
-                                               r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value)).ToArray()
+                   Dim loaded = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(describe).ToArray()
                    Assert.Equal(saved, loaded)
+                   Assert.StartsWith("cat;;", loaded(0))
 
                    u.DialogProvider.ProgressForm.AppendCheckBox.Checked = True
                    Import(form, file, True)
@@ -81,6 +84,7 @@ Public Class WordListTests
                    Using answer As New ModalAnswer(DialogResult.OK)
                        answer.PickFile(form.OpenFileDialog, TempFile(".csv", "colour,color" & vbLf & "grey" & vbTab & "gray" & vbLf))
                        form.RLItems(New Label)
+                       Assert.Equal(0, answer.Count)
                    End Using
                    Assert.Equal({"colour>color", "grey>gray"}, form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & ">" & r.Cells(1).Value).ToArray())
                End Sub)
