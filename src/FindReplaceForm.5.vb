@@ -347,6 +347,7 @@ Partial Public Class FindReplaceForm
         ReleaseComObjectSafely()
 
         StartButton.Enabled = True
+        OptionsButton.Enabled = True
         StatusLabel.Text = StringTable.GetString31()
     End Sub
 

@@ -338,6 +338,17 @@ Partial Public Class FindReplaceForm
     ''' <summary>
     ''' Items are appended without clearing target first, so every caller clears target beforehand.
     ''' </summary>
+    ''' <summary>
+    ''' A new item with the texts, colours and image of item. Under Mono a Clone() keeps the
+    ''' sub-item positions of its source, so its full path would be drawn on the source's row.
+    ''' </summary>
+    Private Function CopyOfItem(item As ListViewItem) As ListViewItem
+        Dim copy As New ListViewItem(item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(
+            Function(s) New ListViewItem.ListViewSubItem(Nothing, s.Text, s.ForeColor, s.BackColor, s.Font)).ToArray(), item.ImageIndex)
+        copy.UseItemStyleForSubItems = item.UseItemStyleForSubItems
+        Return copy
+    End Function
+
     Private Sub CopyListViewItems(source As ListView, target As ListView)
 
         Dim original As ListViewItem
@@ -346,9 +357,9 @@ Partial Public Class FindReplaceForm
         For Each entry In source.Items
 
             original = CType(entry, ListViewItem)
-            ' The clone, not the original, is added, since an item cannot sit in two ListViews at
+            ' A copy, not the original, is added, since an item cannot sit in two ListViews at
             ' once.
-            copy = CType(original.Clone(), ListViewItem)
+            copy = CopyOfItem(original)
             Dim spare As ListViewItem = CType(copy.Clone(), ListViewItem)
 
             For Each subEntry In original.SubItems
@@ -394,9 +405,9 @@ Partial Public Class FindReplaceForm
                 extension = Path.GetExtension(item.Text) + StringTable.GetString227()
 
                 If extensions.Contains(extension) Then
-                    ' A clone is added because the original stays in OriginalWordList, and a
+                    ' A copy is added because the original stays in OriginalWordList, and a
                     ' ListViewItem can belong to only one ListView.
-                    CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, item.Clone())
+                    CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                     targetLabel.Text = StringTable.GetText961() + item.Text
                     StatusLabel.Text = item.Text
                 End If
@@ -479,7 +490,7 @@ Partial Public Class FindReplaceForm
                         If term = StringTable.GetText964() Then
 
                             If IsNumeric(fileName) Then
-                                CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, item.Clone())
+                                CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                                 targetLabel.Text = StringTable.GetText961() + item.Text
                                 StatusLabel.Text = item.Text
                             End If
@@ -494,7 +505,7 @@ Partial Public Class FindReplaceForm
                             For Each character As String In fileName
 
                                 If IsNumeric(character) Then
-                                    CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, item.Clone())
+                                    CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                                     targetLabel.Text = StringTable.GetText961() + item.Text
                                     StatusLabel.Text = item.Text
                                     If AppState.CancelRequested Then Exit For
@@ -519,7 +530,7 @@ Partial Public Class FindReplaceForm
                         Next
 
                         If hasDigit = False Then
-                            CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, item.Clone())
+                            CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                             targetLabel.Text = StringTable.GetText961() + item.Text
                             StatusLabel.Text = item.Text
                             If AppState.CancelRequested Then Exit For
@@ -534,7 +545,7 @@ Partial Public Class FindReplaceForm
                         ' String.Contains is ordinal and case-sensitive. An empty term matches
                         ' every name, so include keeps all items and exclude keeps none.
                         If fileName.Contains(term) Then
-                            CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, item.Clone())
+                            CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                             targetLabel.Text = StringTable.GetText961() + item.Text
                             StatusLabel.Text = item.Text
                         End If
@@ -544,7 +555,7 @@ Partial Public Class FindReplaceForm
                         Application.DoEvents()
                     Else
                         If Not fileName.Contains(term) Then
-                            CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, item.Clone())
+                            CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                             targetLabel.Text = StringTable.GetText961() + item.Text
                             StatusLabel.Text = item.Text
                         End If

@@ -39,7 +39,7 @@ Partial Public Class FindReplaceForm
         End If
         Dim item As New ListViewItem(New String() {title, path, StringTable.GetString31()}, imageIndex)
         list.Items.Add(item)
-        If master IsNot list Then master.Items.Add(CType(item.Clone(), ListViewItem))
+        If master IsNot list Then master.Items.Add(CopyOfItem(item))
         AppState.InfoRead = True
     End Sub
 

@@ -87,6 +87,9 @@ Public Class FileListTests
                    form.LoadMatchingFiles(label, ".txt" & StringTable.GetString227() & ".rtf" & StringTable.GetString227())
                    Assert.Equal({"2024.rtf", "notes.txt"}, Listed(form.FilesList))
                    Assert.Equal("/tmp/notes.txt", form.FilesList.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "notes.txt").SubItems(1).Text)
+                   For Each kept As ListViewItem In form.FilesList.Items
+                       Assert.Equal(kept.Bounds.Top, kept.SubItems(1).Bounds.Top)
+                   Next
                    form.ApplySearchFilter(label, True, False, "rep")
                    Assert.Equal({"report1.docx"}, Listed(form.FilesList))
                    form.ApplySearchFilter(label, False, False, "rep")

@@ -42,6 +42,7 @@ Public Class RunTests
                    Assert.Equal("Dog stood on the cat. Satin stood.", File.ReadAllText(Path.Combine(folder, "one_new.txt")))
                    Assert.Equal("No animals here.", File.ReadAllText(Path.Combine(folder, "two_new.txt")))
                    Assert.Equal("Cat sat on the cat. Satin sat.", File.ReadAllText(first))
+                   Assert.True(form.OptionsButton.Enabled)
                    ' The grid's status cells hold the outcome for the last file; the results log keeps each file's.
                    Assert.Equal(StringTable.GetText906(), form.FindReplaceGrid.Rows(2).Cells(StringTable.GetString580()).Value)
                    Assert.Equal(2, form.ResultsList.Items.Count)
