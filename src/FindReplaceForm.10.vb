@@ -451,11 +451,21 @@ Partial Public Class FindReplaceForm
             End If
             gridRow.Cells(StringTable.GetString579()).Style.BackColor = BackColorButton.SelectedColor
             gridRow.Cells(StringTable.GetString618()).Value = EmptyCheckBox.Checked
+            FitRowToFonts(gridRow)
 
             gridRow = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString())
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Makes the row tall enough for the larger font of its find and replace cells, and never lower
+    ''' than a new row. Mono's grid measures no row again when a cell's font changes, whatever
+    ''' AutoSizeRowsMode says, and draws no text that does not fit.
+    ''' </summary>
+    Private Sub FitRowToFonts(ByVal gridRow As DataGridViewRow)
+        gridRow.Height = Math.Max(FindReplaceGrid.RowTemplate.Height, Math.Max(gridRow.Cells(0).InheritedStyle.Font.Height, gridRow.Cells(1).InheritedStyle.Font.Height) + 6)
     End Sub
 
     ''' <summary>

@@ -96,6 +96,7 @@ Partial Public Class FindReplaceForm
                 If BckColorRc.KryptonColorButtonControl.SelectedColor.IsEmpty = True Then row.Cells(StringTable.GetString617()).Value = True Else row.Cells(StringTable.GetString617()).Value = False
                 row.Cells(StringTable.GetString579()).Style.BackColor = BckColorRc.KryptonColorButtonControl.SelectedColor
             End If
+            FitRowToFonts(row)
             row = Nothing
         Next
     End Sub
@@ -366,6 +367,7 @@ Partial Public Class FindReplaceForm
                 End If
             End With
         End If
+        FitRowToFonts(FindReplaceGrid.Rows(rowIndex))
     End Sub
     Private Sub RunTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try

@@ -661,6 +661,23 @@ Partial Public Class FindReplaceForm
 
     End Sub
 
+    ''' <summary>Removes the rows that hold the selected cells, and the cell editor with them.</summary>
+    Private Sub RemoveSelectedPairs(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        For Each row As DataGridViewRow In FindReplaceGrid.SelectedCells.Cast(Of DataGridViewCell).Select(Function(c) c.OwningRow).Distinct().ToList()
+            FindReplaceGrid.Rows.Remove(row)
+        Next
+        CellEditorPanel.Visible = False
+        TotalWordsLabel.Text = StringTable.GetText766() & FindReplaceGrid.Rows.Count
+    End Sub
+
+    Private Sub ClearPairsWithConfirm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If FindReplaceGrid.Rows.Count > 0 AndAlso MsgBox(StringTable.GetText1212(), MsgBoxStyle.YesNo, StringTable.GetText954()) = MsgBoxResult.Yes Then
+            FindReplaceGrid.Rows.Clear()
+            CellEditorPanel.Visible = False
+        End If
+        TotalWordsLabel.Text = StringTable.GetText766() & FindReplaceGrid.Rows.Count
+    End Sub
+
     Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AppState.DialogMode = StringTable.GetString205()
         DialogProvider.OptionsForm.ShowDialog()

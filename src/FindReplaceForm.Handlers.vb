@@ -265,6 +265,8 @@ Partial Public Class FindReplaceForm
         AddHandler importWordsWithFormatItem.Click, AddressOf SelectOptionAndApply2
         AddHandler saveWordsButton.Click, AddressOf RunAabAction
         AddHandler AddSetButton.Click, AddressOf RunExportActionAlt
+        AddHandler removeSelectedWordsButton.Click, AddressOf RemoveSelectedPairs
+        AddHandler clearWordsButton.Click, AddressOf ClearPairsWithConfirm
         AddHandler clearFormattingButton.Click, AddressOf ClickPresetButton
 
         ' ---- Grid and cell editor ------------------------------------------------------------

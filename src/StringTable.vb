@@ -969,6 +969,9 @@ Namespace Global.App.Strings
         Friend Shared Function GetText1211() As String
             Return "Software"
         End Function
+        Friend Shared Function GetText1212() As String
+            Return "Remove all find/replace pairs from the list?"
+        End Function
 
     End Class
 

@@ -14,6 +14,7 @@ Public Class MainWindowTests
                    form.ReplaceItalicCheck.Checked = True
                    form.StrikeCheckBox.Checked = True
                    form.SubCheckBox.Checked = True
+                   form.FindFontSizeBox.Text = "14"
                    Ui.AddPair(form, "cat", "dog")
                    Dim row = form.FindReplaceGrid.Rows(0)
                    Assert.Equal(1, form.FindReplaceGrid.Rows.Count)
@@ -26,10 +27,31 @@ Public Class MainWindowTests
                    Assert.True(CBool(row.Cells(StringTable.GetString596()).Value))
                    Dim findFont = row.Cells(StringTable.GetString578()).Style.Font
                    Assert.True(findFont.Bold And findFont.Underline And Not findFont.Strikeout And Not findFont.Italic)
+                   Assert.Equal(14, findFont.Size)
+                   Assert.True(row.Height >= findFont.Height)
                    Dim replaceFont = row.Cells(StringTable.GetString579()).Style.Font
                    Assert.True(replaceFont.Italic And replaceFont.Strikeout And Not replaceFont.Underline And Not replaceFont.Bold)
                    Assert.Contains("1", form.TotalWordsLabel.Text)
                    Assert.Equal("", form.FindWordTextBox.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RemovePairsTakesTheSelectedRowAndClearPairsEmptiesTheListAfterAsking()
+        Ui.Run(Sub()
+                   Dim form = Ui.NewMainForm()
+                   form.Show()
+                   Ui.AddPair(form, "cat", "dog")
+                   Ui.AddPair(form, "sun", "moon")
+                   form.FindReplaceGrid.CurrentCell = form.FindReplaceGrid.Rows(1).Cells(1)
+                   form.removeSelectedWordsButton.PerformClick()
+                   Assert.Equal({"cat"}, form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+                   Using answer As New ModalAnswer(DialogResult.Yes)
+                       form.clearWordsButton.PerformClick()
+                       Assert.Equal(1, answer.Count)
+                   End Using
+                   Assert.Equal(0, form.FindReplaceGrid.Rows.Count)
+                   Assert.Equal(StringTable.GetText766() & "0", form.TotalWordsLabel.Text)
                End Sub)
     End Sub
 
