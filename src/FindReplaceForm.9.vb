@@ -336,9 +336,6 @@ Partial Public Class FindReplaceForm
     End Sub
 
     ''' <summary>
-    ''' Items are appended without clearing target first, so every caller clears target beforehand.
-    ''' </summary>
-    ''' <summary>
     ''' A new item with the texts, colours and image of item. Under Mono a Clone() keeps the
     ''' sub-item positions of its source, so its full path would be drawn on the source's row.
     ''' </summary>
@@ -349,6 +346,9 @@ Partial Public Class FindReplaceForm
         Return copy
     End Function
 
+    ''' <summary>
+    ''' Items are appended without clearing target first, so every caller clears target beforehand.
+    ''' </summary>
     Private Sub CopyListViewItems(source As ListView, target As ListView)
 
         Dim original As ListViewItem
