@@ -61,14 +61,14 @@ Partial Public Class FindReplaceForm
         TabOptions.SelectedIndex = 2
         ColorPicker.SolidColorOnly = True
         ColorPicker.AnyColor = False
-        ColorPicker.ShowDialog()
+        If ColorPicker.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ReplaceForeColorButton.SelectedColor = ColorPicker.Color
 
     End Sub
     Private Sub PickBackColorClick(sender As System.Object, e As System.EventArgs)
 
         TabOptions.SelectedIndex = 2
-        ColorPicker.ShowDialog()
+        If ColorPicker.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         BackColorButton.SelectedColor = ColorPicker.Color
 
     End Sub

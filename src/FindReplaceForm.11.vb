@@ -115,7 +115,8 @@ Partial Public Class FindReplaceForm
         If FindReplaceGrid.Rows.Count = 0 Then MsgBox(StringTable.GetText968()) : Exit Sub
         BufferRichTextBox.Text = StringTable.GetString31()
         SaveGridDialog.Filter = StringTable.GetText969()
-        SaveGridDialog.ShowDialog()
+        ' A dismissed dialog keeps the previous name, so only OK goes on to save.
+        If SaveGridDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ' SaveGridToFile writes to this path.
         _footerText = SaveGridDialog.FileName
         If _footerText <> StringTable.GetString31() Then
@@ -161,7 +162,8 @@ Partial Public Class FindReplaceForm
                 builder.Append(row.Cells(1).Style.Font.Strikeout & separator)
                 builder.Append(row.Cells(1).Style.ForeColor.ToArgb.ToString & separator)
                 ' Unlike field 6, this is the colour name rather than ARGB, because ApplyRowValues
-                ' rebuilds it with Color.FromName and compares it with GetText974.
+                ' rebuilds it with Color.FromName (or from the hexadecimal name of an unnamed
+                ' colour) and compares it with GetText974.
                 builder.Append(row.Cells(1).Style.BackColor.Name & separator)
                 builder.Append(row.Cells(1).Style.Font.Name & separator)
                 builder.Append(row.Cells(1).Style.Font.Size & separator)
@@ -222,7 +224,8 @@ Partial Public Class FindReplaceForm
     End Sub
     Public Sub ImportRowsFromFile(ByVal progressLabel As Label, ByVal textOnly As Boolean)
         AppState.CancelRequested = False
-        Dim rowIndex As Integer
+        ' Starts at the rows already there, so a failure before the import sets it keeps them.
+        Dim rowIndex As Integer = FindReplaceGrid.Rows.Count
         Try
             ' With no cancel button, Escape does not click one on this form while the import runs.
             Me.CancelButton = CType(Nothing, System.Windows.Forms.IButtonControl)
@@ -258,7 +261,8 @@ Partial Public Class FindReplaceForm
                 End If
 
                 Dim line As String
-                Dim total As Object = lines.Length
+                ' The total counts the rows already there when appending, as rowIndex does.
+                Dim total As Object = FindReplaceGrid.RowCount
 
                 ' When appending, rowIndex starts at the existing row count, so the maximum is the
                 ' full RowCount rather than lines.Length.
@@ -363,7 +367,8 @@ Partial Public Class FindReplaceForm
                     .Cells(StringTable.GetString579()).Style.BackColor = Color.White
                     .Cells(StringTable.GetString617()).Value = True
                 Else
-                    .Cells(StringTable.GetString579()).Style.BackColor = Color.FromName(values(15))
+                    ' A colour with no name was saved as its ARGB in hexadecimal.
+                    .Cells(StringTable.GetString579()).Style.BackColor = If(Color.FromName(values(15)).IsKnownColor, Color.FromName(values(15)), Color.FromArgb(Convert.ToInt32(values(15), 16)))
                 End If
             End With
         End If

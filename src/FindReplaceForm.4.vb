@@ -333,53 +333,59 @@ Partial Public Class FindReplaceForm
                 If u.DialogProvider.ProgressForm.ExcelTemplateRI.Checked = True Then
 
                     Dim objExcel As Object = CreateObject(StringTable.GetText759(), StringTable.GetString31())
-                    Dim objBook As Object = NewLateBinding.LateGet(CallByName(objExcel, StringTable.GetText760(), CallType.Get), Nothing, StringTable.GetText761(), New Object() {tempo}, New String() {StringTable.GetText762()}, Nothing, Nothing)
-                    Dim objSheet As Object = CallByName(CallByName(objBook, StringTable.GetText763(), CallType.Get), StringTable.GetText764(), CallType.Get)
-
-                    Dim maxRows As Object = CallByName(CallByName(objSheet, StringTable.GetText765(), CallType.Get), StringTable.GetText736(), CallType.Get)
-                    u.DialogProvider.ProgressForm.ProgressBarStats.Maximum = maxRows
-                    Dim iCount As Long
-                    ' Each row reads column 1 and, when it is not empty, column 2. Rows with an
-                    ' empty first cell are still counted in Di, so Di tracks rows read rather than
-                    ' rows added.
-                    For iCount = 1 To CallByName(CallByName(objSheet, StringTable.GetText765(), CallType.Get), StringTable.GetText736(), CallType.Get)
-                        If AppState.CancelOP = True Then
-                            FindReplaceGrid.RowCount = Di
-                            Exit For
-                        Else
-                            Di = Di + 1
-                            TotalWordsLabel.Text = StringTable.GetText766() & CStr(Di)
-                            ' Errors on a single row are ignored and that row is skipped.
-                            Try
-                                If CallByName(CallByName(objSheet, StringTable.GetText767(), CallType.Get, iCount, 1), StringTable.GetText729(), CallType.Get) <> StringTable.GetString31() Then
-                                    FindReplaceGrid.Rows.Add(1)
-                                    ApplyRowStyle(FindReplaceGrid.Rows.Count - 1, CallByName(CallByName(objSheet, StringTable.GetText767(), CallType.Get, iCount, 1), StringTable.GetText729(), CallType.Get), CallByName(CallByName(objSheet, StringTable.GetText767(), CallType.Get, iCount, 2), StringTable.GetText729(), CallType.Get), False)
-                                End If
-                            Catch ex As Exception
-
-                            End Try
-                            lb.Text = StringTable.GetText758() & CStr(Di) & StringTable.GetText768() & maxRows
-                            u.DialogProvider.ProgressForm.ProgressBarStats.Value = Di
-                            ' The division here is floating-point, so 37 of 200 rows passes 18.5
-                            ' to the Math method.
-                            u.DialogProvider.ProgressForm.ProgressBarText.Text = NewLateBinding.LateGet(Nothing, GetType(Math), StringTable.GetText769(), New Object() {Di * 100 / maxRows}, Nothing, Nothing, Nothing) & StringTable.GetText770()
-                            Application.DoEvents()
-                        End If
-                    Next
-                    ' Dropping the references, then collecting and waiting for finalizers, lets
-                    ' the runtime callable wrappers still held for the sheet, the workbook and the
-                    ' chained CallByName results be released.
-                    objSheet = Nothing
-                    CallByName(objBook, StringTable.GetText771(), CallType.Method, False)
-                    objBook = Nothing
-                    CallByName(objExcel, StringTable.GetText772(), CallType.Method)
+                    Dim objBook As Object = Nothing
+                    ' The workbook is closed and the application quit and released however the
+                    ' reading ends, so a failing open or sheet leaves no spreadsheet running.
                     Try
-                        Marshal.ReleaseComObject(objExcel)
-                    Catch ex As Exception
+                        objBook = NewLateBinding.LateGet(CallByName(objExcel, StringTable.GetText760(), CallType.Get), Nothing, StringTable.GetText761(), New Object() {tempo}, New String() {StringTable.GetText762()}, Nothing, Nothing)
+                        Dim objSheet As Object = CallByName(CallByName(objBook, StringTable.GetText763(), CallType.Get), StringTable.GetText764(), CallType.Get)
+
+                        Dim maxRows As Object = CallByName(CallByName(objSheet, StringTable.GetText765(), CallType.Get), StringTable.GetText736(), CallType.Get)
+                        u.DialogProvider.ProgressForm.ProgressBarStats.Maximum = maxRows
+                        Dim iCount As Long
+                        ' Each row reads column 1 and, when it is not empty, column 2. Rows with an
+                        ' empty first cell are still counted in Di, so Di tracks rows read rather than
+                        ' rows added.
+                        For iCount = 1 To CallByName(CallByName(objSheet, StringTable.GetText765(), CallType.Get), StringTable.GetText736(), CallType.Get)
+                            If AppState.CancelOP = True Then
+                                FindReplaceGrid.RowCount = Di
+                                Exit For
+                            Else
+                                Di = Di + 1
+                                TotalWordsLabel.Text = StringTable.GetText766() & CStr(Di)
+                                ' Errors on a single row are ignored and that row is skipped.
+                                Try
+                                    If CallByName(CallByName(objSheet, StringTable.GetText767(), CallType.Get, iCount, 1), StringTable.GetText729(), CallType.Get) <> StringTable.GetString31() Then
+                                        FindReplaceGrid.Rows.Add(1)
+                                        ApplyRowStyle(FindReplaceGrid.Rows.Count - 1, CallByName(CallByName(objSheet, StringTable.GetText767(), CallType.Get, iCount, 1), StringTable.GetText729(), CallType.Get), CallByName(CallByName(objSheet, StringTable.GetText767(), CallType.Get, iCount, 2), StringTable.GetText729(), CallType.Get), False)
+                                    End If
+                                Catch ex As Exception
+
+                                End Try
+                                lb.Text = StringTable.GetText758() & CStr(Di) & StringTable.GetText768() & maxRows
+                                u.DialogProvider.ProgressForm.ProgressBarStats.Value = Di
+                                ' The division here is floating-point, so 37 of 200 rows passes 18.5
+                                ' to the Math method.
+                                u.DialogProvider.ProgressForm.ProgressBarText.Text = NewLateBinding.LateGet(Nothing, GetType(Math), StringTable.GetText769(), New Object() {Di * 100 / maxRows}, Nothing, Nothing, Nothing) & StringTable.GetText770()
+                                Application.DoEvents()
+                            End If
+                        Next
+                        ' Dropping the references, then collecting and waiting for finalizers, lets
+                        ' the runtime callable wrappers still held for the sheet, the workbook and the
+                        ' chained CallByName results be released.
+                        objSheet = Nothing
+                    Finally
+                        If objBook IsNot Nothing Then CallByName(objBook, StringTable.GetText771(), CallType.Method, False)
+                        objBook = Nothing
+                        CallByName(objExcel, StringTable.GetText772(), CallType.Method)
+                        Try
+                            Marshal.ReleaseComObject(objExcel)
+                        Catch ex As Exception
+                        End Try
+                        objExcel = Nothing
+                        GC.Collect()
+                        GC.WaitForPendingFinalizers()
                     End Try
-                    objExcel = Nothing
-                    GC.Collect()
-                    GC.WaitForPendingFinalizers()
                 Else
                     Dim data As String = REPLACER.ReadToEnd
                     ' Commas and line breaks all separate items, and empty entries are removed so

@@ -148,20 +148,17 @@ Partial Public Class FindReplaceForm
     End Sub
 
     ''' <summary>
-    ''' The flag carries over between calls. A call made while it is set unchecks both boxes and
-    ''' clears it, whatever was clicked. Otherwise, checking the first box unchecks its partner and
-    ''' sets the flag.
+    ''' Checking the first box unchecks its partner. The flag is set only while that happens, so
+    ''' the partner's own handler, raised by the change, does nothing.
     ''' </summary>
     Public Sub SyncCheckBoxes(ByVal first As CheckBox, ByVal second As CheckBox)
         If _isDirty = True Then
-            first.Checked = False
-            second.Checked = False
-            _isDirty = False
             Exit Sub
         End If
         If first.Checked = True Then
-            second.Checked = False
             _isDirty = True
+            second.Checked = False
+            _isDirty = False
         End If
     End Sub
 #End Region
@@ -355,8 +352,12 @@ Partial Public Class FindReplaceForm
     Public Sub ReleaseComObjectSafely()
         Try
             If Not (_automationObject Is Nothing) Then
-                ' The document is closed without saving before its COM reference is released.
-                _automationObject.Close(False)
+                ' The document is closed without saving before its COM reference is released. A
+                ' failing close still lets the release run.
+                Try
+                    _automationObject.Close(False)
+                Catch ex As Exception
+                End Try
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(_automationObject)
                 ' Clearing the field makes a second call do nothing.
                 _automationObject = Nothing

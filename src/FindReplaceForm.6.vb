@@ -164,6 +164,8 @@ Partial Public Class FindReplaceForm
         Catch ex As Exception
             Cbls(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
             _hasError = True
+            ' The document is closed and released here too, so the next file starts without it.
+            ReleaseComObjectSafely()
         End Try
     End Sub
 

@@ -287,7 +287,8 @@ Partial Public Class FindReplaceForm
         On Error Resume Next
         FilesList.BeginUpdate()
 
-        For Each item As ListViewItem In FilesList.Items
+        ' It walks a copy of the items, since a removal from the list walked makes the loop skip.
+        For Each item As ListViewItem In FilesList.Items.Cast(Of ListViewItem).ToArray()
             If extension <> Path.GetExtension(item.Text) Then
                 item.Remove()
             Else
@@ -365,7 +366,8 @@ Partial Public Class FindReplaceForm
             For Each subEntry In original.SubItems
                 Dim subItem As ListViewItem.ListViewSubItem = CType(subEntry, ListViewItem.ListViewSubItem)
 
-                copy.SubItems.Add(New ListViewItem.ListViewSubItem(copy, subItem.Text, subItem.ForeColor, subItem.BackColor, subItem.Font))
+                ' The copy already holds every sub-item, so each is replaced in its place, not added.
+                copy.SubItems(original.SubItems.IndexOf(subItem)) = New ListViewItem.ListViewSubItem(copy, subItem.Text, subItem.ForeColor, subItem.BackColor, subItem.Font)
             Next
 
             target.Items.Add(copy)
@@ -515,6 +517,9 @@ Partial Public Class FindReplaceForm
                                     Exit For
                                 End If
                             Next
+                            ' The check inside the character loop only leaves that loop; this one
+                            ' leaves the item loop, for names with and without a digit.
+                            If AppState.CancelRequested Then Exit For
                         End If
 
                     Else
@@ -633,7 +638,7 @@ Partial Public Class FindReplaceForm
 
     Public Sub PickFontIntoControls(nameBox As ComboBox, sizeBox As ComboBox, boldCheck As CheckBox, italicCheck As CheckBox, underlineCheck As CheckBox, strikeCheck As CheckBox)
 
-        FontPicker.ShowDialog()
+        If FontPicker.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         nameBox.Text = FontPicker.Font.Name
         ' Math.Round rounds halves to even, so a size of 10.5 shows as 10 and 11.5 shows as 12.
         sizeBox.Text = CStr(Math.Round(FontPicker.Font.Size))
@@ -647,7 +652,7 @@ Partial Public Class FindReplaceForm
     Private Sub ChooseColor(sender As Object, e As EventArgs)
 
         TabOptions.SelectedIndex = 1
-        ColorPicker.ShowDialog()
+        If ColorPicker.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         TxtFColor.SelectedColor = ColorPicker.Color
 
     End Sub

@@ -16,8 +16,7 @@
 '   OnPairThreeClick, OnPairThreeReverseClick (the SyncCheckBoxes set): they serve the same
 '   exclusive pairs as OnExclusiveFilterCheckChanged01..12 (the UncheckIfChecked set), which is
 '   wired instead. The UncheckIfChecked set unchecks the partner and keeps the summary labels up to
-'   date. SyncCheckBoxes never touches the labels, and its shared _isDirty flag makes the next
-'   change uncheck both boxes of a pair. Wiring both sets would make them fight.
+'   date. SyncCheckBoxes never touches the labels. Wiring both sets would make them fight.
 ' - OnFormatOptionsClick: its body is empty.
 ' - OnExitClick: the window has two exit controls. ExitToolStripMenuItem has ExitApplication and
 '   QuitButton has CloseForm. A second Me.Close on either one would ask the close question twice.

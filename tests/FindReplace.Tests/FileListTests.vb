@@ -103,8 +103,17 @@ Public Class FileListTests
                        Assert.Equal(1, answer.Count)
                    End Using
                    Assert.Equal({"2024.rtf"}, Listed(form.FilesList))
+                   Assert.Equal(form.OriginalWordList.Items(0).SubItems.Count, form.FilesList.Items(0).SubItems.Count)
                    form.revertListItem.PerformClick()
                    Assert.Equal({"2024.rtf", "notes.txt", "report1.docx"}, Listed(form.FilesList))
+
+                   form.FilterItemsByExtension(".rtf", label)
+                   Assert.Equal({"2024.rtf"}, Listed(form.FilesList))
+                   ' A cancel while the digit filter adds its first file ends the filter there.
+                   Dim cancelling As New Label
+                   AddHandler cancelling.TextChanged, Sub() FindReplace.AppState.CancelRequested = True
+                   form.ApplySearchFilter(cancelling, True, True, "any")
+                   Assert.Equal({"report1.docx"}, Listed(form.FilesList))
                End Sub)
     End Sub
 

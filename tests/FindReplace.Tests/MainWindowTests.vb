@@ -99,6 +99,15 @@ Public Class MainWindowTests
                    Assert.False(form.SuperCheckBox.Checked)
                    Assert.Equal(form.FindDoubleStrikeCheck.Text, form.findFormatsLabel.Text)
                    Assert.Equal(form.SubCheckBox.Text, form.lblReplaceOptions.Text)
+
+                   ' SyncCheckBoxes unchecks the partner and leaves the next pair's choice alone.
+                   form.FindStrikeCheck.Checked = True
+                   form.SyncCheckBoxes(form.FindStrikeCheck, form.FindDoubleStrikeCheck)
+                   Assert.False(form.FindDoubleStrikeCheck.Checked)
+                   form.FindSubscriptCheck.Checked = True
+                   form.SyncCheckBoxes(form.FindSubscriptCheck, form.FindSuperscriptCheck)
+                   Assert.True(form.FindSubscriptCheck.Checked)
+                   Assert.True(form.FindStrikeCheck.Checked)
                End Sub)
     End Sub
 

@@ -36,15 +36,26 @@ Public Class WordListTests
                    form.ReplaceItalicCheck.Checked = True
                    form.StrikeCheckBox.Checked = True
                    form.HalfAndFullCheck.Checked = True
+                   form.BackColorButton.SelectedColor = Color.FromArgb(255, 18, 52, 86)
                    Ui.AddPair(form, "sun", "moon")
                    Dim describe = Function(r As DataGridViewRow) String.Join(";", r.Cells(0).Value, r.Cells(1).Value, r.Cells(0).Style.Font.Style, r.Cells(1).Style.Font.Style,
                                                r.Cells(0).Style.ForeColor.ToArgb(), r.Cells(StringTable.GetString583()).Value, r.Cells(StringTable.GetString604()).Value, r.Cells(StringTable.GetString618()).Value)
                    Dim saved = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(describe).ToArray()
 
                    Dim file = TempFile(".frl")
-                   GetType(FindReplace.FindReplaceForm).GetField("_footerText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, file)
-                   form.SaveGridToFile()
+                   Using answer As New ModalAnswer(DialogResult.OK)
+                       answer.PickFile(form.SaveGridDialog, file)
+                       form.BrowseForFile()
+                   End Using
                    Assert.True(IO.File.Exists(file))
+                   ' Dismissing the save dialog afterwards writes nothing, not even to that file.
+                   Dim kept As String = TempFile(".frl")
+                   IO.File.Move(file, kept)
+                   Using answer As New ModalAnswer(DialogResult.Cancel)
+                       form.BrowseForFile()
+                   End Using
+                   Assert.False(IO.File.Exists(file))
+                   file = kept
 
                    form.FindReplaceGrid.Rows.Clear()
                    u.DialogProvider.ProgressForm.AppendCheckBox.Checked = False
@@ -52,6 +63,7 @@ Public Class WordListTests
                    Dim loaded = form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(describe).ToArray()
                    Assert.Equal(saved, loaded)
                    Assert.StartsWith("cat;;", loaded(0))
+                   Assert.Equal(Color.FromArgb(255, 18, 52, 86).ToArgb(), form.FindReplaceGrid.Rows(1).Cells(1).Style.BackColor.ToArgb())
 
                    u.DialogProvider.ProgressForm.AppendCheckBox.Checked = True
                    Import(form, file, True)
@@ -61,6 +73,12 @@ Public Class WordListTests
                    Assert.Equal(FontStyle.Regular, plain.Style.Font.Style)
                    Assert.Equal(Color.Black.ToArgb(), plain.Style.ForeColor.ToArgb())
                    Assert.Equal("moon", form.FindReplaceGrid.Rows(3).Cells(1).Value)
+
+                   ' A list that cannot be read keeps the rows already there.
+                   Using held As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.None)
+                       Import(form, file, True)
+                   End Using
+                   Assert.Equal(4, form.FindReplaceGrid.Rows.Count)
                End Sub)
     End Sub
 
