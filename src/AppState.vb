@@ -2,7 +2,7 @@ Imports App.Strings
 
 ''' <summary>
 ''' State shared by the main form, its dialogs and the licence part. The dialogs read the action
-''' they are opened for from DefinedAction; the other action names are the same field.
+''' they are opened for from DefinedAction.
 ''' </summary>
 Friend Module AppState
     Friend CancelOP As Boolean = False
@@ -13,42 +13,6 @@ Friend Module AppState
     Friend LicenseDisabled As Boolean = False
     Friend DefinedAction As String = StringTable.GetString31()
     Friend HomePageUrl As String = StringTable.GetString31()
-
-    Friend Property PendingAction As String
-        Get
-            Return DefinedAction
-        End Get
-        Set(value As String)
-            DefinedAction = value
-        End Set
-    End Property
-
-    Friend Property DialogMode As String
-        Get
-            Return DefinedAction
-        End Get
-        Set(value As String)
-            DefinedAction = value
-        End Set
-    End Property
-
-    Friend Property HelpTopic As String
-        Get
-            Return DefinedAction
-        End Get
-        Set(value As String)
-            DefinedAction = value
-        End Set
-    End Property
-
-    Friend Property ProcessMode As String
-        Get
-            Return DefinedAction
-        End Get
-        Set(value As String)
-            DefinedAction = value
-        End Set
-    End Property
 
     ' Licence part: server host (aik), API key header (aij), key length source (aip), registry
     ' key names (aiq, aiv), the machine identity read at start (ajq..ajt) and the stored key (aju).

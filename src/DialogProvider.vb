@@ -2,8 +2,8 @@ Namespace Global.u
 
     ''' <summary>
     ''' Hands out the program's dialogs, one live instance each; a disposed one is replaced.
-    ''' ProgressForm, OptionsForm and SettingsForm are one dialog that changes with the action
-    ''' AppState.DefinedAction names; GetMainDialog is that dialog while it runs the batch.
+    ''' ProgressForm is one dialog that changes with the action AppState.DefinedAction names,
+    ''' the batch run among them.
     ''' </summary>
     Friend Class DialogProvider
         Private Shared _progressForm As FindReplace.ProgressForm
@@ -15,22 +15,6 @@ Namespace Global.u
                 Return _progressForm
             End Get
         End Property
-
-        Friend Shared ReadOnly Property OptionsForm As FindReplace.ProgressForm
-            Get
-                Return ProgressForm
-            End Get
-        End Property
-
-        Friend Shared ReadOnly Property SettingsForm As FindReplace.ProgressForm
-            Get
-                Return ProgressForm
-            End Get
-        End Property
-
-        Friend Shared Function GetMainDialog() As FindReplace.ProgressForm
-            Return ProgressForm
-        End Function
 
         Friend Shared ReadOnly Property ProcessingDialog As FindReplace.ProcessingDialog
             Get

@@ -230,12 +230,12 @@ Partial Public Class FindReplaceForm
 
     Private Sub HandleHelpKey(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode.ToString = StringTable.GetText790() Then
-            AppState.HelpTopic = StringTable.GetString209()
-            DialogProvider.SettingsForm.Text = StringTable.GetText791()
+            AppState.DefinedAction = StringTable.GetString209()
+            DialogProvider.ProgressForm.Text = StringTable.GetText791()
             ' ShowDialog blocks, so the lines after it run only once the dialog is closed.
-            DialogProvider.SettingsForm.ShowDialog()
-            DialogProvider.SettingsForm.Update()
-            DialogProvider.SettingsForm.CloseButton.Text = StringTable.GetText792()
+            DialogProvider.ProgressForm.ShowDialog()
+            DialogProvider.ProgressForm.Update()
+            DialogProvider.ProgressForm.CloseButton.Text = StringTable.GetText792()
             Application.DoEvents()
         End If
     End Sub
@@ -263,10 +263,10 @@ Partial Public Class FindReplaceForm
         ReDim _cellValues(FilesList.Items.Count, FindReplaceGrid.Rows.Count)
         FilesList.HideSelection = False
         AppState.CancelRequested = False
-        If DialogProvider.SettingsForm.CreateFolderCheck.Checked = True Then
+        If DialogProvider.ProgressForm.SaveToFolderOption.Checked = True Then
             Label9.Text = StringTable.GetText793()
-            If Not Directory.Exists(DialogProvider.SettingsForm.OutputFolderBox.Text) Then
-                Directory.CreateDirectory(DialogProvider.SettingsForm.OutputFolderBox.Text)
+            If Not Directory.Exists(DialogProvider.ProgressForm.OutputFolderBox.Text) Then
+                Directory.CreateDirectory(DialogProvider.ProgressForm.OutputFolderBox.Text)
             End If
         End If
         _statusText = StringTable.GetString31()
@@ -278,7 +278,7 @@ Partial Public Class FindReplaceForm
         Dim itemCount As Object = FilesList.Items.Count
         _processedRows = 0
         ProgressBar1.Maximum = itemCount
-        If DialogProvider.SettingsForm.ZipOutputCheck.Checked = True Then
+        If DialogProvider.ProgressForm.UsePasswordCheck.Checked = True Then
             _statusText = StringTable.GetText794()
         End If
         For Each lv In FilesList.Items
@@ -339,7 +339,7 @@ Partial Public Class FindReplaceForm
         StatusLabel.Text = StringTable.GetString31()
 
         ' In a single-line If, both statements after Then are conditional.
-        If DialogProvider.SettingsForm.CreateFolderCheck.Checked = True Then OpenTargetButton.Enabled = True : mnuOpenTarget.Enabled = True
+        If DialogProvider.ProgressForm.SaveToFolderOption.Checked = True Then OpenTargetButton.Enabled = True : mnuOpenTarget.Enabled = True
         ' Office is released once, after the whole batch, not after each file.
         ReleaseComObjectSafely()
 

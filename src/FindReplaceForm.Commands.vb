@@ -58,7 +58,7 @@ Partial Public Class FindReplaceForm
         UpdateItemStatuses()
 
 
-        If DialogProvider.OptionsForm.NewFolderCheckBox.Checked = True Then
+        If DialogProvider.ProgressForm.NewFolderCheckBox.Checked = True Then
             ' Assigning Now to a String formats it with the current culture's date and time
             ' pattern, so the folder name differs between locales. The two Replace calls rewrite
             ' parts of that text before it becomes one path segment.
@@ -68,19 +68,19 @@ Partial Public Class FindReplaceForm
 
             ' CreateDirectory also creates missing parent folders and does nothing if the folder
             ' already exists, so two runs that yield the same text share one folder.
-            System.IO.Directory.CreateDirectory(DialogProvider.OptionsForm.BackupFolderTextBox.Text + StringTable.GetText829() + _lastFindWord)
+            System.IO.Directory.CreateDirectory(DialogProvider.ProgressForm.OutputFolderBox.Text + StringTable.GetText829() + _lastFindWord)
             ' Must build the same path as the CreateDirectory call above; change both together.
-            _outputFolder = DialogProvider.OptionsForm.BackupFolderTextBox.Text + StringTable.GetText829() + _lastFindWord
+            _outputFolder = DialogProvider.ProgressForm.OutputFolderBox.Text + StringTable.GetText829() + _lastFindWord
 
         Else
 
-            _outputFolder = DialogProvider.OptionsForm.BackupFolderTextBox.Text
+            _outputFolder = DialogProvider.ProgressForm.OutputFolderBox.Text
 
         End If
 
 
-        If DialogProvider.OptionsForm.SendtoTextBox.Text = StringTable.GetString31() Then
-            If DialogProvider.OptionsForm.SaveOriginalCheckBox.Checked = True Then
+        If DialogProvider.ProgressForm.SuffixTextBox.Text = StringTable.GetString31() Then
+            If DialogProvider.ProgressForm.SaveOriginalCheckBox.Checked = True Then
                 ' Declining exits here, after the file statuses were reset and any dated folder
                 ' was created. Neither is undone, and the options form keeps its normal layout.
                 If MsgBox(StringTable.GetText916(), MsgBoxStyle.YesNo, StringTable.GetText917()) <> MsgBoxResult.Yes Then Exit Sub Else _fileSuffix = StringTable.GetString31()
@@ -89,20 +89,20 @@ Partial Public Class FindReplaceForm
             End If
         Else
 
-            _fileSuffix = StringTable.GetText830() + DialogProvider.OptionsForm.SendtoTextBox.Text
+            _fileSuffix = StringTable.GetText830() + DialogProvider.ProgressForm.SuffixTextBox.Text
         End If
 
         ' Turns the options form into a compact progress window: no control box, a fixed 380 by
-        ' 152 size, and ForeControlPanel on top at (2,2).
-        DialogProvider.OptionsForm.ControlBox = False
-        DialogProvider.OptionsForm.Text = StringTable.GetString114()
-        DialogProvider.OptionsForm.ForeControlPanel.Location = New Point(2, 2)
-        DialogProvider.OptionsForm.ForeControlPanel.BringToFront()
+        ' 152 size, and ProgressPanel on top at (2,2).
+        DialogProvider.ProgressForm.ControlBox = False
+        DialogProvider.ProgressForm.Text = StringTable.GetString114()
+        DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
+        DialogProvider.ProgressForm.ProgressPanel.BringToFront()
 
 
-        DialogProvider.OptionsForm.Width = 380
-        DialogProvider.OptionsForm.Height = 152
-        DialogProvider.OptionsForm.StartPosition = FormStartPosition.CenterParent
+        DialogProvider.ProgressForm.Width = 380
+        DialogProvider.ProgressForm.Height = 152
+        DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
 
         ' Update repaints this form and DoEvents pumps queued messages, so the progress layout
         ' shows before the long run blocks the UI thread. DoEvents also dispatches any pending
@@ -117,7 +117,7 @@ Partial Public Class FindReplaceForm
 
         ' Without this option StatusLogGrid stays empty after the clear above, so
         ' ShowSelectedItemValues then writes nothing.
-        If DialogProvider.OptionsForm.ReplaceBackgroundCheckBox.Checked = True Then CopyRowsToGrid()
+        If DialogProvider.ProgressForm.KeepResultsLogCheck.Checked = True Then CopyRowsToGrid()
 
 
 
@@ -127,7 +127,7 @@ Partial Public Class FindReplaceForm
 
 
         StartButton.Enabled = True
-        DialogProvider.OptionsForm.Close()
+        DialogProvider.ProgressForm.Close()
         Me.StatusProgressBar.Visible = False
 
 
@@ -388,12 +388,12 @@ Partial Public Class FindReplaceForm
         ' The radio is set before PerformClick so the mode is already checked when the load
         ' handler runs. PerformClick raises nothing if the button cannot be selected, and the
         ' radio change stays.
-        DialogProvider.OptionsForm.LoadModeFirstRadio.Checked = True
+        DialogProvider.ProgressForm.WordsOnlyRadio.Checked = True
         LoadWordsButton.PerformClick()
     End Sub
 
     Private Sub SelectOptionAndApply2(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        DialogProvider.OptionsForm.LoadModeSecondRadio.Checked = True
+        DialogProvider.ProgressForm.WithFormatsRadio.Checked = True
         LoadWordsButton.PerformClick()
     End Sub
 
@@ -410,7 +410,7 @@ Partial Public Class FindReplaceForm
         InfoPanel.Visible = False
         ' Process.Start opens the folder through the shell and throws if the path is empty or
         ' missing. The toolstrip is already hidden by then.
-        Process.Start(DialogProvider.OptionsForm.BackupFolderTextBox.Text)
+        Process.Start(DialogProvider.ProgressForm.OutputFolderBox.Text)
 
     End Sub
 
@@ -432,7 +432,7 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub ShowSettingsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        DialogProvider.SettingsForm.ShowDialog()
+        DialogProvider.ProgressForm.ShowDialog()
     End Sub
 
     Private Sub RefreshViewOnChangeA(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -633,13 +633,13 @@ Partial Public Class FindReplaceForm
             Exit Sub
         End If
 
-        ' DialogMode is set before ShowDialog so it is in place when the modal form opens.
-        AppState.DialogMode = StringTable.GetString209()
-        DialogProvider.OptionsForm.Text = StringTable.GetText791()
-        DialogProvider.OptionsForm.ShowDialog()
+        ' DefinedAction is set before ShowDialog so it is in place when the modal form opens.
+        AppState.DefinedAction = StringTable.GetString209()
+        DialogProvider.ProgressForm.Text = StringTable.GetText791()
+        DialogProvider.ProgressForm.ShowDialog()
         ' These lines run only after the modal dialog has closed.
-        DialogProvider.OptionsForm.Update()
-        DialogProvider.OptionsForm.ProgressCaptionLabel.Text = StringTable.GetText792()
+        DialogProvider.ProgressForm.Update()
+        DialogProvider.ProgressForm.CloseButton.Text = StringTable.GetText792()
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
@@ -679,8 +679,8 @@ Partial Public Class FindReplaceForm
     End Sub
 
     Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AppState.DialogMode = StringTable.GetString205()
-        DialogProvider.OptionsForm.ShowDialog()
+        AppState.DefinedAction = StringTable.GetString205()
+        DialogProvider.ProgressForm.ShowDialog()
     End Sub
 
     Private Sub RunExportAction(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -31,7 +31,7 @@ Partial Public Class FindReplaceForm
                 ' after the files have been added.
                 u.DialogProvider.ProgressForm.ShowDialog()
                 u.DialogProvider.ProgressForm.Update()
-                u.DialogProvider.ProgressForm.CancelLabel.Text = StringTable.GetText741()
+                u.DialogProvider.ProgressForm.CloseButton.Text = StringTable.GetText741()
                 StatusLabel.Text = StringTable.GetString224()
                 Application.DoEvents()
             End If
@@ -142,13 +142,13 @@ Partial Public Class FindReplaceForm
         Else
             AppState.DefinedAction = StringTable.GetString206()
 
-            ' The chosen path reaches the progress form through TextBox1, and ShowDialog below
+            ' The chosen path reaches the progress form through FolderTextBox, and ShowDialog below
             ' blocks until that form closes.
-            u.DialogProvider.ProgressForm.TextBox1.Text = FolderBrowserDialog.SelectedPath
+            u.DialogProvider.ProgressForm.FolderTextBox.Text = FolderBrowserDialog.SelectedPath
             CType(u.DialogProvider.ProgressForm, Form).Text = StringTable.GetText752()
             u.DialogProvider.ProgressForm.ShowDialog()
             u.DialogProvider.ProgressForm.Update()
-            u.DialogProvider.ProgressForm.CancelLabel.Text = StringTable.GetText741()
+            u.DialogProvider.ProgressForm.CloseButton.Text = StringTable.GetText741()
             Application.DoEvents()
         End If
 
@@ -300,12 +300,12 @@ Partial Public Class FindReplaceForm
 
     ''' <summary>
     ''' Loads find/replace rows either from a spreadsheet through late-bound COM or from a text
-    ''' file, depending on ExcelTemplateRI.
+    ''' file, depending on FromSpreadsheetCheck.
     ''' </summary>
     Sub RLItems(ByVal lb As Label)  'Add Replace Items
         Try
             AppState.CancelOP = False
-            If u.DialogProvider.ProgressForm.ExcelTemplateRI.Checked = True Then
+            If u.DialogProvider.ProgressForm.FromSpreadsheetCheck.Checked = True Then
                 OpenFileDialog.Filter = StringTable.GetText756()
             Else
                 OpenFileDialog.Filter = StringTable.GetText757()
@@ -319,8 +319,8 @@ Partial Public Class FindReplaceForm
             tempo = OpenFileDialog.FileName
             If tempo <> StringTable.GetString31() And File.Exists(tempo) Then
                 u.DialogProvider.ProgressForm.Text = StringTable.GetText758()
-                u.DialogProvider.ProgressForm.Panel7.Location = New Point(2, 2)
-                u.DialogProvider.ProgressForm.Panel7.BringToFront()
+                u.DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
+                u.DialogProvider.ProgressForm.ProgressPanel.BringToFront()
                 u.DialogProvider.ProgressForm.Width = 380
                 u.DialogProvider.ProgressForm.Height = 153
                 u.DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
@@ -330,7 +330,7 @@ Partial Public Class FindReplaceForm
                 ' branches and closed after them.
                 Dim REPLACER As StreamReader = New StreamReader(OpenFileDialog.FileName, Encoding.Default)
 
-                If u.DialogProvider.ProgressForm.ExcelTemplateRI.Checked = True Then
+                If u.DialogProvider.ProgressForm.FromSpreadsheetCheck.Checked = True Then
 
                     Dim objExcel As Object = CreateObject(StringTable.GetText759(), StringTable.GetString31())
                     Dim objBook As Object = Nothing
@@ -341,7 +341,7 @@ Partial Public Class FindReplaceForm
                         Dim objSheet As Object = CallByName(CallByName(objBook, StringTable.GetText763(), CallType.Get), StringTable.GetText764(), CallType.Get)
 
                         Dim maxRows As Object = CallByName(CallByName(objSheet, StringTable.GetText765(), CallType.Get), StringTable.GetText736(), CallType.Get)
-                        u.DialogProvider.ProgressForm.ProgressBarStats.Maximum = maxRows
+                        u.DialogProvider.ProgressForm.ImportProgressBar.Maximum = maxRows
                         Dim iCount As Long
                         ' Each row reads column 1 and, when it is not empty, column 2. Rows with an
                         ' empty first cell are still counted in Di, so Di tracks rows read rather than
@@ -363,10 +363,10 @@ Partial Public Class FindReplaceForm
 
                                 End Try
                                 lb.Text = StringTable.GetText758() & CStr(Di) & StringTable.GetText768() & maxRows
-                                u.DialogProvider.ProgressForm.ProgressBarStats.Value = Di
+                                u.DialogProvider.ProgressForm.ImportProgressBar.Value = Di
                                 ' The division here is floating-point, so 37 of 200 rows passes 18.5
                                 ' to the Math method.
-                                u.DialogProvider.ProgressForm.ProgressBarText.Text = NewLateBinding.LateGet(Nothing, GetType(Math), StringTable.GetText769(), New Object() {Di * 100 / maxRows}, Nothing, Nothing, Nothing) & StringTable.GetText770()
+                                u.DialogProvider.ProgressForm.PercentLabel.Text = NewLateBinding.LateGet(Nothing, GetType(Math), StringTable.GetText769(), New Object() {Di * 100 / maxRows}, Nothing, Nothing, Nothing) & StringTable.GetText770()
                                 Application.DoEvents()
                             End If
                         Next
@@ -394,7 +394,7 @@ Partial Public Class FindReplaceForm
                     Dim datav As String() = data.Split(New Char() {","c, ControlChars.Cr, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
                     Dim item As String
                     Dim maxrows As Object = datav.Length
-                    u.DialogProvider.ProgressForm.ProgressBarStats.Maximum = maxrows
+                    u.DialogProvider.ProgressForm.ImportProgressBar.Maximum = maxrows
                     ' The rows are created up front so ApplyRowStyle can address row Di - 1.
                     FindReplaceGrid.RowCount = datav.Length
                     For Each item In datav
@@ -413,8 +413,8 @@ Partial Public Class FindReplaceForm
                                 ApplyRowStyle(Di - 1, StringTable.GetString31(), item, True)
                             End If
                             lb.Text = StringTable.GetText758() & CStr(Di) & StringTable.GetText768() & maxrows
-                            u.DialogProvider.ProgressForm.ProgressBarStats.Value = Di
-                            u.DialogProvider.ProgressForm.ProgressBarText.Text = NewLateBinding.LateGet(Nothing, GetType(Math), StringTable.GetText769(), New Object() {Di * 100 / maxrows}, Nothing, Nothing, Nothing) & StringTable.GetText770()
+                            u.DialogProvider.ProgressForm.ImportProgressBar.Value = Di
+                            u.DialogProvider.ProgressForm.PercentLabel.Text = NewLateBinding.LateGet(Nothing, GetType(Math), StringTable.GetText769(), New Object() {Di * 100 / maxrows}, Nothing, Nothing, Nothing) & StringTable.GetText770()
                             Application.DoEvents()
                         End If
                     Next

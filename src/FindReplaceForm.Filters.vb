@@ -255,27 +255,27 @@ Partial Public Class FindReplaceForm
     End Sub
 
     ''' <summary>
-    ''' ProcessMode must be set before the modal ShowDialog call. Update runs only after the dialog
+    ''' DefinedAction must be set before the modal ShowDialog call. Update runs only after the dialog
     ''' has closed.
     ''' </summary>
     Private Sub ShowDialogAndRefresh(sender As Object, e As EventArgs)
         InfoPanel.Visible = False
-        AppState.ProcessMode = StringTable.GetString212()
+        AppState.DefinedAction = StringTable.GetString212()
         DialogProvider.ProcessingDialog.ShowDialog()
         DialogProvider.ProcessingDialog.Update()
     End Sub
 
     Private Sub SelectModeAndShow(sender As Object, e As EventArgs)
-        AppState.ProcessMode = StringTable.GetString204()
+        AppState.DefinedAction = StringTable.GetString204()
         ' The button is checked before ShowDialog, so the dialog opens with that choice already
         ' made.
-        DialogProvider.ProcessingDialog.UnderlineButton.Checked = True
+        DialogProvider.ProcessingDialog.NotContainsButton.Checked = True
         DialogProvider.ProcessingDialog.ShowDialog()
     End Sub
 
     Private Sub SelectBoldModeAndShow(sender As Object, e As EventArgs)
-        AppState.ProcessMode = StringTable.GetString204()
-        DialogProvider.ProcessingDialog.BoldButton.Checked = True
+        AppState.DefinedAction = StringTable.GetString204()
+        DialogProvider.ProcessingDialog.ContainsButton.Checked = True
         DialogProvider.ProcessingDialog.ShowDialog()
     End Sub
 
@@ -316,7 +316,7 @@ Partial Public Class FindReplaceForm
             Exit Sub
         End If
 
-        AppState.ProcessMode = StringTable.GetString210()
+        AppState.DefinedAction = StringTable.GetString210()
         DialogProvider.ProcessingDialog.ShowDialog()
     End Sub
 
@@ -332,7 +332,7 @@ Partial Public Class FindReplaceForm
             Exit Sub
         End If
 
-        AppState.ProcessMode = StringTable.GetString211()
+        AppState.DefinedAction = StringTable.GetString211()
         DialogProvider.ProcessingDialog.ShowDialog()
     End Sub
 
@@ -591,7 +591,7 @@ Partial Public Class FindReplaceForm
 
     Private Sub OpenDialogAndRefresh(sender As Object, e As EventArgs)
         InfoPanel.Visible = False
-        AppState.ProcessMode = StringTable.GetString212()
+        AppState.DefinedAction = StringTable.GetString212()
         DialogProvider.ProcessingDialog.ShowDialog()
         DialogProvider.ProcessingDialog.Update()
     End Sub

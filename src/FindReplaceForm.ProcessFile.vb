@@ -29,7 +29,7 @@ Partial Public Class FindReplaceForm
         Try
             CallByName(_automationObject, StringTable.GetText730(), CallType.Let, False)
             Try
-                Cbls(DialogProvider.GetMainDialog().StatusLabel, DialogProvider.GetMainDialog().StatusLabel, StringTable.GetText795())
+                Cbls(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText795())
                 If Path.GetExtension(_currentFilePath) = StringTable.GetString182() And CallByName(_automationObject, StringTable.GetString3(), CallType.Get) < 12 AndAlso Not IsComObjectAvailable() Then
                     Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText809())
                     _hasError = True
@@ -65,7 +65,7 @@ Partial Public Class FindReplaceForm
             CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText827(), CallType.Let, False)
             CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText828(), CallType.Let, False)
 
-            If Not DialogProvider.GetMainDialog().SaveToFolderOption.Checked Then
+            If Not DialogProvider.ProgressForm.SaveToFolderOption.Checked Then
                 destinationDirectory = Path.GetDirectoryName(_currentFilePath) & StringTable.GetText829()
                 fileNameOnly = Path.GetFileName(_currentFilePath)
                 fileExtension = Path.GetExtension(_currentFilePath)
@@ -104,7 +104,7 @@ Partial Public Class FindReplaceForm
             ' when _fileSuffix is empty either, so the source file is never written under its own
             ' name here.
             If _defaultFontName <> _currentFilePath Then
-                Cbls(DialogProvider.GetMainDialog().StatusLabel, DialogProvider.GetMainDialog().StatusLabel, StringTable.GetText831())
+                Cbls(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText831())
                 If _fileSuffix <> StringTable.GetString31() Then
                     Try
                         CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, _currentFilePath, length, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
@@ -117,7 +117,7 @@ Partial Public Class FindReplaceForm
                     End Try
                 End If
             End If
-            If DialogProvider.GetMainDialog().FinalizeOption.Checked Then
+            If DialogProvider.ProgressForm.FinalizeOption.Checked Then
                 Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText843())
                 CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText844(), CallType.Method)
                 CallByName(CallByName(CallByName(_automationObject, StringTable.GetText845(), CallType.Get), StringTable.GetText846(), CallType.Get), StringTable.GetText847(), CallType.Let, 0)

@@ -361,7 +361,7 @@ Partial Public Class FindReplaceForm
                 ' _cellValues is indexed from zero, while itemNumber and rowNumber count from
                 ' one: item 1, row 3 writes to (0, 2). The array is written only when the menu
                 ' item is checked.
-                If u.DialogProvider.SettingsForm.AjaxToolStripMenuItem.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText906()
+                If u.DialogProvider.ProgressForm.KeepResultsLogCheck.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText906()
             ElseIf replaceText = StringTable.GetString31() Or findText = Nothing Then
 
                 ' When the flag matches, the status does not depend on found, and _cellValues
@@ -376,19 +376,19 @@ Partial Public Class FindReplaceForm
                         statusCell.Value = StringTable.GetText909()
                         ' The grid cell gets GetText909 while _cellValues gets GetText910, so
                         ' the two can hold different texts for the same result.
-                        If u.DialogProvider.SettingsForm.AjaxToolStripMenuItem.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText910()
+                        If u.DialogProvider.ProgressForm.KeepResultsLogCheck.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText910()
                     Else
                         statusCell.Value = StringTable.GetText906()
-                        If u.DialogProvider.SettingsForm.AjaxToolStripMenuItem.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText906()
+                        If u.DialogProvider.ProgressForm.KeepResultsLogCheck.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText906()
                     End If
                 End If
 
             ElseIf found = True Then
                 statusCell.Value = StringTable.GetText911()
-                If u.DialogProvider.SettingsForm.AjaxToolStripMenuItem.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText911()
+                If u.DialogProvider.ProgressForm.KeepResultsLogCheck.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText911()
             Else
                 statusCell.Value = StringTable.GetText906()
-                If u.DialogProvider.SettingsForm.AjaxToolStripMenuItem.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText906()
+                If u.DialogProvider.ProgressForm.KeepResultsLogCheck.Checked = True Then _cellValues(itemNumber - 1, rowNumber - 1) = StringTable.GetText906()
             End If
 
         Catch ex As Exception

@@ -2,17 +2,17 @@ Imports App.Strings
 
 ''' <summary>
 ''' The filter dialog: keeps the listed files of chosen extensions, or those whose names pass a
-''' name test. AppState.ProcessMode tells it which.
+''' name test. AppState.DefinedAction tells it which.
 ''' </summary>
 ''' <remarks>
 ''' The main form's filter methods close the dialog themselves. The radio the opener checked
-''' before ShowDialog (BoldButton or UnderlineButton) is kept.
+''' before ShowDialog (ContainsButton or NotContainsButton) is kept.
 ''' </remarks>
 Public Class ProcessingDialog
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents BoldButton As New RadioButton
-    Friend WithEvents UnderlineButton As New RadioButton
+    Friend WithEvents ContainsButton As New RadioButton
+    Friend WithEvents NotContainsButton As New RadioButton
 
     ' Filter by extension (GetString210).
     Friend WithEvents ExtensionPanel As New Panel
@@ -36,7 +36,7 @@ Public Class ProcessingDialog
     Friend WithEvents FilterButton As New Button
     Friend WithEvents CancelFilterButton As New Button
 
-    ''' <summary>What AppState.ProcessMode asks of the dialog.</summary>
+    ''' <summary>What AppState.DefinedAction asks of the dialog.</summary>
     Friend Enum FilterMode
         ByExtensions
         ByName
@@ -75,13 +75,13 @@ Public Class ProcessingDialog
         ExtensionPanel.Size = New Size(PanelWidth, 56)
         ExtensionPanel.Controls.AddRange(New Control() {ExtensionsLabel, DocCheckBox, DocxCheckBox, RtfCheckBox, TxtCheckBox})
 
-        BoldButton.Text = "Name contains"
-        BoldButton.AutoSize = True
-        BoldButton.Location = New Point(4, 6)
-        BoldButton.Checked = True
-        UnderlineButton.Text = "Name does not contain"
-        UnderlineButton.AutoSize = True
-        UnderlineButton.Location = New Point(4, 28)
+        ContainsButton.Text = "Name contains"
+        ContainsButton.AutoSize = True
+        ContainsButton.Location = New Point(4, 6)
+        ContainsButton.Checked = True
+        NotContainsButton.Text = "Name does not contain"
+        NotContainsButton.AutoSize = True
+        NotContainsButton.Location = New Point(4, 28)
         HasDigitsButton.Text = "Name has digits"
         HasDigitsButton.AutoSize = True
         HasDigitsButton.Location = New Point(170, 6)
@@ -94,7 +94,7 @@ Public Class ProcessingDialog
         TermTextBox.Location = New Point(44, 56)
         TermTextBox.Size = New Size(268, 20)
         NamePanel.Size = New Size(PanelWidth, 82)
-        NamePanel.Controls.AddRange(New Control() {BoldButton, UnderlineButton, HasDigitsButton, AllDigitsButton, TermLabel, TermTextBox})
+        NamePanel.Controls.AddRange(New Control() {ContainsButton, NotContainsButton, HasDigitsButton, AllDigitsButton, TermLabel, TermTextBox})
 
         SingleExtensionLabel.Text = "Keep the files with the extension (as .docx):"
         SingleExtensionLabel.AutoSize = True
@@ -162,21 +162,21 @@ Public Class ProcessingDialog
 
     ''' <summary>The digit tests need no text.</summary>
     Private Sub UpdateTermState()
-        TermTextBox.Enabled = BoldButton.Checked OrElse UnderlineButton.Checked
+        TermTextBox.Enabled = ContainsButton.Checked OrElse NotContainsButton.Checked
         TermLabel.Enabled = TermTextBox.Enabled
     End Sub
 
-    Private Sub NameRadio_CheckedChanged(sender As Object, e As EventArgs) Handles BoldButton.CheckedChanged,
-            UnderlineButton.CheckedChanged, HasDigitsButton.CheckedChanged, AllDigitsButton.CheckedChanged
+    Private Sub NameRadio_CheckedChanged(sender As Object, e As EventArgs) Handles ContainsButton.CheckedChanged,
+            NotContainsButton.CheckedChanged, HasDigitsButton.CheckedChanged, AllDigitsButton.CheckedChanged
         UpdateTermState()
     End Sub
 
     ''' <summary>
-    ''' The mode named in AppState.ProcessMode; GetString210 (and anything unknown) filters by the
+    ''' The mode named in AppState.DefinedAction; GetString210 (and anything unknown) filters by the
     ''' extension check boxes.
     ''' </summary>
     Friend Shared Function CurrentMode() As FilterMode
-        Dim name As String = AppState.ProcessMode
+        Dim name As String = AppState.DefinedAction
         If name = StringTable.GetString210() Then Return FilterMode.ByExtensions
         If name = StringTable.GetString211() OrElse name = StringTable.GetString204() Then Return FilterMode.ByName
         If name = StringTable.GetString212() Then Return FilterMode.ByOneExtension
@@ -216,9 +216,9 @@ Public Class ProcessingDialog
 
             Case FilterMode.ByName
                 Dim term As String = TermTextBox.Text
-                If BoldButton.Checked Then
+                If ContainsButton.Checked Then
                     RunFilter(Sub() FindReplaceForm.ApplySearchFilter(ProgressLabel, True, False, term))
-                ElseIf UnderlineButton.Checked Then
+                ElseIf NotContainsButton.Checked Then
                     RunFilter(Sub() FindReplaceForm.ApplySearchFilter(ProgressLabel, False, False, term))
                 ElseIf HasDigitsButton.Checked Then
                     RunFilter(Sub() FindReplaceForm.ApplySearchFilter(ProgressLabel, True, True, term))

@@ -1,12 +1,12 @@
 Imports App.Strings
 
 ''' <summary>
-''' The progress and options dialog. The main form names it ProgressForm, OptionsForm and
-''' SettingsForm; AppState.DefinedAction tells it which of the main form's jobs to run.
+''' The progress and options dialog. AppState.DefinedAction tells it which of the main form's jobs
+''' to run.
 ''' </summary>
 ''' <remarks>
-''' One instance serves every action, and the main form's methods move Panel7 to (2,2) and shrink
-''' the dialog, so the normal layout is laid out again each time the dialog is shown
+''' One instance serves every action, and the main form's methods move ProgressPanel to (2,2) and
+''' shrink the dialog, so the normal layout is laid out again each time the dialog is shown
 ''' (SetVisibleCore), before the action is read. The job of an action that runs at once is posted
 ''' with BeginInvoke, so it runs inside ShowDialog's loop after the dialog is on screen. The Shown
 ''' event is not used: under Mono it is raised only once when the dialog closes itself from it.
@@ -14,23 +14,23 @@ Imports App.Strings
 Public Class ProgressForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextBox1 As New TextBox
-    Friend WithEvents CancelLabel As New Button
-    Friend WithEvents ExcelTemplateRI As New CheckBox
+    Friend WithEvents FolderTextBox As New TextBox
+    Friend WithEvents CloseButton As New Button
+    Friend WithEvents FromSpreadsheetCheck As New CheckBox
     Friend WithEvents ProcessSubFolders As New CheckBox
     Friend WithEvents AppendCheckBox As New CheckBox
-    Friend WithEvents LoadModeFirstRadio As New RadioButton
-    Friend WithEvents LoadModeSecondRadio As New RadioButton
-    Friend WithEvents Panel7 As New Panel
-    Friend WithEvents ProgressBarStats As New ProgressBar
-    Friend WithEvents ProgressBarText As New Label
+    Friend WithEvents WordsOnlyRadio As New RadioButton
+    Friend WithEvents WithFormatsRadio As New RadioButton
+    Friend WithEvents ProgressPanel As New Panel
+    Friend WithEvents ImportProgressBar As New ProgressBar
+    Friend WithEvents PercentLabel As New Label
     Friend WithEvents OutputFolderBox As New TextBox
-    Friend WithEvents CreateFolderCheck As New CheckBox
+    Friend WithEvents SaveToFolderOption As New CheckBox
     Friend WithEvents NewFolderCheckBox As New CheckBox
-    Friend WithEvents SendtoTextBox As New TextBox
+    Friend WithEvents SuffixTextBox As New TextBox
     Friend WithEvents SaveOriginalCheckBox As New CheckBox
-    Friend WithEvents ReplaceBackgroundCheckBox As New CheckBox
-    Friend WithEvents ZipOutputCheck As New CheckBox
+    Friend WithEvents KeepResultsLogCheck As New CheckBox
+    Friend WithEvents UsePasswordCheck As New CheckBox
     Friend WithEvents FinalizeOption As New CheckBox
     Friend WithEvents StatusLabel As New Label
 
@@ -50,7 +50,7 @@ Public Class ProgressForm
     Friend WithEvents SuffixLabel As New Label
     Friend WithEvents OptionsOkButton As New Button
     Friend WithEvents OutputFolderBrowser As New FolderBrowserDialog
-    ' Panel7: the run's labels and bars, and the Start button beside CancelLabel.
+    ' ProgressPanel: the run's labels and bars, and the Start button beside CloseButton.
     Friend WithEvents RunCaptionLabel As New Label
     Friend WithEvents RunInfoLabel As New Label
     Friend WithEvents RunStepLabel As New Label
@@ -58,51 +58,6 @@ Public Class ProgressForm
     Friend WithEvents RunRowProgressBar As New ProgressBar
     Friend WithEvents StartActionButton As New Button
 
-    Friend ReadOnly Property ProgressCaptionLabel As Button
-        Get
-            Return CancelLabel
-        End Get
-    End Property
-    Friend ReadOnly Property CloseButton As Button
-        Get
-            Return CancelLabel
-        End Get
-    End Property
-    Friend ReadOnly Property ProgressPanel As Panel
-        Get
-            Return Panel7
-        End Get
-    End Property
-    Friend ReadOnly Property ForeControlPanel As Panel
-        Get
-            Return Panel7
-        End Get
-    End Property
-    Friend ReadOnly Property ImportProgressBar As ProgressBar
-        Get
-            Return ProgressBarStats
-        End Get
-    End Property
-    Friend ReadOnly Property PercentLabel As Label
-        Get
-            Return ProgressBarText
-        End Get
-    End Property
-    Friend ReadOnly Property BackupFolderTextBox As TextBox
-        Get
-            Return OutputFolderBox
-        End Get
-    End Property
-    Friend ReadOnly Property SaveToFolderOption As CheckBox
-        Get
-            Return CreateFolderCheck
-        End Get
-    End Property
-    Friend ReadOnly Property AjaxToolStripMenuItem As CheckBox
-        Get
-            Return ReplaceBackgroundCheckBox
-        End Get
-    End Property
 
     ''' <summary>What AppState.DefinedAction asks of the dialog.</summary>
     Friend Enum DialogAction
@@ -140,9 +95,9 @@ Public Class ProgressForm
         FolderLabel.Text = "Folder:"
         FolderLabel.AutoSize = True
         FolderLabel.Location = New Point(4, 6)
-        TextBox1.ReadOnly = True
-        TextBox1.Location = New Point(4, 24)
-        TextBox1.Size = New Size(348, 20)
+        FolderTextBox.ReadOnly = True
+        FolderTextBox.Location = New Point(4, 24)
+        FolderTextBox.Size = New Size(348, 20)
         PatternLabel.Text = "File pattern (empty: the usual documents):"
         PatternLabel.AutoSize = True
         PatternLabel.Location = New Point(4, 52)
@@ -151,28 +106,28 @@ Public Class ProgressForm
         ProcessSubFolders.AutoSize = True
         ProcessSubFolders.Location = New Point(4, 98)
         FolderPanel.Size = New Size(PanelWidth, 124)
-        FolderPanel.Controls.AddRange(New Control() {FolderLabel, TextBox1, PatternLabel, PatternTextBox})
+        FolderPanel.Controls.AddRange(New Control() {FolderLabel, FolderTextBox, PatternLabel, PatternTextBox})
 
         ' --- Import a saved list ---
-        LoadModeFirstRadio.Text = "Words only"
-        LoadModeFirstRadio.AutoSize = True
-        LoadModeFirstRadio.Location = New Point(4, 6)
-        LoadModeFirstRadio.Checked = True
-        LoadModeSecondRadio.Text = "Words with formats"
-        LoadModeSecondRadio.AutoSize = True
-        LoadModeSecondRadio.Location = New Point(4, 30)
+        WordsOnlyRadio.Text = "Words only"
+        WordsOnlyRadio.AutoSize = True
+        WordsOnlyRadio.Location = New Point(4, 6)
+        WordsOnlyRadio.Checked = True
+        WithFormatsRadio.Text = "Words with formats"
+        WithFormatsRadio.AutoSize = True
+        WithFormatsRadio.Location = New Point(4, 30)
         AppendCheckBox.Text = "Add to the current list"
         AppendCheckBox.AutoSize = True
         AppendCheckBox.Location = New Point(4, 60)
         ImportPanel.Size = New Size(PanelWidth, 86)
-        ImportPanel.Controls.AddRange(New Control() {LoadModeFirstRadio, LoadModeSecondRadio, AppendCheckBox})
+        ImportPanel.Controls.AddRange(New Control() {WordsOnlyRadio, WithFormatsRadio, AppendCheckBox})
 
         ' --- Import words ---
-        ExcelTemplateRI.Text = "From a spreadsheet (first column find, second replace)"
-        ExcelTemplateRI.AutoSize = True
-        ExcelTemplateRI.Location = New Point(4, 6)
+        FromSpreadsheetCheck.Text = "From a spreadsheet (first column find, second replace)"
+        FromSpreadsheetCheck.AutoSize = True
+        FromSpreadsheetCheck.Location = New Point(4, 6)
         WordsPanel.Size = New Size(PanelWidth, 58)
-        WordsPanel.Controls.Add(ExcelTemplateRI)
+        WordsPanel.Controls.Add(FromSpreadsheetCheck)
 
         ' --- The run's options ---
         OutputFolderLabel.Text = "Output folder:"
@@ -183,43 +138,43 @@ Public Class ProgressForm
         BrowseButton.Text = "Browse..."
         BrowseButton.Location = New Point(276, 22)
         BrowseButton.Size = New Size(76, 24)
-        CreateFolderCheck.Text = "Save copies into this folder (otherwise beside the originals)"
-        CreateFolderCheck.AutoSize = True
-        CreateFolderCheck.Location = New Point(4, 52)
+        SaveToFolderOption.Text = "Save copies into this folder (otherwise beside the originals)"
+        SaveToFolderOption.AutoSize = True
+        SaveToFolderOption.Location = New Point(4, 52)
         NewFolderCheckBox.Text = "In a dated subfolder"
         NewFolderCheckBox.AutoSize = True
         NewFolderCheckBox.Location = New Point(22, 74)
         SuffixLabel.Text = "Name suffix:"
         SuffixLabel.AutoSize = True
         SuffixLabel.Location = New Point(4, 103)
-        SendtoTextBox.Text = "edited"
-        SendtoTextBox.Location = New Point(90, 100)
-        SendtoTextBox.Size = New Size(140, 20)
+        SuffixTextBox.Text = "edited"
+        SuffixTextBox.Location = New Point(90, 100)
+        SuffixTextBox.Size = New Size(140, 20)
         SaveOriginalCheckBox.Text = "Ask before overwriting originals when the suffix is empty"
         SaveOriginalCheckBox.AutoSize = True
         SaveOriginalCheckBox.Checked = True
         SaveOriginalCheckBox.Location = New Point(4, 126)
-        ReplaceBackgroundCheckBox.Text = "Keep a results log"
-        ReplaceBackgroundCheckBox.AutoSize = True
-        ReplaceBackgroundCheckBox.Checked = True
-        ReplaceBackgroundCheckBox.Location = New Point(4, 148)
+        KeepResultsLogCheck.Text = "Keep a results log"
+        KeepResultsLogCheck.AutoSize = True
+        KeepResultsLogCheck.Checked = True
+        KeepResultsLogCheck.Location = New Point(4, 148)
         FinalizeOption.Text = "Clear highlighting when done"
         FinalizeOption.AutoSize = True
         FinalizeOption.Location = New Point(4, 170)
-        ZipOutputCheck.Text = "Open with the document password"
-        ZipOutputCheck.AutoSize = True
-        ZipOutputCheck.Checked = False
-        ZipOutputCheck.Location = New Point(4, 192)
+        UsePasswordCheck.Text = "Open with the document password"
+        UsePasswordCheck.AutoSize = True
+        UsePasswordCheck.Checked = False
+        UsePasswordCheck.Location = New Point(4, 192)
         OptionsOkButton.Text = "OK"
         OptionsOkButton.Location = New Point(276, 218)
         OptionsOkButton.Size = New Size(76, 24)
         OptionsPanel.Size = New Size(PanelWidth, 246)
-        OptionsPanel.Controls.AddRange(New Control() {OutputFolderLabel, OutputFolderBox, BrowseButton, CreateFolderCheck,
-            NewFolderCheckBox, SuffixLabel, SendtoTextBox, SaveOriginalCheckBox, ReplaceBackgroundCheckBox,
-            FinalizeOption, ZipOutputCheck, OptionsOkButton})
+        OptionsPanel.Controls.AddRange(New Control() {OutputFolderLabel, OutputFolderBox, BrowseButton, SaveToFolderOption,
+            NewFolderCheckBox, SuffixLabel, SuffixTextBox, SaveOriginalCheckBox, KeepResultsLogCheck,
+            FinalizeOption, UsePasswordCheck, OptionsOkButton})
         OutputFolderBrowser.Description = "Folder for the edited copies"
 
-        ' --- Panel7: progress, Start and Cancel/Stop (fits the 380 x 152 compact dialog) ---
+        ' --- ProgressPanel: progress, Start and Cancel/Stop (fits the 380 x 152 compact dialog) ---
         RunCaptionLabel.AutoEllipsis = True
         RunCaptionLabel.Location = New Point(4, 2)
         RunCaptionLabel.Size = New Size(348, 16)
@@ -236,21 +191,21 @@ Public Class ProgressForm
         RunRowProgressBar.Size = New Size(348, 8)
         StatusLabel.AutoEllipsis = True
         StatusLabel.Size = New Size(268, 16)
-        ProgressBarText.TextAlign = ContentAlignment.TopRight
-        ProgressBarText.Location = New Point(276, 10)
-        ProgressBarText.Size = New Size(76, 16)
-        ProgressBarStats.Location = New Point(4, 32)
-        ProgressBarStats.Size = New Size(348, 18)
+        PercentLabel.TextAlign = ContentAlignment.TopRight
+        PercentLabel.Location = New Point(276, 10)
+        PercentLabel.Size = New Size(76, 16)
+        ImportProgressBar.Location = New Point(4, 32)
+        ImportProgressBar.Size = New Size(348, 18)
         StartActionButton.Text = "Start"
         StartActionButton.Location = New Point(192, 78)
         StartActionButton.Size = New Size(76, 24)
-        CancelLabel.Text = "Cancel"
-        CancelLabel.DialogResult = DialogResult.None
-        CancelLabel.Location = New Point(276, 78)
-        CancelLabel.Size = New Size(76, 24)
-        Panel7.Size = New Size(PanelWidth, 106)
-        Panel7.Controls.AddRange(New Control() {RunCaptionLabel, RunInfoLabel, RunStepLabel, RunFileProgressBar,
-            RunRowProgressBar, StatusLabel, ProgressBarText, ProgressBarStats, StartActionButton, CancelLabel})
+        CloseButton.Text = "Cancel"
+        CloseButton.DialogResult = DialogResult.None
+        CloseButton.Location = New Point(276, 78)
+        CloseButton.Size = New Size(76, 24)
+        ProgressPanel.Size = New Size(PanelWidth, 106)
+        ProgressPanel.Controls.AddRange(New Control() {RunCaptionLabel, RunInfoLabel, RunStepLabel, RunFileProgressBar,
+            RunRowProgressBar, StatusLabel, PercentLabel, ImportProgressBar, StartActionButton, CloseButton})
 
         Me.AutoScaleMode = AutoScaleMode.None
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
@@ -258,13 +213,13 @@ Public Class ProgressForm
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
         Me.StartPosition = FormStartPosition.CenterParent
-        Me.Controls.AddRange(New Control() {FolderPanel, ImportPanel, WordsPanel, OptionsPanel, Panel7})
+        Me.Controls.AddRange(New Control() {FolderPanel, ImportPanel, WordsPanel, OptionsPanel, ProgressPanel})
         Me.ClientSize = New Size(PanelWidth + 4, 112)
         Me.ResumeLayout(False)
     End Sub
 
     ''' <summary>
-    ''' The normal layout of an action: its panel at (2,2), Panel7 under it (or alone at (2,2) in
+    ''' The normal layout of an action: its panel at (2,2), ProgressPanel under it (or alone at (2,2) in
     ''' the compact 380 x 152 size), the control box back, nothing running.
     ''' </summary>
     Private Sub ApplyLayout(action As DialogAction)
@@ -289,8 +244,8 @@ Public Class ProgressForm
         RunStepLabel.Visible = isRun
         RunFileProgressBar.Visible = isRun
         RunRowProgressBar.Visible = isRun
-        ProgressBarStats.Visible = Not isRun
-        ProgressBarText.Visible = Not isRun
+        ImportProgressBar.Visible = Not isRun
+        PercentLabel.Visible = Not isRun
         StatusLabel.Location = If(isRun, New Point(4, 64), New Point(4, 10))
         RunCaptionLabel.Text = String.Empty
         RunInfoLabel.Text = String.Empty
@@ -298,12 +253,12 @@ Public Class ProgressForm
         RunFileProgressBar.Value = 0
         RunRowProgressBar.Value = 0
         StatusLabel.Text = String.Empty
-        ProgressBarText.Text = String.Empty
-        ProgressBarStats.Value = 0
+        PercentLabel.Text = String.Empty
+        ImportProgressBar.Value = 0
 
-        CancelLabel.Text = "Cancel"
-        CancelLabel.Enabled = True
-        Panel7.Visible = True
+        CloseButton.Text = "Cancel"
+        CloseButton.Enabled = True
+        ProgressPanel.Visible = True
 
         Dim modePanel As Panel = Nothing
         Select Case action
@@ -341,18 +296,18 @@ Public Class ProgressForm
 
         If modePanel Is Nothing Then
             ' Jobs that run at once, and an unknown action: the compact progress window.
-            Panel7.Location = New Point(2, 2)
-            Panel7.BringToFront()
+            ProgressPanel.Location = New Point(2, 2)
+            ProgressPanel.BringToFront()
             Me.Size = New Size(CompactWidth, CompactHeight)
         Else
             modePanel.Location = New Point(2, 2)
             modePanel.Visible = True
             If action = DialogAction.Options Then
-                Panel7.Visible = False
+                ProgressPanel.Visible = False
                 Me.ClientSize = New Size(PanelWidth + 4, modePanel.Bottom + 2)
             Else
-                Panel7.Location = New Point(2, modePanel.Bottom + 4)
-                Me.ClientSize = New Size(PanelWidth + 4, Panel7.Bottom + 2)
+                ProgressPanel.Location = New Point(2, modePanel.Bottom + 4)
+                Me.ClientSize = New Size(PanelWidth + 4, ProgressPanel.Bottom + 2)
             End If
         End If
 
@@ -393,17 +348,17 @@ Public Class ProgressForm
     End Function
 
     Private Sub UpdateOutputFolderState()
-        OutputFolderBox.Enabled = CreateFolderCheck.Checked
-        BrowseButton.Enabled = CreateFolderCheck.Checked
-        NewFolderCheckBox.Enabled = CreateFolderCheck.Checked
+        OutputFolderBox.Enabled = SaveToFolderOption.Checked
+        BrowseButton.Enabled = SaveToFolderOption.Checked
+        NewFolderCheckBox.Enabled = SaveToFolderOption.Checked
         ' StartProcessing creates the dated folder whenever this box is checked, so it must not
         ' stay checked without an output folder.
-        If Not CreateFolderCheck.Checked Then NewFolderCheckBox.Checked = False
+        If Not SaveToFolderOption.Checked Then NewFolderCheckBox.Checked = False
     End Sub
 
-    ''' <summary>A method moving Panel7 to (2,2) compacts the dialog: the panel behind it goes.</summary>
-    Private Sub Panel7_LocationChanged(sender As Object, e As EventArgs) Handles Panel7.LocationChanged
-        If Panel7.Location = New Point(2, 2) Then
+    ''' <summary>A method moving ProgressPanel to (2,2) compacts the dialog: the panel behind it goes.</summary>
+    Private Sub ProgressPanel_LocationChanged(sender As Object, e As EventArgs) Handles ProgressPanel.LocationChanged
+        If ProgressPanel.Location = New Point(2, 2) Then
             FolderPanel.Visible = False
             ImportPanel.Visible = False
             WordsPanel.Visible = False
@@ -451,7 +406,7 @@ Public Class ProgressForm
 
     ''' <summary>
     ''' Runs one of the main form's jobs; the job closes the dialog when done. While it runs, the
-    ''' choices are locked and CancelLabel cancels or stops instead of closing.
+    ''' choices are locked and CloseButton cancels or stops instead of closing.
     ''' </summary>
     Private Sub RunJob(job As Action, Optional isBatch As Boolean = False)
         _running = True
@@ -460,8 +415,8 @@ Public Class ProgressForm
         ImportPanel.Enabled = False
         WordsPanel.Enabled = False
         OptionsPanel.Enabled = False
-        CancelLabel.Text = If(isBatch, "Stop", "Cancel")
-        CancelLabel.Enabled = True
+        CloseButton.Text = If(isBatch, "Stop", "Cancel")
+        CloseButton.Enabled = True
         Me.ControlBox = False
         Try
             job()
@@ -471,8 +426,8 @@ Public Class ProgressForm
         Finally
             _running = False
             Me.ControlBox = True
-            CancelLabel.Text = "Cancel"
-            CancelLabel.Enabled = True
+            CloseButton.Text = "Cancel"
+            CloseButton.Enabled = True
             ' A job that returns without closing (a missing folder, an empty file list, a declined
             ' question) leaves the dialog as it was, to try again or cancel.
             If Me.Visible Then
@@ -480,7 +435,7 @@ Public Class ProgressForm
                 ImportPanel.Enabled = True
                 WordsPanel.Enabled = True
                 OptionsPanel.Enabled = True
-                StartActionButton.Visible = (Panel7.Location <> New Point(2, 2) AndAlso _action <> DialogAction.Options)
+                StartActionButton.Visible = (ProgressPanel.Location <> New Point(2, 2) AndAlso _action <> DialogAction.Options)
             End If
         End Try
     End Sub
@@ -492,9 +447,9 @@ Public Class ProgressForm
                 Dim pattern As String = PatternTextBox.Text.Trim()
                 Me.Tag = If(pattern.Length = 0, StringTable.GetString31(), pattern)
                 _includeSubfolders = ProcessSubFolders.Checked
-                RunJob(Sub() FindReplaceForm.Cbls(StatusLabel, TextBox1.Text, ProcessSubFolders.Checked))
+                RunJob(Sub() FindReplaceForm.Cbls(StatusLabel, FolderTextBox.Text, ProcessSubFolders.Checked))
             Case DialogAction.ImportList
-                RunJob(Sub() FindReplaceForm.ImportRowsFromFile(StatusLabel, LoadModeFirstRadio.Checked))
+                RunJob(Sub() FindReplaceForm.ImportRowsFromFile(StatusLabel, WordsOnlyRadio.Checked))
             Case DialogAction.ImportWords
                 RunJob(Sub() FindReplaceForm.RLItems(StatusLabel))
             Case DialogAction.StartRun
@@ -503,7 +458,7 @@ Public Class ProgressForm
     End Sub
 
     Private Sub StartRun()
-        If CreateFolderCheck.Checked AndAlso OutputFolderBox.Text.Trim().Length = 0 Then
+        If SaveToFolderOption.Checked AndAlso OutputFolderBox.Text.Trim().Length = 0 Then
             MsgBox("Choose the folder for the copies first.", MsgBoxStyle.Exclamation)
             OutputFolderBox.Focus()
             Return
@@ -519,12 +474,12 @@ Public Class ProgressForm
     ''' Cancel/Stop: while a job runs it raises the flags the loops read and leaves closing to the
     ''' job; otherwise it closes the dialog.
     ''' </summary>
-    Private Sub CancelLabel_Click(sender As Object, e As EventArgs) Handles CancelLabel.Click
+    Private Sub CloseButton_Click(sender As Object, e As EventArgs) Handles CloseButton.Click
         If _running Then
             AppState.CancelOP = True
             AppState.CancelRequested = True
             AppState.StopRequested = True
-            CancelLabel.Enabled = False
+            CloseButton.Enabled = False
         Else
             Me.Close()
         End If
@@ -543,7 +498,7 @@ Public Class ProgressForm
         End If
     End Sub
 
-    Private Sub CreateFolderCheck_CheckedChanged(sender As Object, e As EventArgs) Handles CreateFolderCheck.CheckedChanged
+    Private Sub SaveToFolderOption_CheckedChanged(sender As Object, e As EventArgs) Handles SaveToFolderOption.CheckedChanged
         UpdateOutputFolderState()
     End Sub
 

@@ -18,12 +18,12 @@ Public Class RunTests
         AddPair(form, "Cat", "Dog", True, False)
         AddPair(form, "sat", "stood", False, True)
         AddPair(form, "zebra", "horse", False, False)
-        Dim options = u.DialogProvider.OptionsForm
-        options.SendtoTextBox.Text = suffix
+        Dim options = u.DialogProvider.ProgressForm
+        options.SuffixTextBox.Text = suffix
         options.NewFolderCheckBox.Checked = False
-        options.CreateFolderCheck.Checked = outputFolder IsNot Nothing
+        options.SaveToFolderOption.Checked = outputFolder IsNot Nothing
         options.OutputFolderBox.Text = outputFolder
-        options.ReplaceBackgroundCheckBox.Checked = True
+        options.KeepResultsLogCheck.Checked = True
         Dim bar As New ProgressBar With {.Maximum = 100}
         form.StartProcessing(New Label, New Label, New ProgressBar, bar, New Label)
         Return form

@@ -88,7 +88,7 @@ Public Class WordListTests
                    Dim form = Ui.NewMainForm()
                    form.Show()
                    Dim dialog = u.DialogProvider.ProgressForm
-                   dialog.ExcelTemplateRI.Checked = False
+                   dialog.FromSpreadsheetCheck.Checked = False
                    dialog.ProcessSubFolders.Checked = True
                    Using answer As New ModalAnswer(DialogResult.OK)
                        answer.PickFile(form.OpenFileDialog, TempFile(".txt", "alpha,beta" & vbCrLf & "gamma" & vbCrLf))
@@ -98,7 +98,7 @@ Public Class WordListTests
 
                    form.FindReplaceGrid.Rows.Clear()
                    dialog = u.DialogProvider.ProgressForm
-                   dialog.ExcelTemplateRI.Checked = True
+                   dialog.FromSpreadsheetCheck.Checked = True
                    Using answer As New ModalAnswer(DialogResult.OK)
                        answer.PickFile(form.OpenFileDialog, TempFile(".csv", "colour,color" & vbLf & "grey" & vbTab & "gray" & vbLf))
                        form.RLItems(New Label)
