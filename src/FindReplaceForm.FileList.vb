@@ -26,7 +26,7 @@ Partial Public Class FindReplaceForm
             If _selectedFiles.Length > 0 Then
                 AppState.DefinedAction = StringTable.GetString207()
                 u.DialogProvider.ProgressForm.Text = StringTable.GetString222()
-                ' ShowDialog blocks until the progress form closes, and AddFilesWorker and Cbls
+                ' ShowDialog blocks until the progress form closes, and AddFilesWorker and AddFolderFiles
                 ' close it when they finish. The label and status lines below therefore run only
                 ' after the files have been added.
                 u.DialogProvider.ProgressForm.ShowDialog()
@@ -88,10 +88,10 @@ Partial Public Class FindReplaceForm
         Application.DoEvents()
         Dim firstcount As Object = 0
         firstcount = FilesList.Items.Count
-        Cbls(FilesList, StatusProgressBar, ist + 1, StringTable.GetText731())
+        SetProgress(FilesList, StatusProgressBar, ist + 1, StringTable.GetText731())
         ' The cap is checked again for each file, so a batch that starts at three entries stops
         ' once the list reaches five. CancelOP then ends this loop and also stops the folder scan
-        ' in Cbls.
+        ' in AddFolderFiles.
         For Di = 0 To ist
             If AppState.LicenseDisabled = False Then
                 If FilesList.Items.Count >= 5 Then
@@ -108,8 +108,8 @@ Partial Public Class FindReplaceForm
                 Dim file As String = _selectedFiles(Di)
                 Dim title As String = Path.GetFileName(file)
                 ' Mid is 1-based, so only the first 110 characters of the path are shown.
-                Cbls(FilesList, StatusLabel, StringTable.GetText747() & Mid(file, 1, 110))
-                Cbls(FilesList, StatusProgressBar, Li, StringTable.GetText729())
+                SetStatus(FilesList, StatusLabel, StringTable.GetText747() & Mid(file, 1, 110))
+                SetProgress(FilesList, StatusProgressBar, Li, StringTable.GetText729())
                 ' Files whose name starts with these two characters are skipped entirely.
                 savetitle = Mid(title, 1, 2)
                 If savetitle <> StringTable.GetText748() Then
@@ -117,7 +117,7 @@ Partial Public Class FindReplaceForm
                     ' gives ".do".
                     saveExt = Mid(Path.GetExtension(file), 1, 3).ToLower
                     If saveExt = StringTable.GetText749() Or saveExt = StringTable.GetText750() Or saveExt = StringTable.GetText751() Then
-                        Cbls(FilesList, OriginalWordList, 0, title, file)
+                        AddFileRow(FilesList, OriginalWordList, 0, title, file)
                     End If
                     firstcount = firstcount + 1
                 End If
@@ -156,10 +156,10 @@ Partial Public Class FindReplaceForm
 
     ''' <summary>
     ''' The folder path comes from the argument and the extension filter comes from
-    ''' ProgressForm.Tag, with a default when the Tag is empty. Level True walks subfolders
+    ''' ProgressForm.Tag, with a default when the Tag is empty. includeSubfolders walks subfolders
     ''' breadth-first.
     ''' </summary>
-    Sub Cbls(ByVal lb As Label, ByVal folderPath As String, ByVal Level As Boolean)
+    Sub AddFolderFiles(ByVal lb As Label, ByVal folderPath As String, ByVal includeSubfolders As Boolean)
         StatusLabel.Text = StringTable.GetString224()
 
         Application.DoEvents()
@@ -169,7 +169,7 @@ Partial Public Class FindReplaceForm
             Dim ext As String = u.DialogProvider.ProgressForm.Tag
             If ext = StringTable.GetString31() Then ext = StringTable.GetString139()
             Dim Fi As Integer = 0
-            If Level = True Then
+            If includeSubfolders = True Then
                 Dim directories As New List(Of String)
                 Dim g As Integer = 0
                 Dim icount As Integer = 0

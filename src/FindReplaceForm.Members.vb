@@ -9,7 +9,7 @@ Partial Public Class FindReplaceForm
     ''' Sets the text of a label or list cell. The workers call this, so the change is made on the
     ''' thread that owns owner.
     ''' </summary>
-    Sub Cbls(ByVal owner As Control, ByVal target As Object, ByVal text As String)
+    Sub SetStatus(ByVal owner As Control, ByVal target As Object, ByVal text As String)
         If owner.InvokeRequired Then
             owner.Invoke(New Action(Sub() target.Text = text))
         Else
@@ -20,7 +20,7 @@ Partial Public Class FindReplaceForm
     ''' <summary>
     ''' Sets the named Integer property (such as Maximum or Value) of target.
     ''' </summary>
-    Sub Cbls(ByVal owner As Control, ByVal target As Object, ByVal value As Integer, ByVal propertyName As String)
+    Sub SetProgress(ByVal owner As Control, ByVal target As Object, ByVal value As Integer, ByVal propertyName As String)
         If owner.InvokeRequired Then
             owner.Invoke(New Action(Sub() CallByName(target, propertyName, CallType.Let, value)))
         Else
@@ -32,9 +32,9 @@ Partial Public Class FindReplaceForm
     ''' Adds a file row (name, full path, empty status) to list, and a copy to master when that is
     ''' another list.
     ''' </summary>
-    Sub Cbls(ByVal list As ListView, ByVal master As ListView, ByVal imageIndex As Integer, ByVal title As String, ByVal path As String)
+    Sub AddFileRow(ByVal list As ListView, ByVal master As ListView, ByVal imageIndex As Integer, ByVal title As String, ByVal path As String)
         If list.InvokeRequired Then
-            list.Invoke(New Action(Sub() Cbls(list, master, imageIndex, title, path)))
+            list.Invoke(New Action(Sub() AddFileRow(list, master, imageIndex, title, path)))
             Exit Sub
         End If
         Dim item As New ListViewItem(New String() {title, path, StringTable.GetString31()}, imageIndex)

@@ -29,9 +29,9 @@ Partial Public Class FindReplaceForm
         Try
             CallByName(_automationObject, StringTable.GetText730(), CallType.Let, False)
             Try
-                Cbls(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText795())
+                SetStatus(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText795())
                 If Path.GetExtension(_currentFilePath) = StringTable.GetString182() And CallByName(_automationObject, StringTable.GetString3(), CallType.Get) < 12 AndAlso Not IsComObjectAvailable() Then
-                    Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText809())
+                    SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText809())
                     _hasError = True
                     Exit Sub
                 End If
@@ -44,7 +44,7 @@ Partial Public Class FindReplaceForm
                 End If
             Catch ex As Exception
                 If ex.Message.Contains(StringTable.GetText824()) Then
-                    Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText825())
+                    SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText825())
                     _hasError = True
                     Exit Sub
                 Else
@@ -104,7 +104,7 @@ Partial Public Class FindReplaceForm
             ' when _fileSuffix is empty either, so the source file is never written under its own
             ' name here.
             If _defaultFontName <> _currentFilePath Then
-                Cbls(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText831())
+                SetStatus(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText831())
                 If _fileSuffix <> StringTable.GetString31() Then
                     Try
                         CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, _currentFilePath, length, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
@@ -118,16 +118,16 @@ Partial Public Class FindReplaceForm
                 End If
             End If
             If DialogProvider.ProgressForm.FinalizeOption.Checked Then
-                Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText843())
+                SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText843())
                 CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText844(), CallType.Method)
                 CallByName(CallByName(CallByName(_automationObject, StringTable.GetText845(), CallType.Get), StringTable.GetText846(), CallType.Get), StringTable.GetText847(), CallType.Let, 0)
             End If
             'Provide user with update
-            Cbls(ResultsList, ResultsList, 0, Path.GetFileName(_currentFilePath), _currentFilePath)
+            AddFileRow(ResultsList, ResultsList, 0, Path.GetFileName(_currentFilePath), _currentFilePath)
             ProcessAllRows()
             Exit Sub
         Catch ex As Exception
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
             _hasError = True
         End Try
     End Sub
@@ -155,14 +155,14 @@ Partial Public Class FindReplaceForm
                 WriteCell(row.Cells(StringTable.GetString578()), row.Cells(StringTable.GetString579()), row.Index + 1, _automationObject, row.Cells(StringTable.GetString578()).Value, row.Cells(StringTable.GetString579()).Value, row.Cells(StringTable.GetString582()).Value, row.Cells(StringTable.GetString583()).Value, row.Cells(StringTable.GetString592()).Value, row.Cells(StringTable.GetString593()).Value, row.Cells(StringTable.GetString584()).Value, row.Cells(StringTable.GetString581()).Value, _fileTotal, row.Cells(StringTable.GetString586()).Value, row.Cells(StringTable.GetString587()).Value, row.Cells(StringTable.GetString588()).Value, row.Cells(StringTable.GetString589()).Value, row.Cells(StringTable.GetString590()).Value, row.Cells(StringTable.GetString591()).Value, row.Cells(StringTable.GetString595()).Value, row.Cells(StringTable.GetString596()).Value, row.Cells(StringTable.GetString597()).Value, row.Cells(StringTable.GetString598()).Value, row.Cells(StringTable.GetString599()).Value, row.Cells(StringTable.GetString600()).Value, row.Cells(StringTable.GetString606()).Value, row.Cells(StringTable.GetString607()).Value, row.Cells(StringTable.GetString603()).Value, row.Cells(StringTable.GetString604()).Value, row.Cells(StringTable.GetString605()).Value, row.Cells(StringTable.GetString608()).Value, row.Cells(StringTable.GetString609()).Value, row.Cells(StringTable.GetString610()).Value, row.Cells(StringTable.GetString611()).Value, row.Cells(StringTable.GetString612()).Value, row.Cells(StringTable.GetString613()).Value, row.Cells(StringTable.GetString614()).Value, row.Cells(StringTable.GetString615()).Value, row.Cells(StringTable.GetString616()).Value, row.Cells(StringTable.GetString617()).Value, row.Cells(StringTable.GetString594()).Value, row.Cells(StringTable.GetString618()).Value, row.Cells(StringTable.GetString580()))
 
             Next
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText831())
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText831())
             CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText848(), CallType.Method)
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText849())
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText849())
             CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText827(), CallType.Let, False)
             CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText828(), CallType.Let, False)
             ReleaseComObjectSafely()
         Catch ex As Exception
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
             _hasError = True
             ' The document is closed and released here too, so the next file starts without it.
             ReleaseComObjectSafely()

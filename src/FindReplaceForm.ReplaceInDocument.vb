@@ -27,7 +27,7 @@ Partial Public Class FindReplaceForm
             CallByName(CallByName(CallByName(wordDocument, StringTable.GetText845(), CallType.Get), StringTable.GetText850(), CallType.Get), StringTable.GetText851(), CallType.Method)
             CallByName(CallByName(CallByName(CallByName(wordDocument, StringTable.GetText845(), CallType.Get), StringTable.GetText850(), CallType.Get), StringTable.GetText852(), CallType.Get), StringTable.GetText851(), CallType.Method)
 
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText853() & findText)
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText853() & findText)
 
             Dim findFont As Object = CallByName(CallByName(CallByName(wordDocument, StringTable.GetText845(), CallType.Get), StringTable.GetText850(), CallType.Get), StringTable.GetText854(), CallType.Get)
 
@@ -161,7 +161,7 @@ Partial Public Class FindReplaceForm
             ' as headers, footers or frames, also counts as found.
             If CallByName(CallByName(CallByName(wordDocument, StringTable.GetText845(), CallType.Get), StringTable.GetText850(), CallType.Get), StringTable.GetText886(), CallType.Get) = True Then found = True
 
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText887() & findText & StringTable.GetText888() & replaceText)
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), StringTable.GetText887() & findText & StringTable.GetText888() & replaceText)
 
             ' The table text must parse as a Boolean, otherwise CBool throws and the Catch
             ' handles it. When the replacement equals GetString31 and the flag matches, no
@@ -395,7 +395,7 @@ Partial Public Class FindReplaceForm
             ' Changes made to the document before the failing call stay in place. Unlike the
             ' other branches, this one writes the error text to _cellValues whatever the menu
             ' item's state.
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
             _hasError = True
 
             statusCell.Value = StringTable.GetText912()

@@ -214,7 +214,7 @@ Partial Public Class FindReplaceForm
             BufferRichTextBox.SaveFile(_footerText, RichTextBoxStreamType.UnicodePlainText)
             Application.DoEvents()
         Catch ex As Exception
-            Cbls(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
+            SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
             _hasError = True
         Finally
             ' Runs on success, failure and cancel, so the progress dialog is closed however the

@@ -447,7 +447,7 @@ Public Class ProgressForm
                 Dim pattern As String = PatternTextBox.Text.Trim()
                 Me.Tag = If(pattern.Length = 0, StringTable.GetString31(), pattern)
                 _includeSubfolders = ProcessSubFolders.Checked
-                RunJob(Sub() FindReplaceForm.Cbls(StatusLabel, FolderTextBox.Text, ProcessSubFolders.Checked))
+                RunJob(Sub() FindReplaceForm.AddFolderFiles(StatusLabel, FolderTextBox.Text, ProcessSubFolders.Checked))
             Case DialogAction.ImportList
                 RunJob(Sub() FindReplaceForm.ImportRowsFromFile(StatusLabel, WordsOnlyRadio.Checked))
             Case DialogAction.ImportWords

@@ -19,7 +19,7 @@ Public Class FileListTests
 
     Private Shared Sub ListFolder(ByVal form As FindReplace.FindReplaceForm, ByVal folder As String, ByVal subfolders As Boolean)
         u.DialogProvider.ProgressForm.Tag = "*.*"
-        form.Cbls(New Label, folder, subfolders)
+        form.AddFolderFiles(New Label, folder, subfolders)
     End Sub
 
     <Fact>
@@ -48,7 +48,7 @@ Public Class FileListTests
                    form.Show()
                    Using answer As New ModalAnswer(DialogResult.OK)
                        ListFolder(form, folder, False)
-                       ' The cap's message, then the activation dialog that Cbls opens after the stop.
+                       ' The cap's message, then the activation dialog that AddFolderFiles opens after the stop.
                        Assert.True(answer.Count >= 2)
                    End Using
                    Assert.Equal(5, form.FilesList.Items.Count)
@@ -62,7 +62,7 @@ Public Class FileListTests
                    Dim form = Ui.NewMainForm()
                    form.Show()
                    For Each name As String In {"a.txt", "b.txt", "c.txt"}
-                       form.Cbls(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
+                       form.AddFileRow(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
                    Next
                    form.FilesList.Items(1).Selected = True
                    form.DelFiles(New Label)
@@ -81,7 +81,7 @@ Public Class FileListTests
                    Dim form = Ui.NewMainForm()
                    form.Show()
                    For Each name As String In {"report1.docx", "notes.txt", "2024.rtf"}
-                       form.Cbls(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
+                       form.AddFileRow(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
                    Next
                    Dim label As New Label
                    form.LoadMatchingFiles(label, ".txt" & StringTable.GetString227() & ".rtf" & StringTable.GetString227())
