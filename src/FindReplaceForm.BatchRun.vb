@@ -8,8 +8,8 @@ Partial Public Class FindReplaceForm
 #Region "Variables"
 #End Region
 
-    Private Function ResolveFormatLabel(ByVal po As String) As String
-        Select Case po
+    Private Function HighlightIndexOfColor(ByVal colorName As String) As String
+        Select Case colorName
             Case StringTable.GetText774()
                 Return "1"
             Case StringTable.GetText775()
@@ -55,11 +55,11 @@ Partial Public Class FindReplaceForm
         ApplySelectedCellStyles()
     End Sub
 
-    Private Sub OnRefreshButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyFontStyleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ApplySelectedCellStyles()
     End Sub
 
-    Private Sub OnCancelButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnUpdateTextClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ApplyCurrentCellText()
     End Sub
 
@@ -67,39 +67,39 @@ Partial Public Class FindReplaceForm
         HintPanel.Visible = False
     End Sub
 
-    Private Sub OnForcedStartClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnBoldClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The flag is set only for the length of the call and reset right after.
         _isRefreshing = True
         ApplySelectedCellStyles()
         _isRefreshing = False
     End Sub
 
-    Private Sub OnAutoRunClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnItalicClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         _isRefreshing = True
         ApplySelectedCellStyles()
         _isRefreshing = False
     End Sub
 
-    Private Sub OnAutoRunOptionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnUnderlineClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         _isRefreshing = True
         ApplySelectedCellStyles()
         _isRefreshing = False
     End Sub
 
-    Private Sub OnPassThroughClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnStrikeClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         _isRefreshing = True
         ApplySelectedCellStyles()
         _isRefreshing = False
     End Sub
 
-    Private Sub OnQuickRunClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnColorClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         _isRefreshing = True
         ApplySelectedCellStyles()
         _isRefreshing = False
     End Sub
 
 #Region "CheckAll Uncheck All"
-    Private Sub OnCompareFirstClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFindStrikeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(FindStrikeCheck, FindDoubleStrikeCheck)
     End Sub
 
@@ -111,15 +111,15 @@ Partial Public Class FindReplaceForm
         SyncCheckBoxes(FindSubscriptCheck, FindSuperscriptCheck)
     End Sub
 
-    Private Sub OnCompareRightClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFindSuperscriptChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(FindSuperscriptCheck, FindSubscriptCheck)
     End Sub
 
-    Private Sub OnSwapLeftClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFindSmallCapsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(FindSmallCapsCheck, FindAllCheck)
     End Sub
 
-    Private Sub OnSwapRightClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFindAllCapsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(FindAllCheck, FindSmallCapsCheck)
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class FindReplaceForm
         SyncCheckBoxes(StrikeCheckBox, DoubleStrikeCheckBox)
     End Sub
 
-    Private Sub OnPairOneReverseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDoubleStrikeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(DoubleStrikeCheckBox, StrikeCheckBox)
     End Sub
 
@@ -135,15 +135,15 @@ Partial Public Class FindReplaceForm
         SyncCheckBoxes(SubCheckBox, SuperCheckBox)
     End Sub
 
-    Private Sub OnPairTwoReverseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSuperChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(SuperCheckBox, SubCheckBox)
     End Sub
 
-    Private Sub OnPairThreeClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSmallCapsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(SmallCapsCheckBox, AllCheckBox)
     End Sub
 
-    Private Sub OnPairThreeReverseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAllCapsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SyncCheckBoxes(AllCheckBox, SmallCapsCheckBox)
     End Sub
 
@@ -228,7 +228,7 @@ Partial Public Class FindReplaceForm
         _isRefreshing = False
     End Sub
 
-    Private Sub HandleHelpKey(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub HandleRunKey(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode.ToString = StringTable.GetText790() Then
             AppState.DefinedAction = StringTable.GetString209()
             DialogProvider.ProgressForm.Text = StringTable.GetText791()

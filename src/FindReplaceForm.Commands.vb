@@ -376,15 +376,15 @@ Partial Public Class FindReplaceForm
         End If
     End Sub
 
-    Private Sub RunPrimaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddFilesFromMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddFiles()
     End Sub
 
-    Private Sub RunSecondaryAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddFolderFromMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddFolder()
     End Sub
 
-    Private Sub SelectOptionAndApply1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportWordsOnly(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The radio is set before PerformClick so the mode is already checked when the load
         ' handler runs. PerformClick raises nothing if the button cannot be selected, and the
         ' radio change stays.
@@ -392,20 +392,20 @@ Partial Public Class FindReplaceForm
         LoadWordsButton.PerformClick()
     End Sub
 
-    Private Sub SelectOptionAndApply2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportWordsWithFormats(ByVal sender As System.Object, ByVal e As System.EventArgs)
         DialogProvider.ProgressForm.WithFormatsRadio.Checked = True
         LoadWordsButton.PerformClick()
     End Sub
 
-    Private Sub RunAabAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveListFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs)
         BrowseForFile()
     End Sub
 
-    Private Sub ClickActionButton(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportWordsMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ImportWordsWithFormatItem.PerformClick()
     End Sub
 
-    Private Sub OpenBackupFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenOutputFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         InfoPanel.Visible = False
         ' Process.Start opens the folder through the shell and throws if the path is empty or
@@ -414,7 +414,7 @@ Partial Public Class FindReplaceForm
 
     End Sub
 
-    Private Sub ShowFirstMatchPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowLogPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         InfoPanel.Visible = False
         If ResultsList.Items.Count <> 0 Then
@@ -458,7 +458,7 @@ Partial Public Class FindReplaceForm
         End If
     End Sub
 
-    Private Sub HideFirstMatchPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseLogPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
         LogPanel.Visible = False
     End Sub
 
@@ -470,7 +470,7 @@ Partial Public Class FindReplaceForm
         Me.AcceptButton = Nothing
     End Sub
 
-    Private Sub RunSecondaryActionExtra(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddFolderExtra(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddFolder()
     End Sub
 
@@ -613,15 +613,15 @@ Partial Public Class FindReplaceForm
         End If
     End Sub
 
-    Private Sub RunPrimaryActionAlt(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddFilesFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddFiles()
     End Sub
 
-    Private Sub RunSecondaryActionAlt(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddFolderFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddFolder()
     End Sub
 
-    Private Sub ShowEditDialogForItems(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowRunDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         If FilesList.Items.Count = 0 Then
             MsgBox(StringTable.GetText951(), Nothing, Nothing)
@@ -683,11 +683,11 @@ Partial Public Class FindReplaceForm
         DialogProvider.ProgressForm.ShowDialog()
     End Sub
 
-    Private Sub RunExportAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddPairFromButton(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddStyledRow()
     End Sub
 
-    Private Sub SelectModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectFindFormatTab(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TabOptions.SelectedIndex = 1
     End Sub
 
@@ -740,15 +740,15 @@ Partial Public Class FindReplaceForm
         End If
     End Sub
 
-    Private Sub SelectModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectReplaceFormatTab(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TabOptions.SelectedIndex = 2
     End Sub
 
-    Private Sub ClickPresetButton(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearFormattingClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         RemoveFindFormattingToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub RunExportActionAlt(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddPairFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AddStyledRow()
     End Sub
 

@@ -14,13 +14,13 @@ Partial Public Class FindReplaceForm
 
     Private Sub mnuImportWordsF_Click(sender As Object, e As EventArgs) Handles mnuImportWordsF.Click
         u.DialogProvider.ProgressForm.ProcessSubFolders.Checked = True
-        AppState.DefinedAction = NameOf(RLItems)
+        AppState.DefinedAction = NameOf(ImportWordsFromFile)
         u.DialogProvider.ProgressForm.ShowDialog()
     End Sub
 
     Private Sub mnuImportWordsR_Click(sender As Object, e As EventArgs) Handles mnuImportWordsR.Click
         u.DialogProvider.ProgressForm.ProcessSubFolders.Checked = False
-        AppState.DefinedAction = NameOf(RLItems)
+        AppState.DefinedAction = NameOf(ImportWordsFromFile)
         u.DialogProvider.ProgressForm.ShowDialog()
     End Sub
 
@@ -29,7 +29,7 @@ Partial Public Class FindReplaceForm
             MsgBox(StringTable.GetText952())
             Exit Sub
         End If
-        AppState.DefinedAction = NameOf(DelFiles)
+        AppState.DefinedAction = NameOf(RemoveSelectedFiles)
         u.DialogProvider.ProgressForm.ShowDialog()
     End Sub
 

@@ -242,7 +242,7 @@ Partial Public Class FindReplaceForm
     Private Sub DefaultWorker_DoWork(sender As Object, e As DoWorkEventArgs)
         GetFiles()
     End Sub
-    Sub DelFiles(ByVal LUpdate As Label)
+    Sub RemoveSelectedFiles(ByVal LUpdate As Label)
         u.DialogProvider.ProgressForm.Update()
         Application.DoEvents()
         For Each item As ListViewItem In FilesList.SelectedItems
@@ -278,19 +278,19 @@ Partial Public Class FindReplaceForm
         tlbReplaceFormat.Visible = False
     End Sub
 
-    Private Sub GridUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnSpecialF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CtxFindSpecial.Show(BtnSpecialF, 0, BtnSpecialF.Height + 1)
     End Sub
 
-    Private Sub GridDown_Click(sender As Object, e As EventArgs)
+    Private Sub BtnSpecialR_Click(sender As Object, e As EventArgs)
         CtxReplaceSpecial.Show(btnSpecialR, 0, btnSpecialR.Height + 1)
     End Sub
 
-    Private Sub cmAddF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FindFormatsCaption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TabOptions.SelectedIndex = 1
     End Sub
 
-    Private Sub cmAddDC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReplaceOptionsCaption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TabOptions.SelectedIndex = 2
     End Sub
 
@@ -302,7 +302,7 @@ Partial Public Class FindReplaceForm
     ''' Loads find/replace rows either from a spreadsheet through late-bound COM or from a text
     ''' file, depending on FromSpreadsheetCheck.
     ''' </summary>
-    Sub RLItems(ByVal lb As Label)  'Add Replace Items
+    Sub ImportWordsFromFile(ByVal lb As Label)
         Try
             AppState.CancelOP = False
             If u.DialogProvider.ProgressForm.FromSpreadsheetCheck.Checked = True Then

@@ -233,7 +233,7 @@ Partial Public Class FindReplaceForm
         ToggleOptionLabel(box, box.Text, lblReplaceOptions)
     End Sub
 
-    Private Sub ShowAboutBox(sender As Object, e As EventArgs)
+    Private Sub SaveListFromMenu(sender As Object, e As EventArgs)
         BrowseForFile()
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class FindReplaceForm
         DialogProvider.ProcessingDialog.Update()
     End Sub
 
-    Private Sub SelectModeAndShow(sender As Object, e As EventArgs)
+    Private Sub FilterByNameNotContaining(sender As Object, e As EventArgs)
         AppState.DefinedAction = StringTable.GetString204()
         ' The button is checked before ShowDialog, so the dialog opens with that choice already
         ' made.
@@ -273,7 +273,7 @@ Partial Public Class FindReplaceForm
         DialogProvider.ProcessingDialog.ShowDialog()
     End Sub
 
-    Private Sub SelectBoldModeAndShow(sender As Object, e As EventArgs)
+    Private Sub FilterByNameContaining(sender As Object, e As EventArgs)
         AppState.DefinedAction = StringTable.GetString204()
         DialogProvider.ProcessingDialog.ContainsButton.Checked = True
         DialogProvider.ProcessingDialog.ShowDialog()
@@ -302,7 +302,7 @@ Partial Public Class FindReplaceForm
         DialogProvider.ProcessingDialog.Close()
     End Sub
 
-    Private Sub RunFirstAction(sender As Object, e As EventArgs)
+    Private Sub FilterByExtensionClick(sender As Object, e As EventArgs)
 
         ' Both guards must pass before the dialog opens: AppState.InfoRead must be set and
         ' FilesList must hold at least one item.
@@ -320,7 +320,7 @@ Partial Public Class FindReplaceForm
         DialogProvider.ProcessingDialog.ShowDialog()
     End Sub
 
-    Private Sub RunSecondAction(sender As Object, e As EventArgs)
+    Private Sub FilterByNameClick(sender As Object, e As EventArgs)
 
         If AppState.InfoRead = False Then
             MsgBox(StringTable.GetText962())
@@ -628,7 +628,7 @@ Partial Public Class FindReplaceForm
         btnAddSet.PerformClick()
     End Sub
 
-    Private Sub ApplyDefaultFilters(sender As Object, e As EventArgs)
+    Private Sub PickFindFontClick(sender As Object, e As EventArgs)
 
         ' Tab index 1 is selected first, so the controls being filled are on screen when the
         ' picker closes.

@@ -11,12 +11,13 @@
 '   and they set CancelButton = Nothing although nothing ever sets CancelButton. No control fits.
 ' - ClearAcceptButtonA, ClearAcceptButtonB: they would clear AcceptButton (btnAddSet), and only the
 '   unwired Panel2_* handlers set it again. Enter would then stop adding the pair.
-' - OnCompareFirstClick, OnFindSubscriptChanged, OnCompareRightClick, OnSwapLeftClick,
-'   OnSwapRightClick, OnStrikeChanged, OnPairOneReverseClick, OnSubChanged, OnPairTwoReverseClick,
-'   OnPairThreeClick, OnPairThreeReverseClick (the SyncCheckBoxes set): they serve the same
-'   exclusive pairs as OnExclusiveFilterCheckChanged01..12 (the UncheckIfChecked set), which is
-'   wired instead. The UncheckIfChecked set unchecks the partner and keeps the summary labels up to
-'   date. SyncCheckBoxes never touches the labels. Wiring both sets would make them fight.
+' - OnFindStrikeChanged, OnFindSubscriptChanged, OnFindSuperscriptChanged,
+'   OnFindSmallCapsChanged, OnFindAllCapsChanged, OnStrikeChanged, OnDoubleStrikeChanged,
+'   OnSubChanged, OnSuperChanged, OnSmallCapsChanged, OnAllCapsChanged (the SyncCheckBoxes set):
+'   they serve the same exclusive pairs as OnExclusiveFilterCheckChanged01..12 (the
+'   UncheckIfChecked set), which is wired instead. The UncheckIfChecked set unchecks the partner
+'   and keeps the summary labels up to date. SyncCheckBoxes never touches the labels. Wiring both
+'   sets would make them fight.
 ' - OnFormatOptionsClick: its body is empty.
 ' - OnExitClick: the window has two exit controls. ExitToolStripMenuItem has ExitApplication and
 '   QuitButton has CloseForm. A second Me.Close on either one would ask the close question twice.
@@ -27,24 +28,24 @@
 ' - ShowSettingsDialog: it opens the shared options/progress dialog without setting
 '   AppState.DefinedAction, so it would rerun whichever job was handed over last (for example
 '   GetString209, the batch run). OptionsButton and ToolStripMenuItem3 use ShowOptionsDialog.
-' - RunSecondaryActionExtra: AddFolderMenuItem (RunSecondaryAction) and AddFolderButton
-'   (RunSecondaryActionAlt) are the only add-folder controls. A second handler on either one
+' - AddFolderExtra: AddFolderMenuItem (AddFolderFromMenu) and AddFolderButton (AddFolderFromToolbar)
+'   are the only add-folder controls. A second handler on either one
 '   would open the folder dialog twice.
-' - TriggerDefaultButton: its only job is btnAddSet.PerformClick(). btnAddSet (RunExportAction) and
-'   AddSetButton (RunExportActionAlt) both add the pair directly, so on either control it would
-'   add the pair twice.
+' - TriggerDefaultButton: its only job is btnAddSet.PerformClick(). btnAddSet (AddPairFromButton)
+'   and AddSetButton (AddPairFromToolbar) both add the pair directly, so on either control it
+'   would add the pair twice.
 ' - ClearBusyFlag: it clears _isBusy, and nothing reads that flag. No control fits.
 ' - ShowDialogAndRefresh, OpenDialogAndRefresh: they hide InfoPanel and open ProcessingDialog in
 '   mode GetString212, so they are buttons for InfoPanel. The layout leaves InfoPanel hidden and
 '   without buttons, so no control fits.
-' - SelectModeAndShow, SelectBoldModeAndShow: they open ProcessingDialog in mode GetString204
-'   with a radio preset. The layout has no control for that mode. The filter drop-down's three
-'   items are taken by RunFirstAction, RunSecondAction and LoadAllFiles.
+' - FilterByNameNotContaining, FilterByNameContaining: they open ProcessingDialog in mode
+'   GetString204 with a radio preset. The layout has no control for that mode. The filter drop-down's three
+'   items are taken by FilterByExtensionClick, FilterByNameClick and LoadAllFiles.
 ' - OpenHomePage, OpenHomePage2: AppState.HomePageUrl holds no address (none is known), and
 '   Process.Start of an empty name throws; the home-page item and button are left out of the window.
 '
-' Not wired here: the dialogs developer adds Handles clauses for LoadWordsButton.Click,
-' mnuImportWordsF.Click, mnuImportWordsR.Click, RemoveSelectedButton.Click and mnuActivate.Click.
+' Not wired here: LoadWordsButton.Click, mnuImportWordsF.Click, mnuImportWordsR.Click,
+' RemoveSelectedButton.Click and mnuActivate.Click have Handles clauses in FindReplaceForm.Dialogs.vb.
 
 Partial Public Class FindReplaceForm
     Inherits System.Windows.Forms.Form
@@ -60,54 +61,54 @@ Partial Public Class FindReplaceForm
     Private Sub WireHandlers()
 
         ' ---- Form, workers, timer ----------------------------------------------------------
-        ' HandleHelpKey sees keys typed in child controls only when KeyPreview is True.
-        AddHandler Me.KeyDown, AddressOf HandleHelpKey
+        ' HandleRunKey sees keys typed in child controls only when KeyPreview is True.
+        AddHandler Me.KeyDown, AddressOf HandleRunKey
         AddHandler DefaultWorker.DoWork, AddressOf DefaultWorker_DoWork
         AddHandler SecondWorker.DoWork, AddressOf RunBackgroundWork
         AddHandler ProgressTimer.Tick, AddressOf RunTimer_Tick
 
         ' ---- File menu -----------------------------------------------------------------------
-        AddHandler AddFilesMenuItem.Click, AddressOf RunPrimaryAction
-        AddHandler AddFolderMenuItem.Click, AddressOf RunSecondaryAction
-        AddHandler mnuImportWords.Click, AddressOf ClickActionButton
-        AddHandler mnuSaveWords.Click, AddressOf ShowAboutBox
+        AddHandler AddFilesMenuItem.Click, AddressOf AddFilesFromMenu
+        AddHandler AddFolderMenuItem.Click, AddressOf AddFolderFromMenu
+        AddHandler mnuImportWords.Click, AddressOf ImportWordsMenuClick
+        AddHandler mnuSaveWords.Click, AddressOf SaveListFromMenu
         AddHandler ExitToolStripMenuItem.Click, AddressOf ExitApplication
 
         ' ---- Tools menu ----------------------------------------------------------------------
-        AddHandler StartFindReplaceToolStripMenuItem.Click, AddressOf ShowEditDialogForItems
+        AddHandler StartFindReplaceToolStripMenuItem.Click, AddressOf ShowRunDialog
         AddHandler ShowLogFileToolStripMenuItem.Click, AddressOf SelectFirstResult
-        AddHandler mnuOpenTarget.Click, AddressOf OpenBackupFolder
+        AddHandler mnuOpenTarget.Click, AddressOf OpenOutputFolder
         AddHandler ToolStripMenuItem3.Click, AddressOf ShowOptionsDialog
 
         ' ---- Help menu -----------------------------------------------------------------------
 
         ' ---- MainToolStrip3 ------------------------------------------------------------------
-        AddHandler StartButton.Click, AddressOf ShowEditDialogForItems
+        AddHandler StartButton.Click, AddressOf ShowRunDialog
         AddHandler OptionsButton.Click, AddressOf ShowOptionsDialog
-        AddHandler LogFileButton.Click, AddressOf ShowFirstMatchPanel
-        AddHandler OpenTargetButton.Click, AddressOf OpenBackupFolder
+        AddHandler LogFileButton.Click, AddressOf ShowLogPanel
+        AddHandler OpenTargetButton.Click, AddressOf OpenOutputFolder
         AddHandler QuitButton.Click, AddressOf CloseForm
 
         ' ---- MainToolStrip2 and the file list ------------------------------------------------
-        AddHandler AddFilesButton.Click, AddressOf RunPrimaryActionAlt
-        AddHandler AddFolderButton.Click, AddressOf RunSecondaryActionAlt
+        AddHandler AddFilesButton.Click, AddressOf AddFilesFromToolbar
+        AddHandler AddFolderButton.Click, AddressOf AddFolderFromToolbar
         AddHandler EmptyListButton.Click, AddressOf ClearAllItemsWithConfirm
-        AddHandler filterFileExtItem.Click, AddressOf RunFirstAction
-        AddHandler filterFileNamesItem.Click, AddressOf RunSecondAction
+        AddHandler filterFileExtItem.Click, AddressOf FilterByExtensionClick
+        AddHandler filterFileNamesItem.Click, AddressOf FilterByNameClick
         AddHandler revertListItem.Click, AddressOf LoadAllFiles
         AddHandler filesList.MouseDoubleClick, AddressOf OpenSelectedLink
 
         ' ---- Find / replace inputs -----------------------------------------------------------
-        AddHandler btnSpecialF.Click, AddressOf GridUp_Click
-        AddHandler btnSpecialR.Click, AddressOf GridDown_Click
+        AddHandler btnSpecialF.Click, AddressOf BtnSpecialF_Click
+        AddHandler btnSpecialR.Click, AddressOf BtnSpecialR_Click
         AddHandler EmptyCheckBox.CheckedChanged, AddressOf ToggleEditorLock
-        AddHandler btnAddSet.Click, AddressOf RunExportAction
+        AddHandler btnAddSet.Click, AddressOf AddPairFromButton
 
         ' Clicking a summary label (or its caption) opens the tab it summarises.
-        AddHandler findFormatsLabel.Click, AddressOf SelectModeOne
-        AddHandler FindFormatsCaption.Click, AddressOf cmAddF_Click
-        AddHandler lblReplaceOptions.Click, AddressOf SelectModeTwo
-        AddHandler ReplaceOptionsCaption.Click, AddressOf cmAddDC_Click
+        AddHandler findFormatsLabel.Click, AddressOf SelectFindFormatTab
+        AddHandler FindFormatsCaption.Click, AddressOf FindFormatsCaption_Click
+        AddHandler lblReplaceOptions.Click, AddressOf SelectReplaceFormatTab
+        AddHandler ReplaceOptionsCaption.Click, AddressOf ReplaceOptionsCaption_Click
         ' SetToolTipText copies the label text, so it runs once that text has changed.
         AddHandler findFormatsLabel.TextChanged, AddressOf SetToolTipText
 
@@ -131,7 +132,7 @@ Partial Public Class FindReplaceForm
         AddHandler TextFormatCheck.CheckedChanged, AddressOf EnsureSortOptionOnChange
 
         ' ---- Tab 1: find format --------------------------------------------------------------
-        AddHandler btnFormat.Click, AddressOf ApplyDefaultFilters
+        AddHandler btnFormat.Click, AddressOf PickFindFontClick
         ' Exclusive pairs: each handler unchecks the box it names, so it belongs to the partner.
         AddHandler FindStrikeCheck.CheckedChanged, AddressOf OnExclusiveFilterCheckChanged01
         AddHandler FindSubscriptCheck.CheckedChanged, AddressOf OnExclusiveFilterCheckChanged02
@@ -151,7 +152,7 @@ Partial Public Class FindReplaceForm
         AddHandler FindEngraveCheck.CheckedChanged, AddressOf OnFilterCheckChanged12
 
         ' ---- Tab 2: replace format -----------------------------------------------------------
-        AddHandler btnFormatR.Click, AddressOf ApplyCurrentStyleClick
+        AddHandler btnFormatR.Click, AddressOf PickReplaceFontClick
         AddHandler StrikeCheckBox.CheckedChanged, AddressOf OnExclusiveFilterCheckChanged07
         AddHandler DoubleStrikeCheckBox.CheckedChanged, AddressOf OnExclusiveFilterCheckChanged08
         AddHandler SubCheckBox.CheckedChanged, AddressOf OnExclusiveFilterCheckChanged09
@@ -171,9 +172,9 @@ Partial Public Class FindReplaceForm
         ' ---- tlbFindFormat drop-down ---------------------------------------------------------
         ' Opening it selects the find-format tab and mirrors the boxes into the menu items. The
         ' items copy their state back to the boxes on Click, which only the user raises.
-        AddHandler tlbFindFormat.DropDownOpening, AddressOf SwitchToCustomTabAndCopyChecks
+        AddHandler tlbFindFormat.DropDownOpening, AddressOf SwitchToFindTabAndCopyHighlight
         AddHandler tlbFindFormat.DropDownOpening, AddressOf CopyPresetChecksFromFirstGroup
-        AddHandler FindFontMenu.Click, AddressOf ApplyDefaultFilters
+        AddHandler FindFontMenu.Click, AddressOf PickFindFontClick
         AddHandler findColorMenu.Click, AddressOf ChooseColor
         AddHandler FindHighlightMenu.Click, AddressOf SyncCheckState
         AddHandler FindSuperscriptMenu.Click, AddressOf ApplyPresetOneClick
@@ -191,9 +192,9 @@ Partial Public Class FindReplaceForm
         AddHandler removeFindFormattingToolStripMenuItem.Click, AddressOf ResetFormattingOptions
 
         ' ---- tlbReplaceFormat drop-down ------------------------------------------------------
-        AddHandler tlbReplaceFormat.DropDownOpening, AddressOf SwitchToPreviewTab
+        AddHandler tlbReplaceFormat.DropDownOpening, AddressOf SwitchToReplaceTab
         AddHandler tlbReplaceFormat.DropDownOpening, AddressOf CopyAltPresetChecks
-        AddHandler ReplaceFontMenu.Click, AddressOf ApplyCurrentStyleClick
+        AddHandler ReplaceFontMenu.Click, AddressOf PickReplaceFontClick
         AddHandler replaceColorMenu.Click, AddressOf PickForeColorClick
         AddHandler ReplaceHighlightMenu.Click, AddressOf PickBackColorClick
         AddHandler replaceAllCapsMenu.Click, AddressOf ApplyAltPresetOneClick
@@ -259,30 +260,30 @@ Partial Public Class FindReplaceForm
         AddHandler ctxReplace4.Click, AddressOf InsertEditorBText19
 
         ' ---- WordsToolStrip ------------------------------------------------------------------
-        ' LoadWordsButton.Click belongs to the dialogs developer (Handles clause).
-        AddHandler importWordsOnlyItem.Click, AddressOf SelectOptionAndApply1
-        AddHandler importWordsWithFormatItem.Click, AddressOf SelectOptionAndApply2
-        AddHandler saveWordsButton.Click, AddressOf RunAabAction
-        AddHandler AddSetButton.Click, AddressOf RunExportActionAlt
+        ' LoadWordsButton.Click has a Handles clause in FindReplaceForm.Dialogs.vb.
+        AddHandler importWordsOnlyItem.Click, AddressOf ImportWordsOnly
+        AddHandler importWordsWithFormatItem.Click, AddressOf ImportWordsWithFormats
+        AddHandler saveWordsButton.Click, AddressOf SaveListFromToolbar
+        AddHandler AddSetButton.Click, AddressOf AddPairFromToolbar
         AddHandler removeSelectedWordsButton.Click, AddressOf RemoveSelectedPairs
         AddHandler clearWordsButton.Click, AddressOf ClearPairsWithConfirm
-        AddHandler clearFormattingButton.Click, AddressOf ClickPresetButton
+        AddHandler clearFormattingButton.Click, AddressOf ClearFormattingClick
 
         ' ---- Grid and cell editor ------------------------------------------------------------
         ' CellClick runs only for the user's clicks. CellEnter and CellValueChanged also run while
         ' rows are added or imported, and they would pop the editor over half-written rows.
         AddHandler findReplaceGrid.CellClick, AddressOf HandleGridCellEvent
         AddHandler BtnApply.Click, AddressOf OnApplyStylesClick
-        AddHandler btnApplyFontStyle.Click, AddressOf OnRefreshButtonClick
-        AddHandler BtnUpdateText.Click, AddressOf OnCancelButtonClick
+        AddHandler btnApplyFontStyle.Click, AddressOf OnApplyFontStyleClick
+        AddHandler BtnUpdateText.Click, AddressOf OnUpdateTextClick
         ' formatToolStrip (CheckOnClick buttons and the two colour items; a colour item's own
         ' dialog has closed by the time Click runs).
-        AddHandler boldButton.Click, AddressOf OnForcedStartClick
-        AddHandler ItalicButton.Click, AddressOf OnAutoRunClick
-        AddHandler UnderlineButton.Click, AddressOf OnAutoRunOptionClick
-        AddHandler ChkStrike.Click, AddressOf OnPassThroughClick
-        AddHandler FontColorRc.Click, AddressOf OnQuickRunClick
-        AddHandler BckColorRc.Click, AddressOf OnQuickRunClick
+        AddHandler boldButton.Click, AddressOf OnBoldClick
+        AddHandler ItalicButton.Click, AddressOf OnItalicClick
+        AddHandler UnderlineButton.Click, AddressOf OnUnderlineClick
+        AddHandler ChkStrike.Click, AddressOf OnStrikeClick
+        AddHandler FontColorRc.Click, AddressOf OnColorClick
+        AddHandler BckColorRc.Click, AddressOf OnColorClick
         ' fileOptionsButton items.
         AddHandler matchCaseItem.Click, AddressOf OnOptionOneClick
         AddHandler matchWholeWordItem.Click, AddressOf OnOptionTwoClick
@@ -313,7 +314,7 @@ Partial Public Class FindReplaceForm
         AddHandler ResultsList.MouseDoubleClick, AddressOf OpenListItemLink
         ' Both only hide LogPanel, so running both on one click does no harm.
         AddHandler Button7.Click, AddressOf HideLogPanel
-        AddHandler Button7.Click, AddressOf HideFirstMatchPanel
+        AddHandler Button7.Click, AddressOf CloseLogPanel
         AddHandler label15.Click, AddressOf OnHideHintClick
 
     End Sub

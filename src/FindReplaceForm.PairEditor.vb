@@ -27,7 +27,7 @@ Partial Public Class FindReplaceForm
     Private Sub ApplyPresetEightClick(sender As System.Object, e As System.EventArgs)
         CopyMenuItemChecked(sender, FindHiddenCheck)
     End Sub
-    Private Sub SwitchToCustomTabAndCopyChecks(sender As System.Object, e As System.EventArgs)
+    Private Sub SwitchToFindTabAndCopyHighlight(sender As System.Object, e As System.EventArgs)
         TabOptions.SelectedIndex = 1
         FindHighlightMenu.Checked = FindInHighlightCheck.Checked
     End Sub
@@ -48,7 +48,7 @@ Partial Public Class FindReplaceForm
         FindSuperscriptMenu.Checked = FindSuperscriptCheck.Checked
 
     End Sub
-    Private Sub ApplyCurrentStyleClick(sender As System.Object, e As System.EventArgs)
+    Private Sub PickReplaceFontClick(sender As System.Object, e As System.EventArgs)
         TabOptions.SelectedIndex = 2
         PickFontIntoControls(ReplaceFontNameBox, ReplaceFontSizeBox, ReplaceBoldCheck, ReplaceItalicCheck, UnderlineCheckBox, StrikeCheckBox)
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class FindReplaceForm
     Private Sub ApplyAltPresetElevenClick(sender As System.Object, e As System.EventArgs)
         CopyMenuItemChecked(sender, NormalTextCheck)
     End Sub
-    Private Sub SwitchToPreviewTab(sender As System.Object, e As System.EventArgs)
+    Private Sub SwitchToReplaceTab(sender As System.Object, e As System.EventArgs)
         TabOptions.SelectedIndex = 2
     End Sub
     ''' <summary>

@@ -11,7 +11,7 @@ Partial Public Class FindReplaceForm
     ''' replace-font flags are declared in the order 1, 5, 6, 3, 4, 2, so positional callers
     ''' must pass them in exactly that order.
     ''' </summary>
-    Public Sub WriteCell(ByVal findCell As DataGridViewCell, ByVal replaceCell As DataGridViewCell, ByVal rowNumber As Integer, ByRef wordDocument As Object, ByVal findText As String, ByVal replaceText As String, ByVal searchOption1 As Boolean, ByVal searchOption2 As Boolean, ByVal spareText1 As String, ByVal spareText2 As String,
+    Public Sub ReplaceInDocument(ByVal findCell As DataGridViewCell, ByVal replaceCell As DataGridViewCell, ByVal rowNumber As Integer, ByRef wordDocument As Object, ByVal findText As String, ByVal replaceText As String, ByVal searchOption1 As Boolean, ByVal searchOption2 As Boolean, ByVal spareText1 As String, ByVal spareText2 As String,
                  ByVal searchOption3 As Boolean, ByVal searchOption4 As Boolean, ByVal itemNumber As Integer, ByVal findFontOption1 As Boolean, ByVal findFontOption2 As Boolean, ByVal findFontOption3 As Boolean, ByVal findFontOption4 As Boolean, ByVal findFontOption5 As Boolean, ByVal findFontOption6 As Boolean, ByVal replaceFontOption1 As Boolean, ByVal replaceFontOption5 As Boolean, ByVal replaceFontOption6 As Boolean, ByVal replaceFontOption3 As Boolean, ByVal replaceFontOption4 As Boolean, ByVal replaceFontOption2 As Boolean,
                  ByVal searchOption5 As Boolean, ByVal searchOption6 As Boolean, ByVal replaceAllStories As Boolean, ByVal includeHeaderFooter As Boolean, ByVal includeTextFrames As Boolean, ByVal extraOption As Boolean, ByVal findFontOption7 As Boolean, ByVal findFontOption8 As Boolean, ByVal findFontOption9 As Boolean, ByVal findFontOption10 As Boolean,
                  ByVal replaceFontOption7 As Boolean, ByVal replaceFontOption8 As Boolean, ByVal replaceFontOption9 As Boolean, ByVal replaceFontOption10 As Boolean, ByVal resetPosition As Boolean, ByVal keepReplaceColor As Boolean, ByVal emptyReplaceFlag As Boolean, ByVal statusCell As DataGridViewCell)
@@ -272,9 +272,9 @@ Partial Public Class FindReplaceForm
                     CallByName(CallByName(wordDocument, StringTable.GetText890(), CallType.Get), StringTable.GetText891(), CallType.Let, 0)
                 Else
                     _hasErrors = False
-                    ' The result of ResolveFormatLabel must convert with CInt, or the
+                    ' The result of HighlightIndexOfColor must convert with CInt, or the
                     ' exception goes to the Catch.
-                    CallByName(CallByName(wordDocument, StringTable.GetText890(), CallType.Get), StringTable.GetText891(), CallType.Let, CInt(ResolveFormatLabel(replaceCell.Style.BackColor.ToString)))
+                    CallByName(CallByName(wordDocument, StringTable.GetText890(), CallType.Get), StringTable.GetText891(), CallType.Let, CInt(HighlightIndexOfColor(replaceCell.Style.BackColor.ToString)))
                 End If
 
                 CallByName(CallByName(CallByName(CallByName(wordDocument, StringTable.GetText845(), CallType.Get), StringTable.GetText850(), CallType.Get), StringTable.GetText852(), CallType.Get), StringTable.GetText877(), CallType.Let, True)

@@ -41,7 +41,7 @@ Public Class ProgressForm
     Friend WithEvents PatternTextBox As New TextBox
     ' Import a saved list (ImportRowsFromFile).
     Friend WithEvents ImportPanel As New Panel
-    ' Import words from a text or spreadsheet file (RLItems).
+    ' Import words from a text or spreadsheet file (ImportWordsFromFile).
     Friend WithEvents WordsPanel As New Panel
     ' The run's options (GetString205, GetString209).
     Friend WithEvents OptionsPanel As New Panel
@@ -337,8 +337,8 @@ Public Class ProgressForm
     Friend Shared Function CurrentAction() As DialogAction
         Dim name As String = AppState.DefinedAction
         If name = NameOf(FindReplaceForm.ImportRowsFromFile) Then Return DialogAction.ImportList
-        If name = NameOf(FindReplaceForm.RLItems) Then Return DialogAction.ImportWords
-        If name = NameOf(FindReplaceForm.DelFiles) Then Return DialogAction.RemoveFiles
+        If name = NameOf(FindReplaceForm.ImportWordsFromFile) Then Return DialogAction.ImportWords
+        If name = NameOf(FindReplaceForm.RemoveSelectedFiles) Then Return DialogAction.RemoveFiles
         If name = StringTable.GetString205() Then Return DialogAction.Options
         If name = StringTable.GetString209() Then Return DialogAction.StartRun
         If name = StringTable.GetString206() Then Return DialogAction.AddFolder
@@ -398,9 +398,9 @@ Public Class ProgressForm
             Case DialogAction.SaveList
                 RunJob(Sub() FindReplaceForm.SaveGridToFile())
             Case DialogAction.RemoveFiles
-                ' DelFiles stops at once while CancelOP is left set by an earlier job.
+                ' RemoveSelectedFiles stops at once while CancelOP is left set by an earlier job.
                 AppState.CancelOP = False
-                RunJob(Sub() FindReplaceForm.DelFiles(StatusLabel))
+                RunJob(Sub() FindReplaceForm.RemoveSelectedFiles(StatusLabel))
         End Select
     End Sub
 
@@ -451,7 +451,7 @@ Public Class ProgressForm
             Case DialogAction.ImportList
                 RunJob(Sub() FindReplaceForm.ImportRowsFromFile(StatusLabel, WordsOnlyRadio.Checked))
             Case DialogAction.ImportWords
-                RunJob(Sub() FindReplaceForm.RLItems(StatusLabel))
+                RunJob(Sub() FindReplaceForm.ImportWordsFromFile(StatusLabel))
             Case DialogAction.StartRun
                 StartRun()
         End Select

@@ -65,7 +65,7 @@ Public Class FileListTests
                        form.AddFileRow(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
                    Next
                    form.FilesList.Items(1).Selected = True
-                   form.DelFiles(New Label)
+                   form.RemoveSelectedFiles(New Label)
                    Assert.Equal({"a.txt", "c.txt"}, Listed(form.FilesList))
                    Using answer As New ModalAnswer(DialogResult.Yes)
                        form.EmptyListButton.PerformClick()

@@ -92,7 +92,7 @@ Public Class WordListTests
                    dialog.ProcessSubFolders.Checked = True
                    Using answer As New ModalAnswer(DialogResult.OK)
                        answer.PickFile(form.OpenFileDialog, TempFile(".txt", "alpha,beta" & vbCrLf & "gamma" & vbCrLf))
-                       form.RLItems(New Label)
+                       form.ImportWordsFromFile(New Label)
                    End Using
                    Assert.Equal({"alpha", "beta", "gamma"}, form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
 
@@ -101,7 +101,7 @@ Public Class WordListTests
                    dialog.FromSpreadsheetCheck.Checked = True
                    Using answer As New ModalAnswer(DialogResult.OK)
                        answer.PickFile(form.OpenFileDialog, TempFile(".csv", "colour,color" & vbLf & "grey" & vbTab & "gray" & vbLf))
-                       form.RLItems(New Label)
+                       form.ImportWordsFromFile(New Label)
                        Assert.Equal(0, answer.Count)
                    End Using
                    Assert.Equal({"colour>color", "grey>gray"}, form.FindReplaceGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & ">" & r.Cells(1).Value).ToArray())
