@@ -39,9 +39,9 @@ Partial Public Class FindReplaceForm
             Case StringTable.GetText787()
                 Return "12"
             Case StringTable.GetText788()
-                ' This one label yields "0", the same as an unknown label, while _hasErrors is
+                ' This one label yields "0", the same as an unknown label, while _noHighlight is
                 ' set.
-                If _hasErrors = True Then Return "0"
+                If _noHighlight = True Then Return "0"
                 Return "8"
             Case StringTable.GetText789()
                 Return "7"
@@ -269,7 +269,7 @@ Partial Public Class FindReplaceForm
                 Directory.CreateDirectory(DialogProvider.ProgressForm.OutputFolderBox.Text)
             End If
         End If
-        _statusText = StringTable.GetString31()
+        _documentPassword = StringTable.GetString31()
         ' Counting starts at 1 so the file being worked on is already counted. With 3 files, the
         ' first shows 33 and the last shows 100, and ProgressBar1.Value stays between 1 and
         ' Maximum.
@@ -279,7 +279,7 @@ Partial Public Class FindReplaceForm
         _processedRows = 0
         ProgressBar1.Maximum = itemCount
         If DialogProvider.ProgressForm.UsePasswordCheck.Checked = True Then
-            _statusText = StringTable.GetText794()
+            _documentPassword = StringTable.GetText794()
         End If
         For Each lv In FilesList.Items
             lv.UseItemStyleForSubItems = True

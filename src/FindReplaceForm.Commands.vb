@@ -62,15 +62,15 @@ Partial Public Class FindReplaceForm
             ' Assigning Now to a String formats it with the current culture's date and time
             ' pattern, so the folder name differs between locales. The two Replace calls rewrite
             ' parts of that text before it becomes one path segment.
-            _lastFindWord = Now
-            _lastFindWord = Replace(_lastFindWord, StringTable.GetString227(), StringTable.GetText914(), 1, -1, CompareMethod.Binary)
-            _lastFindWord = Replace(_lastFindWord, StringTable.GetText915(), StringTable.GetString31(), 1, -1, CompareMethod.Binary)
+            _runFolderName = Now
+            _runFolderName = Replace(_runFolderName, StringTable.GetString227(), StringTable.GetText914(), 1, -1, CompareMethod.Binary)
+            _runFolderName = Replace(_runFolderName, StringTable.GetText915(), StringTable.GetString31(), 1, -1, CompareMethod.Binary)
 
             ' CreateDirectory also creates missing parent folders and does nothing if the folder
             ' already exists, so two runs that yield the same text share one folder.
-            System.IO.Directory.CreateDirectory(DialogProvider.ProgressForm.OutputFolderBox.Text + StringTable.GetText829() + _lastFindWord)
+            System.IO.Directory.CreateDirectory(DialogProvider.ProgressForm.OutputFolderBox.Text + StringTable.GetText829() + _runFolderName)
             ' Must build the same path as the CreateDirectory call above; change both together.
-            _outputFolder = DialogProvider.ProgressForm.OutputFolderBox.Text + StringTable.GetText829() + _lastFindWord
+            _outputFolder = DialogProvider.ProgressForm.OutputFolderBox.Text + StringTable.GetText829() + _runFolderName
 
         Else
 
@@ -649,7 +649,7 @@ Partial Public Class FindReplaceForm
         If FilesList.Items.Count > 0 Then
             If MsgBox(StringTable.GetText953(), MsgBoxStyle.YesNo, StringTable.GetText954()) = MsgBoxResult.Yes Then
                 FilesList.Items.Clear()
-                OriginalWordList.Items.Clear()
+                AllFilesList.Items.Clear()
                 BackupList.Items.Clear()
             End If
         Else

@@ -15,11 +15,11 @@ Partial Public Class FindReplaceForm
     Public IsExpandedAll As Boolean = False
     Private _isBusy As Boolean = False
     Private _exitConfirmed As Object = False
-    Private _hasErrors As Boolean = True
+    Private _noHighlight As Boolean = True
     Private _currentFilePath As String = App.Strings.StringTable.GetString31()
     Private _fileExtension As String = App.Strings.StringTable.GetString31()
-    Private _statusText As String = App.Strings.StringTable.GetString31()
-    Private _footerText As String = App.Strings.StringTable.GetString31()
+    Private _documentPassword As String = App.Strings.StringTable.GetString31()
+    Private _listFilePath As String = App.Strings.StringTable.GetString31()
     Private _isLocked As Boolean = False
     Private _pageIndex As Integer = 0
     Private _isModified As Boolean = False

@@ -117,7 +117,7 @@ Partial Public Class FindReplaceForm
                     ' gives ".do".
                     saveExt = Mid(Path.GetExtension(file), 1, 3).ToLower
                     If saveExt = StringTable.GetText749() Or saveExt = StringTable.GetText750() Or saveExt = StringTable.GetText751() Then
-                        AddFileRow(FilesList, OriginalWordList, 0, title, file)
+                        AddFileRow(FilesList, AllFilesList, 0, title, file)
                     End If
                     firstcount = firstcount + 1
                 End If

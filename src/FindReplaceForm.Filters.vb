@@ -388,9 +388,9 @@ Partial Public Class FindReplaceForm
             StatusProgressBar.Visible = True
             ' Maximum is Count - 1 because Value is later set to item.Index, which runs from 0 to
             ' Count - 1. With 5 items, Maximum is 4 and the last Value is 4. An empty
-            ' OriginalWordList gives -1, which ProgressBar rejects, so the Catch shows the
+            ' AllFilesList gives -1, which ProgressBar rejects, so the Catch shows the
             ' exception.
-            StatusProgressBar.Maximum = OriginalWordList.Items.Count - 1
+            StatusProgressBar.Maximum = AllFilesList.Items.Count - 1
             Application.DoEvents()
 
             BackupList.Items.Clear()
@@ -401,13 +401,13 @@ Partial Public Class FindReplaceForm
 
             FilesList.Items.Clear()
 
-            For Each entry In OriginalWordList.Items
+            For Each entry In AllFilesList.Items
 
                 Dim item As ListViewItem = CType(entry, ListViewItem)
                 extension = Path.GetExtension(item.Text) + StringTable.GetString227()
 
                 If extensions.Contains(extension) Then
-                    ' A copy is added because the original stays in OriginalWordList, and a
+                    ' A copy is added because the original stays in AllFilesList, and a
                     ' ListViewItem can belong to only one ListView.
                     CallByName(FilesList.Items, StringTable.GetText734(), CallType.Method, CopyOfItem(item))
                     targetLabel.Text = StringTable.GetText961() + item.Text
@@ -443,7 +443,7 @@ Partial Public Class FindReplaceForm
     End Sub
 
     ''' <summary>
-    ''' OriginalWordList is the full set that every filter reads from. A full reload makes revert
+    ''' AllFilesList is the full set that every filter reads from. A full reload makes revert
     ''' meaningless, so it is turned off.
     ''' </summary>
     Private Sub LoadAllFiles(sender As Object, e As EventArgs)
@@ -454,7 +454,7 @@ Partial Public Class FindReplaceForm
         End If
 
         FilesList.Items.Clear()
-        CopyListViewItems(OriginalWordList, FilesList)
+        CopyListViewItems(AllFilesList, FilesList)
         RevertListItem.Enabled = False
         FilesLabel.Text = StringTable.GetText745() + CStr(FilesList.Items.Count)
     End Sub
@@ -472,7 +472,7 @@ Partial Public Class FindReplaceForm
         Try
             AppState.CancelRequested = False
             StatusProgressBar.Visible = True
-            StatusProgressBar.Maximum = OriginalWordList.Items.Count - 1
+            StatusProgressBar.Maximum = AllFilesList.Items.Count - 1
             Application.DoEvents()
 
             BackupList.Items.Clear()
@@ -481,7 +481,7 @@ Partial Public Class FindReplaceForm
 
             FilesList.Items.Clear()
 
-            For Each entry In OriginalWordList.Items
+            For Each entry In AllFilesList.Items
 
                 Dim item As ListViewItem = CType(entry, ListViewItem)
 

@@ -295,7 +295,7 @@ Partial Public Class FindReplaceForm
         Me.columnHeader3 = New ColumnHeader()
         Me.columnHeader5 = New ColumnHeader()
         Me.columnHeader8 = New ColumnHeader()
-        Me.OriginalWordList = New ListView()
+        Me.AllFilesList = New ListView()
         Me.columnHeader9 = New ColumnHeader()
         Me.columnHeader10 = New ColumnHeader()
         Me.columnHeader11 = New ColumnHeader()
@@ -821,7 +821,7 @@ Partial Public Class FindReplaceForm
         Me.columnHeader3.Name = "columnHeader3"
         Me.columnHeader5.Name = "columnHeader5"
         Me.columnHeader8.Name = "columnHeader8"
-        Me.OriginalWordList.Name = "OriginalWordList"
+        Me.AllFilesList.Name = "AllFilesList"
         Me.columnHeader9.Name = "columnHeader9"
         Me.columnHeader10.Name = "columnHeader10"
         Me.columnHeader11.Name = "columnHeader11"
@@ -1119,15 +1119,15 @@ Partial Public Class FindReplaceForm
         Me.clmStatus.Text = "Status"
         Me.clmStatus.Width = 180
         '
-        ' OriginalWordList (master list the filters read) and BackupList: hidden twins of filesList
+        ' AllFilesList (master list the filters read) and BackupList: hidden twins of filesList
         '
-        Me.OriginalWordList.Columns.AddRange(New ColumnHeader() {Me.columnHeader9, Me.columnHeader10, Me.columnHeader11})
-        Me.OriginalWordList.View = View.Details
-        Me.OriginalWordList.FullRowSelect = True
-        Me.OriginalWordList.UseCompatibleStateImageBehavior = False
-        Me.OriginalWordList.Visible = False
-        Me.OriginalWordList.Location = New Point(0, 0)
-        Me.OriginalWordList.Size = New Size(120, 60)
+        Me.AllFilesList.Columns.AddRange(New ColumnHeader() {Me.columnHeader9, Me.columnHeader10, Me.columnHeader11})
+        Me.AllFilesList.View = View.Details
+        Me.AllFilesList.FullRowSelect = True
+        Me.AllFilesList.UseCompatibleStateImageBehavior = False
+        Me.AllFilesList.Visible = False
+        Me.AllFilesList.Location = New Point(0, 0)
+        Me.AllFilesList.Size = New Size(120, 60)
         Me.columnHeader9.Text = "File name"
         Me.columnHeader10.Text = "Full path"
         Me.columnHeader11.Text = "Status"
@@ -2465,7 +2465,7 @@ Partial Public Class FindReplaceForm
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MainToolStrip3)
         Me.Controls.Add(Me.menuMain)
-        Me.Controls.Add(Me.OriginalWordList)
+        Me.Controls.Add(Me.AllFilesList)
         Me.Controls.Add(Me.BackupList)
         Me.Controls.Add(Me.BufferRichTextBox)
         Me.KeyPreview = True

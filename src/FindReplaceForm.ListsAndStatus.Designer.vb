@@ -35,7 +35,7 @@ Partial Class FindReplaceForm
     Friend WithEvents columnHeader3 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader5 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader8 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents OriginalWordList As System.Windows.Forms.ListView
+    Friend WithEvents AllFilesList As System.Windows.Forms.ListView
     Friend WithEvents columnHeader9 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader10 As System.Windows.Forms.ColumnHeader
     Friend WithEvents columnHeader11 As System.Windows.Forms.ColumnHeader

@@ -17,8 +17,8 @@ Partial Public Class FindReplaceForm
         ' The original path is kept here before _currentFilePath is rewritten to the output name.
         ' The comparison further down relies on it, so saving is skipped when the output path
         ' would equal the source.
-        _defaultFontName = _currentFilePath
-        _activeItemTag = Nothing
+        _sourceFilePath = _currentFilePath
+        _activeDocument = Nothing
         Dim length As Integer = 0
 
         _processedRows = 0
@@ -38,9 +38,9 @@ Partial Public Class FindReplaceForm
                 ProgressTimer.Enabled = True
                 ProgressTimer.Start()
                 If CallByName(_automationObject, StringTable.GetString3(), CallType.Get) < 12 Then
-                    CallByName(CallByName(_automationObject, StringTable.GetText810(), CallType.Get), StringTable.GetText761(), CallType.Method, _currentFilePath, False, False, False, _statusText, StringTable.GetString31(), False, StringTable.GetString31(), StringTable.GetString31(), 0, 65001, False)
+                    CallByName(CallByName(_automationObject, StringTable.GetText810(), CallType.Get), StringTable.GetText761(), CallType.Method, _currentFilePath, False, False, False, _documentPassword, StringTable.GetString31(), False, StringTable.GetString31(), StringTable.GetString31(), 0, 65001, False)
                 Else
-                    CallByName(CallByName(_automationObject, StringTable.GetText810(), CallType.Get), StringTable.GetText823(), CallType.Method, _currentFilePath, False, False, False, _statusText, StringTable.GetString31(), False, StringTable.GetString31(), StringTable.GetString31(), 0, 65001, False)
+                    CallByName(CallByName(_automationObject, StringTable.GetText810(), CallType.Get), StringTable.GetText823(), CallType.Method, _currentFilePath, False, False, False, _documentPassword, StringTable.GetString31(), False, StringTable.GetString31(), StringTable.GetString31(), 0, 65001, False)
                 End If
             Catch ex As Exception
                 If ex.Message.Contains(StringTable.GetText824()) Then
@@ -49,15 +49,15 @@ Partial Public Class FindReplaceForm
                     Exit Sub
                 Else
                     ' The retry repeats the first open call with the fifth argument set to the
-                    ' empty text instead of _statusText. Any error from the retry falls through to
+                    ' empty text instead of _documentPassword. Any error from the retry falls through to
                     ' the outer Catch.
                     CallByName(CallByName(_automationObject, StringTable.GetText810(), CallType.Get), StringTable.GetText761(), CallType.Method, _currentFilePath, False, False, False, StringTable.GetString31(), StringTable.GetString31(), False, StringTable.GetString31(), StringTable.GetString31(), 0, 65001, False)
                 End If
             Finally
                 ' This captures whatever document is active even if opening failed. A failure to
-                ' read it is ignored, so _activeItemTag stays Nothing.
+                ' read it is ignored, so _activeDocument stays Nothing.
                 Try
-                    _activeItemTag = CallByName(_automationObject, StringTable.GetText826(), CallType.Get)
+                    _activeDocument = CallByName(_automationObject, StringTable.GetText826(), CallType.Get)
                 Catch ex As Exception
                 End Try
             End Try
@@ -103,7 +103,7 @@ Partial Public Class FindReplaceForm
             ' Nothing is saved when the output path equals the original path. Nothing is saved
             ' when _fileSuffix is empty either, so the source file is never written under its own
             ' name here.
-            If _defaultFontName <> _currentFilePath Then
+            If _sourceFilePath <> _currentFilePath Then
                 SetStatus(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText831())
                 If _fileSuffix <> StringTable.GetString31() Then
                     Try

@@ -266,12 +266,12 @@ Partial Public Class FindReplaceForm
                     CallByName(replaceFont, StringTable.GetText866(), CallType.Let, RGB(replaceCell.Style.ForeColor.R, replaceCell.Style.ForeColor.G, replaceCell.Style.ForeColor.B))
                 End If
 
-                ' _hasErrors mirrors resetPosition on every call that gets this far.
+                ' _noHighlight mirrors resetPosition on every call that gets this far.
                 If resetPosition = True Then
-                    _hasErrors = True
+                    _noHighlight = True
                     CallByName(CallByName(wordDocument, StringTable.GetText890(), CallType.Get), StringTable.GetText891(), CallType.Let, 0)
                 Else
-                    _hasErrors = False
+                    _noHighlight = False
                     ' The result of HighlightIndexOfColor must convert with CInt, or the
                     ' exception goes to the Catch.
                     CallByName(CallByName(wordDocument, StringTable.GetText890(), CallType.Get), StringTable.GetText891(), CallType.Let, CInt(HighlightIndexOfColor(replaceCell.Style.BackColor.ToString)))

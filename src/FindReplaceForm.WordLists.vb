@@ -118,8 +118,8 @@ Partial Public Class FindReplaceForm
         ' A dismissed dialog keeps the previous name, so only OK goes on to save.
         If SaveGridDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ' SaveGridToFile writes to this path.
-        _footerText = SaveGridDialog.FileName
-        If _footerText <> StringTable.GetString31() Then
+        _listFilePath = SaveGridDialog.FileName
+        If _listFilePath <> StringTable.GetString31() Then
             InfoPanel.Visible = False
             AppState.DefinedAction = StringTable.GetString208()
             DialogProvider.ProgressForm.Update()
@@ -211,7 +211,7 @@ Partial Public Class FindReplaceForm
             BufferRichTextBox.Update()
             ' UnicodePlainText writes UTF-16 text, which the import reads back, so both must change
             ' together.
-            BufferRichTextBox.SaveFile(_footerText, RichTextBoxStreamType.UnicodePlainText)
+            BufferRichTextBox.SaveFile(_listFilePath, RichTextBoxStreamType.UnicodePlainText)
             Application.DoEvents()
         Catch ex As Exception
             SetStatus(CurrentStatusLabel, _currentItem.SubItems(2), ex.Message)
@@ -376,7 +376,7 @@ Partial Public Class FindReplaceForm
     End Sub
     Private Sub RunTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            If _activeItemTag Is Nothing Then
+            If _activeDocument Is Nothing Then
                 ' Stopping the timer first means Run starts once per timer start. An exception
                 ' from Run is swallowed and the timer stays stopped.
                 ProgressTimer.Stop()

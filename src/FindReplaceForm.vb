@@ -136,7 +136,7 @@ Partial Class FindReplaceForm
     ''' String fields start as Nothing, not as an empty string. String.IsNullOrEmpty treats both
     ''' alike, while calling Length on Nothing throws NullReferenceException.
     ''' </summary>
-    Private _lastFindWord As String
+    Private _runFolderName As String
     Private _outputFolder As String
     Private _currentRow As Integer
     Private _currentColumn As Integer
@@ -177,8 +177,8 @@ Partial Class FindReplaceForm
     ''' </summary>
     Private _automationObject As Object
     Private _searchPattern As String
-    Private _defaultFontName As String
-    Private _activeItemTag As Object
+    Private _sourceFilePath As String
+    Private _activeDocument As Object
     ''' <summary>
     ''' If this name is passed to Encoding.GetEncoding, a name the platform does not know throws
     ''' ArgumentException.

@@ -33,10 +33,10 @@ Public Class FileListTests
                    Assert.Equal(Path.Combine(folder, "a.docx"), form.FilesList.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "a.docx").SubItems(1).Text)
                    Assert.True(FindReplace.AppState.InfoRead)
                    form.FilesList.Items.Clear()
-                   form.OriginalWordList.Items.Clear()
+                   form.AllFilesList.Items.Clear()
                    ListFolder(form, folder, True)
                    Assert.Equal({"a.docx", "b.txt", "e.rtf"}, Listed(form.FilesList))
-                   Assert.Equal({"a.docx", "b.txt", "e.rtf"}, Listed(form.OriginalWordList))
+                   Assert.Equal({"a.docx", "b.txt", "e.rtf"}, Listed(form.AllFilesList))
                End Sub)
     End Sub
 
@@ -62,7 +62,7 @@ Public Class FileListTests
                    Dim form = Ui.NewMainForm()
                    form.Show()
                    For Each name As String In {"a.txt", "b.txt", "c.txt"}
-                       form.AddFileRow(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
+                       form.AddFileRow(form.FilesList, form.AllFilesList, 0, name, "/tmp/" & name)
                    Next
                    form.FilesList.Items(1).Selected = True
                    form.RemoveSelectedFiles(New Label)
@@ -71,7 +71,7 @@ Public Class FileListTests
                        form.EmptyListButton.PerformClick()
                    End Using
                    Assert.Equal(0, form.FilesList.Items.Count)
-                   Assert.Equal(0, form.OriginalWordList.Items.Count)
+                   Assert.Equal(0, form.AllFilesList.Items.Count)
                End Sub)
     End Sub
 
@@ -81,7 +81,7 @@ Public Class FileListTests
                    Dim form = Ui.NewMainForm()
                    form.Show()
                    For Each name As String In {"report1.docx", "notes.txt", "2024.rtf"}
-                       form.AddFileRow(form.FilesList, form.OriginalWordList, 0, name, "/tmp/" & name)
+                       form.AddFileRow(form.FilesList, form.AllFilesList, 0, name, "/tmp/" & name)
                    Next
                    Dim label As New Label
                    form.LoadMatchingFiles(label, ".txt" & StringTable.GetString227() & ".rtf" & StringTable.GetString227())
@@ -103,7 +103,7 @@ Public Class FileListTests
                        Assert.Equal(1, answer.Count)
                    End Using
                    Assert.Equal({"2024.rtf"}, Listed(form.FilesList))
-                   Assert.Equal(form.OriginalWordList.Items(0).SubItems.Count, form.FilesList.Items(0).SubItems.Count)
+                   Assert.Equal(form.AllFilesList.Items(0).SubItems.Count, form.FilesList.Items(0).SubItems.Count)
                    form.revertListItem.PerformClick()
                    Assert.Equal({"2024.rtf", "notes.txt", "report1.docx"}, Listed(form.FilesList))
 

@@ -13,7 +13,7 @@ Public Class RunTests
         Dim form = Ui.NewMainForm()
         form.Show()
         For Each file As String In files
-            form.AddFileRow(form.FilesList, form.OriginalWordList, 0, Path.GetFileName(file), file)
+            form.AddFileRow(form.FilesList, form.AllFilesList, 0, Path.GetFileName(file), file)
         Next
         AddPair(form, "Cat", "Dog", True, False)
         AddPair(form, "sat", "stood", False, True)
