@@ -7,14 +7,12 @@ Partial Public Class FindReplaceForm
     ''' <summary>
     ''' Runs one find-and-replace entry against one open document and writes the outcome to
     ''' statusCell. Every document member is reached by late binding, with its name taken from
-    ''' StringTable, so a wrong name only fails at run time and ends in the Catch below. The
-    ''' replace-font flags are declared in the order 1, 5, 6, 3, 4, 2, so positional callers
-    ''' must pass them in exactly that order.
+    ''' StringTable, so a wrong name only fails at run time and ends in the Catch below.
     ''' </summary>
-    Public Sub ReplaceInDocument(ByVal findCell As DataGridViewCell, ByVal replaceCell As DataGridViewCell, ByVal rowNumber As Integer, ByRef wordDocument As Object, ByVal findText As String, ByVal replaceText As String, ByVal searchOption1 As Boolean, ByVal searchOption2 As Boolean, ByVal spareText1 As String, ByVal spareText2 As String,
-                 ByVal searchOption3 As Boolean, ByVal searchOption4 As Boolean, ByVal itemNumber As Integer, ByVal findFontOption1 As Boolean, ByVal findFontOption2 As Boolean, ByVal findFontOption3 As Boolean, ByVal findFontOption4 As Boolean, ByVal findFontOption5 As Boolean, ByVal findFontOption6 As Boolean, ByVal replaceFontOption1 As Boolean, ByVal replaceFontOption5 As Boolean, ByVal replaceFontOption6 As Boolean, ByVal replaceFontOption3 As Boolean, ByVal replaceFontOption4 As Boolean, ByVal replaceFontOption2 As Boolean,
-                 ByVal searchOption5 As Boolean, ByVal searchOption6 As Boolean, ByVal replaceAllStories As Boolean, ByVal includeHeaderFooter As Boolean, ByVal includeTextFrames As Boolean, ByVal extraOption As Boolean, ByVal findFontOption7 As Boolean, ByVal findFontOption8 As Boolean, ByVal findFontOption9 As Boolean, ByVal findFontOption10 As Boolean,
-                 ByVal replaceFontOption7 As Boolean, ByVal replaceFontOption8 As Boolean, ByVal replaceFontOption9 As Boolean, ByVal replaceFontOption10 As Boolean, ByVal resetPosition As Boolean, ByVal keepReplaceColor As Boolean, ByVal emptyReplaceFlag As Boolean, ByVal statusCell As DataGridViewCell)
+    Public Sub ReplaceInDocument(ByVal findCell As DataGridViewCell, ByVal replaceCell As DataGridViewCell, ByVal rowNumber As Integer, ByRef wordDocument As Object, ByVal findText As String, ByVal replaceText As String, ByVal matchCase As Boolean, ByVal matchWholeWord As Boolean, ByVal findFontName As String, ByVal findFontSize As String,
+                 ByVal matchWildcards As Boolean, ByVal findHighlight As Boolean, ByVal itemNumber As Integer, ByVal findDoubleStrike As Boolean, ByVal findHidden As Boolean, ByVal findSmallCaps As Boolean, ByVal findAllCaps As Boolean, ByVal findSubscript As Boolean, ByVal findSuperscript As Boolean, ByVal replaceDoubleStrike As Boolean, ByVal replaceSubscript As Boolean, ByVal replaceSuperscript As Boolean, ByVal replaceSmallCaps As Boolean, ByVal replaceAllCaps As Boolean, ByVal replaceHidden As Boolean,
+                 ByVal matchSoundsLike As Boolean, ByVal matchAllWordForms As Boolean, ByVal replaceAllStories As Boolean, ByVal includeHeaderFooter As Boolean, ByVal includeTextFrames As Boolean, ByVal normalText As Boolean, ByVal findShadow As Boolean, ByVal findOutline As Boolean, ByVal findEmboss As Boolean, ByVal findEngrave As Boolean,
+                 ByVal replaceShadow As Boolean, ByVal replaceOutline As Boolean, ByVal replaceEmboss As Boolean, ByVal replaceEngrave As Boolean, ByVal noHighlight As Boolean, ByVal keepReplaceColor As Boolean, ByVal emptyReplaceFlag As Boolean, ByVal statusCell As DataGridViewCell)
 
         Dim found As Boolean = False
         Dim executeArgs As Object()
@@ -75,69 +73,69 @@ Partial Public Class FindReplaceForm
                 End If
             End If
 
-            If findFontOption1 = True Then
+            If findDoubleStrike = True Then
                 CallByName(findFont, StringTable.GetText867(), CallType.Let, True)
             End If
 
-            If findFontOption2 = True Then
+            If findHidden = True Then
                 CallByName(findFont, StringTable.GetText868(), CallType.Let, True)
             End If
 
-            If findFontOption3 = True Then
+            If findSmallCaps = True Then
                 CallByName(findFont, StringTable.GetText869(), CallType.Let, True)
             End If
 
-            If findFontOption4 = True Then
+            If findAllCaps = True Then
                 CallByName(findFont, StringTable.GetText870(), CallType.Let, True)
             End If
 
-            If findFontOption5 = True Then
+            If findSubscript = True Then
                 CallByName(findFont, StringTable.GetText871(), CallType.Let, True)
             End If
 
-            If findFontOption6 = True Then
+            If findSuperscript = True Then
                 CallByName(findFont, StringTable.GetText872(), CallType.Let, True)
             End If
 
-            If findFontOption7 = True Then
+            If findShadow = True Then
                 CallByName(findFont, StringTable.GetText873(), CallType.Let, True)
             End If
 
-            If findFontOption8 = True Then
+            If findOutline = True Then
                 CallByName(findFont, StringTable.GetText874(), CallType.Let, True)
             End If
 
-            If findFontOption9 = True Then
+            If findEmboss = True Then
                 CallByName(findFont, StringTable.GetText875(), CallType.Let, True)
             End If
 
-            If findFontOption10 = True Then
+            If findEngrave = True Then
                 CallByName(findFont, StringTable.GetText876(), CallType.Let, True)
             End If
 
             Dim findObject As Object = CallByName(CallByName(wordDocument, StringTable.GetText845(), CallType.Get), StringTable.GetText850(), CallType.Get)
 
-            If searchOption4 = True Then
+            If findHighlight = True Then
                 CallByName(findObject, StringTable.GetText877(), CallType.Let, True)
             End If
 
-            If searchOption1 = True Then
+            If matchCase = True Then
                 CallByName(findObject, StringTable.GetString582(), CallType.Let, True)
             End If
 
-            If searchOption2 = True Then
+            If matchWholeWord = True Then
                 CallByName(findObject, StringTable.GetText878(), CallType.Let, True)
             End If
 
-            If searchOption3 = True Then
+            If matchWildcards = True Then
                 CallByName(findObject, StringTable.GetText879(), CallType.Let, True)
             End If
 
-            If searchOption5 = True Then
+            If matchSoundsLike = True Then
                 CallByName(findObject, StringTable.GetText880(), CallType.Let, True)
             End If
 
-            If searchOption6 = True Then
+            If matchAllWordForms = True Then
                 CallByName(findObject, StringTable.GetText881(), CallType.Let, True)
             End If
 
@@ -149,9 +147,9 @@ Partial Public Class FindReplaceForm
             CallByName(findObject, StringTable.GetText884(), CallType.Let, 1)
             CallByName(findObject, StringTable.GetText820(), CallType.Let, True)
 
-            ' This must come after the searchOption2 block. When either font option is set,
-            ' property 878 is forced back to False, whatever searchOption2 asked for.
-            If findFontOption5 = True Or findFontOption6 = True Then
+            ' This must come after the matchWholeWord block. When subscript or superscript is
+            ' searched for, property 878 is forced back to False, whatever matchWholeWord asked for.
+            If findSubscript = True Or findSuperscript = True Then
                 CallByName(findObject, StringTable.GetText878(), CallType.Let, False)
             End If
 
@@ -210,43 +208,43 @@ Partial Public Class FindReplaceForm
                     CallByName(replaceFont, StringTable.GetText857(), CallType.Let, True)
                 End If
 
-                If replaceFontOption1 = True Then
+                If replaceDoubleStrike = True Then
                     CallByName(replaceFont, StringTable.GetText867(), CallType.Let, True)
                 End If
 
-                If replaceFontOption2 = True Then
+                If replaceHidden = True Then
                     CallByName(replaceFont, StringTable.GetText868(), CallType.Let, True)
                 End If
 
-                If replaceFontOption3 = True Then
+                If replaceSmallCaps = True Then
                     CallByName(replaceFont, StringTable.GetText869(), CallType.Let, True)
                 End If
 
-                If replaceFontOption4 = True Then
+                If replaceAllCaps = True Then
                     CallByName(replaceFont, StringTable.GetText870(), CallType.Let, True)
                 End If
 
-                If replaceFontOption5 = True Then
+                If replaceSubscript = True Then
                     CallByName(replaceFont, StringTable.GetText871(), CallType.Let, True)
                 End If
 
-                If replaceFontOption6 = True Then
+                If replaceSuperscript = True Then
                     CallByName(replaceFont, StringTable.GetText872(), CallType.Let, True)
                 End If
 
-                If replaceFontOption7 = True Then
+                If replaceShadow = True Then
                     CallByName(replaceFont, StringTable.GetText873(), CallType.Let, True)
                 End If
 
-                If replaceFontOption8 = True Then
+                If replaceOutline = True Then
                     CallByName(replaceFont, StringTable.GetText874(), CallType.Let, True)
                 End If
 
-                If replaceFontOption9 = True Then
+                If replaceEmboss = True Then
                     CallByName(replaceFont, StringTable.GetText875(), CallType.Let, True)
                 End If
 
-                If replaceFontOption10 = True Then
+                If replaceEngrave = True Then
                     CallByName(replaceFont, StringTable.GetText876(), CallType.Let, True)
                 End If
 
@@ -266,8 +264,8 @@ Partial Public Class FindReplaceForm
                     CallByName(replaceFont, StringTable.GetText866(), CallType.Let, RGB(replaceCell.Style.ForeColor.R, replaceCell.Style.ForeColor.G, replaceCell.Style.ForeColor.B))
                 End If
 
-                ' _noHighlight mirrors resetPosition on every call that gets this far.
-                If resetPosition = True Then
+                ' _noHighlight mirrors noHighlight on every call that gets this far.
+                If noHighlight = True Then
                     _noHighlight = True
                     CallByName(CallByName(wordDocument, StringTable.GetText890(), CallType.Get), StringTable.GetText891(), CallType.Let, 0)
                 Else
