@@ -122,8 +122,8 @@ Partial Public Class FindReplaceForm
         If _listFilePath <> StringTable.GetString31() Then
             InfoPanel.Visible = False
             AppState.DefinedAction = StringTable.GetString208()
-            DialogProvider.ProgressForm.Update()
-            DialogProvider.ProgressForm.ShowDialog()
+            Dialogs.DialogProvider.ProgressForm.Update()
+            Dialogs.DialogProvider.ProgressForm.ShowDialog()
         End If
     End Sub
     Public Sub SaveGridToFile()
@@ -219,7 +219,7 @@ Partial Public Class FindReplaceForm
         Finally
             ' Runs on success, failure and cancel, so the progress dialog is closed however the
             ' save ends.
-            DialogProvider.ProgressForm.Close()
+            Dialogs.DialogProvider.ProgressForm.Close()
         End Try
     End Sub
     Public Sub ImportRowsFromFile(ByVal progressLabel As Label, ByVal textOnly As Boolean)
@@ -237,12 +237,12 @@ Partial Public Class FindReplaceForm
             OpenFileDialog.ShowDialog()
             StatusLabel.Text = StringTable.GetString224()
             If OpenFileDialog.FileName <> StringTable.GetString31() And IO.File.Exists(OpenFileDialog.FileName) Then
-                DialogProvider.ProgressForm.Text = StringTable.GetText758()
-                DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
-                DialogProvider.ProgressForm.ProgressPanel.BringToFront()
-                DialogProvider.ProgressForm.Width = 380
-                DialogProvider.ProgressForm.Height = 152
-                DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
+                Dialogs.DialogProvider.ProgressForm.Text = StringTable.GetText758()
+                Dialogs.DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
+                Dialogs.DialogProvider.ProgressForm.ProgressPanel.BringToFront()
+                Dialogs.DialogProvider.ProgressForm.Width = 380
+                Dialogs.DialogProvider.ProgressForm.Height = 152
+                Dialogs.DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
                 Me.Update()
                 Application.DoEvents()
                 BufferRichTextBox.Text = StringTable.GetString31()
@@ -251,7 +251,7 @@ Partial Public Class FindReplaceForm
                 Dim content As String = BufferRichTextBox.Text
                 Dim separators() As String = {StringTable.GetText972()}
                 Dim lines() As String = content.Split(separators, StringSplitOptions.RemoveEmptyEntries)
-                If DialogProvider.ProgressForm.AppendCheckBox.Checked = True Then
+                If Dialogs.DialogProvider.ProgressForm.AppendCheckBox.Checked = True Then
                     rowIndex = FindReplaceGrid.Rows.Count
                     FindReplaceGrid.RowCount = rowIndex + lines.Length
                 Else
@@ -266,7 +266,7 @@ Partial Public Class FindReplaceForm
 
                 ' When appending, rowIndex starts at the existing row count, so the maximum is the
                 ' full RowCount rather than lines.Length.
-                DialogProvider.ProgressForm.ImportProgressBar.Maximum = FindReplaceGrid.RowCount
+                Dialogs.DialogProvider.ProgressForm.ImportProgressBar.Maximum = FindReplaceGrid.RowCount
                 For Each line In lines
                     ' Rows were allocated for the whole file in advance, so cancelling trims the
                     ' grid to the rows already filled. With 10 existing rows and 5 lines, RowCount
@@ -274,8 +274,8 @@ Partial Public Class FindReplaceForm
                     If AppState.CancelRequested = True Then FindReplaceGrid.RowCount = rowIndex : Exit For
                     rowIndex += 1
                     progressLabel.Text = StringTable.GetText758() & rowIndex & StringTable.GetText768() & total
-                    DialogProvider.ProgressForm.ImportProgressBar.Value = rowIndex
-                    DialogProvider.ProgressForm.PercentLabel.Text = Math.Round(rowIndex * 100 / total) & StringTable.GetText770()
+                    Dialogs.DialogProvider.ProgressForm.ImportProgressBar.Value = rowIndex
+                    Dialogs.DialogProvider.ProgressForm.PercentLabel.Text = Math.Round(rowIndex * 100 / total) & StringTable.GetText770()
                     TotalWordsLabel.Text = StringTable.GetText766() & rowIndex
                     Application.DoEvents()
                     ' rowIndex was already incremented, so the row to fill is rowIndex - 1. Trim
@@ -289,7 +289,7 @@ Partial Public Class FindReplaceForm
             MsgBox(ex.Message)
         End Try
         TotalWordsLabel.Text = StringTable.GetText766() & FindReplaceGrid.Rows.Count
-        DialogProvider.ProgressForm.Close()
+        Dialogs.DialogProvider.ProgressForm.Close()
         StatusLabel.Text = StringTable.GetText773()
     End Sub
     Private Sub ApplyRowValues(ByVal rowText As String, ByVal rowIndex As Integer, ByVal textOnly As Boolean)
