@@ -175,7 +175,7 @@ Partial Public Class FindReplaceForm
             Dim Row As Integer = FindReplaceGrid.CurrentCell.RowIndex
 
 
-            Dim xPos As Integer
+            Dim cellTop As Integer
             Dim heightOfCell As Integer
             If Column > 1 Then
                 CellEditorPanel.Visible = False
@@ -195,18 +195,17 @@ Partial Public Class FindReplaceForm
                 FileOptionsButton.Enabled = False
             End If
 
-            ' Despite its name, xPos holds the cell's top edge, so it is a vertical position.
-            xPos = FindReplaceGrid.GetCellDisplayRectangle(Column, Row, False).Top
+            cellTop = FindReplaceGrid.GetCellDisplayRectangle(Column, Row, False).Top
             heightOfCell = FindReplaceGrid.GetCellDisplayRectangle(Column, Row, False).Height
 
             CellEditorPanel.Left = leftPos
             ' Cells lower than 110 pixels get the panel placed above them so it does not cover the
             ' row. For example, top 200 and height 22 give 200 - 54 - 22 = 124. Higher cells get
             ' the panel aligned with the cell top.
-            If xPos > 110 Then
-                CellEditorPanel.Top = xPos - 54 - heightOfCell
+            If cellTop > 110 Then
+                CellEditorPanel.Top = cellTop - 54 - heightOfCell
             Else
-                CellEditorPanel.Top = xPos
+                CellEditorPanel.Top = cellTop
             End If
 
             ' LoadCellStyleIntoControls exits at once while _isRefreshing is True, so this flag
@@ -316,12 +315,12 @@ Partial Public Class FindReplaceForm
 
             ' The default font is GetString576 at size 9. A box still showing its placeholder
             ' (GetText859 or GetText861), or a non-numeric size, keeps the default.
-            Dim Arial_Bold As String = StringTable.GetString576()
+            Dim fontName As String = StringTable.GetString576()
             Dim size As Single = 9
             Dim Stylee As FontStyle = FontStyle.Regular
 
             If FindFontNameBox.Text <> StringTable.GetText859() Then
-                Arial_Bold = FindFontNameBox.Text
+                fontName = FindFontNameBox.Text
             End If
 
             If (FindFontSizeBox.Text <> StringTable.GetText861() And IsNumeric(FindFontSizeBox.Text)) Then
@@ -342,15 +341,15 @@ Partial Public Class FindReplaceForm
             End If
 
 
-            gridRow.Cells(StringTable.GetString578()).Style.Font = New Font(Arial_Bold, size, Stylee)
+            gridRow.Cells(StringTable.GetString578()).Style.Font = New Font(fontName, size, Stylee)
             gridRow.Cells(StringTable.GetString578()).Style.ForeColor = TxtFColor.SelectedColor
 
             ' A default font or size is stored as the placeholder text rather than the real value.
             ' This is what LoadCellStyleIntoControls later shows in the editor.
-            If Arial_Bold = StringTable.GetString576() Then
+            If fontName = StringTable.GetString576() Then
                 gridRow.Cells(StringTable.GetString592()).Value = StringTable.GetText859()
             Else
-                gridRow.Cells(StringTable.GetString592()).Value = Arial_Bold
+                gridRow.Cells(StringTable.GetString592()).Value = fontName
             End If
             If size = 9 Then
                 gridRow.Cells(StringTable.GetString593()).Value = StringTable.GetText861()
@@ -358,10 +357,10 @@ Partial Public Class FindReplaceForm
                 gridRow.Cells(StringTable.GetString593()).Value = size
             End If
 
-            ' Arial_Bold and size still hold the find-side values at this point. A replace box
+            ' fontName and size still hold the find-side values at this point. A replace box
             ' left at its placeholder therefore inherits the find font and size, not the default.
             If ReplaceFontNameBox.Text <> StringTable.GetText859() Then
-                Arial_Bold = ReplaceFontNameBox.Text
+                fontName = ReplaceFontNameBox.Text
             End If
 
             If (ReplaceFontSizeBox.Text <> StringTable.GetText861() And IsNumeric(ReplaceFontSizeBox.Text)) Then
@@ -385,13 +384,13 @@ Partial Public Class FindReplaceForm
             End If
 
 
-            gridRow.Cells(StringTable.GetString579()).Style.Font = New Font(Arial_Bold, size, Stylee)
+            gridRow.Cells(StringTable.GetString579()).Style.Font = New Font(fontName, size, Stylee)
             gridRow.Cells(StringTable.GetString579()).Style.ForeColor = ReplaceForeColorButton.SelectedColor
 
-            If Arial_Bold = StringTable.GetString576() Then
+            If fontName = StringTable.GetString576() Then
                 gridRow.Cells(StringTable.GetString601()).Value = StringTable.GetText859()
             Else
-                gridRow.Cells(StringTable.GetString601()).Value = Arial_Bold
+                gridRow.Cells(StringTable.GetString601()).Value = fontName
             End If
             If size = 9 Then
                 gridRow.Cells(StringTable.GetString602()).Value = StringTable.GetText861()

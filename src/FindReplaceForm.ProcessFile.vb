@@ -19,7 +19,7 @@ Partial Public Class FindReplaceForm
         ' would equal the source.
         _sourceFilePath = _currentFilePath
         _activeDocument = Nothing
-        Dim length As Integer = 0
+        Dim fileFormat As Integer = 0
 
         _processedRows = 0
         ' The automation object is created only when none exists, so it is reused across files.
@@ -95,9 +95,9 @@ Partial Public Class FindReplaceForm
             ' This value is passed as the second argument of the save call. It stays 0 for every
             ' other extension.
             If fileExtension = StringTable.GetString182() Then
-                length = 12
+                fileFormat = 12
                 If CallByName(_automationObject, StringTable.GetString3(), CallType.Get) < 12 Then
-                    length = 100
+                    fileFormat = 100
                 End If
             End If
             ' Nothing is saved when the output path equals the original path. Nothing is saved
@@ -107,13 +107,13 @@ Partial Public Class FindReplaceForm
                 SetStatus(DialogProvider.ProgressForm.StatusLabel, DialogProvider.ProgressForm.StatusLabel, StringTable.GetText831())
                 If _fileSuffix <> StringTable.GetString31() Then
                     Try
-                        CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, _currentFilePath, length, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
+                        CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, _currentFilePath, fileFormat, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
                     Catch ex As Exception
                         ' If the first call fails, the automation object is pointed at the target
                         ' directory and the same call is retried with the bare file name.
                         CallByName(_automationObject, StringTable.GetText842(), CallType.Method, Path.GetDirectoryName(_currentFilePath))
                         Dim shortFileName As Object = Path.GetFileName(_currentFilePath)
-                        CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, shortFileName, length, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
+                        CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, shortFileName, fileFormat, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
                     End Try
                 End If
             End If
