@@ -140,29 +140,22 @@ Partial Public Class FindReplaceForm
     ''' </summary>
     Public Sub CopyRowsToGrid()
 
-        Dim tempGridView As DataGridView = FindReplaceGrid
-
         ' Sizes the log grid to the find/replace grid before copying, so row indexes match one to
         ' one. This count includes the new-row placeholder when the source grid shows one.
-        StatusLogGrid.RowCount = tempGridView.Rows.Count
+        StatusLogGrid.RowCount = FindReplaceGrid.Rows.Count
 
 
         Dim loopCount As Integer
 
-        For loopCount = 0 To tempGridView.Rows.Count - 1
+        For loopCount = 0 To FindReplaceGrid.Rows.Count - 1
 
-            Dim tmpGridRow As DataGridViewRow = tempGridView.Rows(loopCount)
+            Dim tmpGridRow As DataGridViewRow = FindReplaceGrid.Rows(loopCount)
             StatusLogGrid.Rows(loopCount).Cells(0).Value = tmpGridRow.Cells(0).Value
             StatusLogGrid.Rows(loopCount).Cells(0).Style = tmpGridRow.Cells(0).Style
             StatusLogGrid.Rows(loopCount).Cells(1).Value = tmpGridRow.Cells(1).Value
             StatusLogGrid.Rows(loopCount).Cells(1).Style = tmpGridRow.Cells(1).Style
 
-            tmpGridRow = Nothing
-
         Next
-
-
-        tempGridView = Nothing
 
     End Sub
 

@@ -86,8 +86,6 @@ Partial Public Class FindReplaceForm
         Loop
         Dim savetitle As String, saveExt As String
         Application.DoEvents()
-        Dim firstcount As Object = 0
-        firstcount = FilesList.Items.Count
         SetProgress(FilesList, StatusProgressBar, ist + 1, StringTable.GetText731())
         ' The cap is checked again for each file, so a batch that starts at three entries stops
         ' once the list reaches five. CancelOP then ends this loop and also stops the folder scan
@@ -119,7 +117,6 @@ Partial Public Class FindReplaceForm
                     If saveExt = StringTable.GetText749() Or saveExt = StringTable.GetText750() Or saveExt = StringTable.GetText751() Then
                         AddFileRow(FilesList, AllFilesList, 0, title, file)
                     End If
-                    firstcount = firstcount + 1
                 End If
             End If
         Next
@@ -135,9 +132,8 @@ Partial Public Class FindReplaceForm
         FolderBrowserDialog.Description = StringTable.GetString223()
         FolderBrowserDialog.SelectedPath = StringTable.GetString31()
         FolderBrowserDialog.ShowDialog()
-        Dim chosenPath As Object = FolderBrowserDialog.SelectedPath
 
-        If chosenPath = StringTable.GetString31() Then
+        If FolderBrowserDialog.SelectedPath = StringTable.GetString31() Then
             MsgBox(StringTable.GetString218(), , Nothing)
         Else
             AppState.DefinedAction = StringTable.GetString206()
@@ -145,7 +141,7 @@ Partial Public Class FindReplaceForm
             ' The chosen path reaches the progress form through FolderTextBox, and ShowDialog below
             ' blocks until that form closes.
             u.DialogProvider.ProgressForm.FolderTextBox.Text = FolderBrowserDialog.SelectedPath
-            CType(u.DialogProvider.ProgressForm, Form).Text = StringTable.GetText752()
+            u.DialogProvider.ProgressForm.Text = StringTable.GetText752()
             u.DialogProvider.ProgressForm.ShowDialog()
             u.DialogProvider.ProgressForm.Update()
             u.DialogProvider.ProgressForm.CloseButton.Text = StringTable.GetText741()

@@ -361,7 +361,6 @@ Partial Public Class FindReplaceForm
             ' A copy, not the original, is added, since an item cannot sit in two ListViews at
             ' once.
             copy = CopyOfItem(original)
-            Dim spare As ListViewItem = CType(copy.Clone(), ListViewItem)
 
             For Each subEntry In original.SubItems
                 Dim subItem As ListViewItem.ListViewSubItem = CType(subEntry, ListViewItem.ListViewSubItem)

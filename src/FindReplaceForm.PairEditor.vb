@@ -289,9 +289,6 @@ Partial Public Class FindReplaceForm
 
             End If
 
-            currentRow = Nothing
-            currentCell = Nothing
-
         Catch ex As Exception
             MsgBox(ex.ToString())
         End Try
@@ -451,8 +448,6 @@ Partial Public Class FindReplaceForm
             gridRow.Cells(StringTable.GetString579()).Style.BackColor = BackColorButton.SelectedColor
             gridRow.Cells(StringTable.GetString618()).Value = EmptyCheckBox.Checked
             FitRowToFonts(gridRow)
-
-            gridRow = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString())
         End Try

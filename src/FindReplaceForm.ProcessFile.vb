@@ -112,8 +112,7 @@ Partial Public Class FindReplaceForm
                         ' If the first call fails, the automation object is pointed at the target
                         ' directory and the same call is retried with the bare file name.
                         CallByName(_automationObject, StringTable.GetText842(), CallType.Method, Path.GetDirectoryName(_currentFilePath))
-                        Dim shortFileName As Object = Path.GetFileName(_currentFilePath)
-                        CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, shortFileName, fileFormat, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
+                        CallByName(CallByName(_automationObject, StringTable.GetText826(), CallType.Get), StringTable.GetText832(), CallType.Method, Path.GetFileName(_currentFilePath), fileFormat, False, StringTable.GetString31(), True, StringTable.GetString31(), False, False, False, False, False)
                     End Try
                 End If
             End If

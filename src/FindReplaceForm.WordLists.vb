@@ -97,7 +97,6 @@ Partial Public Class FindReplaceForm
                 row.Cells(StringTable.GetString579()).Style.BackColor = BckColorRc.KryptonColorButtonControl.SelectedColor
             End If
             FitRowToFonts(row)
-            row = Nothing
         Next
     End Sub
     Public Sub PrepareView()
@@ -108,7 +107,6 @@ Partial Public Class FindReplaceForm
         ' Any value other than GetString31 clears the row's flag in column GetString594. A current
         ' cell must exist.
         If FindReplaceGrid.CurrentCell.Value <> StringTable.GetString31() Then row.Cells(StringTable.GetString594()).Value = False
-        row = Nothing
     End Sub
     Public Sub BrowseForFile()
         AppState.CancelRequested = False
@@ -228,7 +226,7 @@ Partial Public Class FindReplaceForm
         Dim rowIndex As Integer = FindReplaceGrid.Rows.Count
         Try
             ' With no cancel button, Escape does not click one on this form while the import runs.
-            Me.CancelButton = CType(Nothing, System.Windows.Forms.IButtonControl)
+            Me.CancelButton = Nothing
 
             OpenFileDialog.Filter = StringTable.GetText973()
             OpenFileDialog.Multiselect = False
