@@ -100,8 +100,8 @@ Partial Public Class FindReplaceForm
         DialogProvider.ProgressForm.ProgressPanel.BringToFront()
 
 
-        DialogProvider.ProgressForm.Width = 380
-        DialogProvider.ProgressForm.Height = 152
+        DialogProvider.ProgressForm.Width = ProgressForm.CompactWidth
+        DialogProvider.ProgressForm.Height = ProgressForm.CompactHeight
         DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
 
         ' Update repaints this form and DoEvents pumps queued messages, so the progress layout

@@ -317,7 +317,7 @@ Partial Public Class FindReplaceForm
                 u.DialogProvider.ProgressForm.Text = StringTable.GetText758()
                 u.DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
                 u.DialogProvider.ProgressForm.ProgressPanel.BringToFront()
-                u.DialogProvider.ProgressForm.Width = 380
+                u.DialogProvider.ProgressForm.Width = ProgressForm.CompactWidth
                 u.DialogProvider.ProgressForm.Height = 153
                 u.DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
                 Update()

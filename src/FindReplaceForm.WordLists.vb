@@ -238,8 +238,8 @@ Partial Public Class FindReplaceForm
                 Dialogs.DialogProvider.ProgressForm.Text = StringTable.GetText758()
                 Dialogs.DialogProvider.ProgressForm.ProgressPanel.Location = New Point(2, 2)
                 Dialogs.DialogProvider.ProgressForm.ProgressPanel.BringToFront()
-                Dialogs.DialogProvider.ProgressForm.Width = 380
-                Dialogs.DialogProvider.ProgressForm.Height = 152
+                Dialogs.DialogProvider.ProgressForm.Width = ProgressForm.CompactWidth
+                Dialogs.DialogProvider.ProgressForm.Height = ProgressForm.CompactHeight
                 Dialogs.DialogProvider.ProgressForm.StartPosition = FormStartPosition.CenterParent
                 Me.Update()
                 Application.DoEvents()

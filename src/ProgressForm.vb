@@ -73,8 +73,8 @@ Public Class ProgressForm
     End Enum
 
     Private Const PanelWidth As Integer = 356
-    Private Const CompactWidth As Integer = 380
-    Private Const CompactHeight As Integer = 152
+    Friend Const CompactWidth As Integer = 380
+    Friend Const CompactHeight As Integer = 152
 
     Private _action As DialogAction = DialogAction.None
     Private _running As Boolean = False
