@@ -3,8 +3,8 @@ Imports App.Strings
 Partial Public Class FindReplaceForm
     Inherits System.Windows.Forms.Form
 
-    ' Added by the layout: the status strip at the bottom of the window and the "Search in" group
-    ' on the search options tab. No other file declares a field for them.
+    ' The status strip at the bottom of the window and the "Search in" group on the search options
+    ' tab.
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents SearchInGroup As System.Windows.Forms.GroupBox
 
@@ -2291,7 +2291,7 @@ Partial Public Class FindReplaceForm
         Me.BtnCancelBar.DisplayStyle = ToolStripItemDisplayStyle.Text
         Me.BtnCancelBar.Text = "Close"
         '
-        ' InfoPanel: shown after a run (nothing shows it yet)
+        ' InfoPanel: hidden; no control of the window shows it
         '
         Me.InfoPanel.BackColor = SystemColors.Info
         Me.InfoPanel.Controls.Add(Me.InfoLabel)

@@ -330,9 +330,8 @@ Public Class ProgressForm
     End Function
 
     ''' <summary>
-    ''' The action named in AppState.DefinedAction. The method names are compared first, then the
-    ''' table's codes, the options first: while the table's codes are still alike, an opening
-    ''' shows the options rather than starting a job.
+    ''' The action named in AppState.DefinedAction: a method name of the main form, or one of the
+    ''' table's action codes.
     ''' </summary>
     Friend Shared Function CurrentAction() As DialogAction
         Dim name As String = AppState.DefinedAction

@@ -1,8 +1,8 @@
 Namespace Global.App.Strings
 
     ''' <summary>
-    ''' The program's texts, one getter each, in our own words. Grid column names and the
-    ''' member names of the late-bound automation calls live here too.
+    ''' The program's texts, one getter each. Grid column names and the member names of the
+    ''' late-bound automation calls live here too.
     ''' </summary>
     Friend Class StringTable
 
