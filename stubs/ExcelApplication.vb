@@ -1,8 +1,8 @@
-' Stand-in for the spreadsheet application that RLItems drives by late binding through
-' CreateObject("Excel.Application", ""). This is a plain stand-in, not an automation server: a
-' workbook is one sheet read from a comma- or tab-separated text file (a line that holds a tab is
-' split on tabs, any other line on commas; no quoting rules). Only the members RLItems calls are
-' here.
+' Stand-in for the spreadsheet application that ImportWordsFromFile drives by late binding
+' through CreateObject("Excel.Application", ""). This is a plain stand-in, not an automation
+' server: a workbook is one sheet read from a comma- or tab-separated text file (a line that holds
+' a tab is split on tabs, any other line on commas; no quoting rules). Only the members
+' ImportWordsFromFile calls are here.
 
 Imports System.IO
 Imports System.Runtime.InteropServices
