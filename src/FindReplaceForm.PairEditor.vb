@@ -298,17 +298,17 @@ Partial Public Class FindReplaceForm
     ''' Writes one grid row from the form's current settings: texts, find and replace fonts, colours
     ''' and every option flag.
     ''' </summary>
-    Private Sub ApplyRowStyle(ByVal row As Integer, Cell1 As String, Cell2 As String, ByVal im_tat As Boolean)
+    Private Sub ApplyRowStyle(ByVal row As Integer, findWord As String, replaceWord As String, ByVal keepOnEmpty As Boolean)
         Try
 
             Dim gridRow As DataGridViewRow = FindReplaceGrid.Rows(row)
 
 
-            ' When im_tat is True, a text equal to StringTable.GetString31() leaves the existing
+            ' When keepOnEmpty is True, a text equal to StringTable.GetString31() leaves the existing
             ' cell value as it is. AddStyledRow passes False, so there both texts are always
             ' written.
-            If Not (im_tat And Cell1 = StringTable.GetString31()) Then gridRow.Cells(StringTable.GetString578()).Value = Cell1
-            If Not (im_tat And Cell2 = StringTable.GetString31()) Then gridRow.Cells(StringTable.GetString579()).Value = Cell2
+            If Not (keepOnEmpty And findWord = StringTable.GetString31()) Then gridRow.Cells(StringTable.GetString578()).Value = findWord
+            If Not (keepOnEmpty And replaceWord = StringTable.GetString31()) Then gridRow.Cells(StringTable.GetString579()).Value = replaceWord
 
             ' The default font is GetString576 at size 9. A box still showing its placeholder
             ' (GetText859 or GetText861), or a non-numeric size, keeps the default.
