@@ -39,8 +39,9 @@
 '   mode GetString212, so they are buttons for InfoPanel. The layout leaves InfoPanel hidden and
 '   without buttons, so no control fits.
 ' - FilterByNameNotContaining, FilterByNameContaining: they open ProcessingDialog in mode
-'   GetString204 with a radio preset. The layout has no control for that mode. The filter drop-down's three
-'   items are taken by FilterByExtensionClick, FilterByNameClick and LoadAllFiles.
+'   GetString204 with a radio preset. The layout has no control for that mode. The filter
+'   drop-down's three items are taken by FilterByExtensionClick, FilterByNameClick and
+'   LoadAllFiles.
 ' - OpenHomePage, OpenHomePage2: AppState.HomePageUrl holds no address (none is known), and
 '   Process.Start of an empty name throws; the home-page item and button are left out of the window.
 '

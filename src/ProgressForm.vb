@@ -219,8 +219,8 @@ Public Class ProgressForm
     End Sub
 
     ''' <summary>
-    ''' The normal layout of an action: its panel at (2,2), ProgressPanel under it (or alone at (2,2) in
-    ''' the compact 380 x 152 size), the control box back, nothing running.
+    ''' The normal layout of an action: its panel at (2,2), ProgressPanel under it (or alone at
+    ''' (2,2) in the compact 380 x 152 size), the control box back, nothing running.
     ''' </summary>
     Private Sub ApplyLayout(action As DialogAction)
         Me.SuspendLayout()
@@ -355,7 +355,9 @@ Public Class ProgressForm
         If Not SaveToFolderOption.Checked Then NewFolderCheckBox.Checked = False
     End Sub
 
-    ''' <summary>A method moving ProgressPanel to (2,2) compacts the dialog: the panel behind it goes.</summary>
+    ''' <summary>
+    ''' A method moving ProgressPanel to (2,2) compacts the dialog: the panel behind it goes.
+    ''' </summary>
     Private Sub ProgressPanel_LocationChanged(sender As Object, e As EventArgs) Handles ProgressPanel.LocationChanged
         If ProgressPanel.Location = New Point(2, 2) Then
             FolderPanel.Visible = False
